@@ -1,0 +1,359 @@
+Imports System.Data.SqlClient
+
+Partial Public Class Cross_Cek
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Form-level totals that Administrasi and Materai_Read compare against the ledger credit of
+    ''' their accounts.
+    ''' </summary>
+    Dim Adm As Double
+    Dim Materai As Double
+
+    Friend WithEvents AA1 As System.Windows.Forms.TextBox
+    Friend WithEvents AA2 As System.Windows.Forms.TextBox
+    Friend WithEvents AA3 As System.Windows.Forms.TextBox
+
+    Friend WithEvents dtSampai As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnCheck As System.Windows.Forms.Button
+    Friend WithEvents PB As System.Windows.Forms.ProgressBar
+    Friend WithEvents dtDari As System.Windows.Forms.DateTimePicker
+
+    Friend WithEvents AM As System.Windows.Forms.TextBox
+    Friend WithEvents AM1 As System.Windows.Forms.TextBox
+    Friend WithEvents AM3 As System.Windows.Forms.TextBox
+    Friend WithEvents AM2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnRejurnalKredit As System.Windows.Forms.Button
+    Friend WithEvents PB2 As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnRejurnalKRK As System.Windows.Forms.Button
+    Friend WithEvents btnRejurnalTBS As System.Windows.Forms.Button
+    Friend WithEvents btnRejurnalCALDATRO As System.Windows.Forms.Button
+    Friend WithEvents btnReJurnalTBJ As System.Windows.Forms.Button
+
+    ''' <summary>
+    ''' Shows the Adm total, the ledger credit for account AA, and their difference. The difference
+    ''' is marked red when it is not zero.
+    ''' </summary>
+    Sub Administrasi()
+        AA1.Text = Format(CDec(Adm), "###,##0")
+
+        ' CHECK MASING-MASING KREDIT
+        Dim L_CMD As New SqlCommand
+        With L_CMD
+            Try
+                .Connection = CONN.Open
+                .CommandText = "SELECT Kredit FROM rpt_Neraca_Saldo WHERE KodeAkun=@KodeAkun"
+                .Parameters.AddWithValue("@KodeAkun", AA.Text)
+                Reader = .ExecuteReader
+                If Reader.Read Then
+                    AA2.Text = Format(CDec(Reader.GetValue(0)), "###,##0")
+                Else
+                    ' When the account is missing, the ledger side counts as zero, so the
+                    ' difference equals the whole Adm total and is marked red. If an exception is
+                    ' raised instead, AA2 keeps its earlier text and that text is used below.
+                    AA2.Text = 0
+                    MsgBox("Account Pendapatan Administrasi " & AA.Text & " Tidak Ditemukan", MsgBoxStyle.Critical)
+                End If
+            Catch ex As Exception
+                MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+            End Try
+        End With
+        ' The difference is worked out from the rounded display text, not from the raw totals. Adm
+        ' 1,250,000.40 and a ledger credit of 1,250,000 both show as 1,250,000, so the box turns
+        ' aqua. Parsing the text back relies on Format and Convert using the same current culture.
+        AA3.Text = Format(Convert.ToDecimal(AA1.Text) - Convert.ToDecimal(AA2.Text), "###,##0")
+        If CDbl(AA3.Text) <> 0 Then
+            AA3.BackColor = Color.Red
+        Else
+            AA3.BackColor = Color.Aqua
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same comparison as Administrasi, using the Materai total and account AM.
+    ''' </summary>
+    Sub Materai_Read()
+        AM1.Text = Format(CDec(Materai), "###,##0")
+
+        ' CHECK MASING-MASING KREDIT
+        Dim L_CMD As New SqlCommand
+        With L_CMD
+            Try
+                .Connection = CONN.Open
+                .CommandText = "SELECT Kredit FROM rpt_Neraca_Saldo WHERE KodeAkun=@KodeAkun"
+                .Parameters.AddWithValue("@KodeAkun", AM.Text)
+                Reader = .ExecuteReader
+                If Reader.Read Then
+                    AM2.Text = Format(CDec(Reader.GetValue(0)), "###,##0")
+                Else
+                    ' When the account is missing, the ledger side counts as zero, so the
+                    ' difference equals the whole Materai total and is marked red.
+                    AM2.Text = 0
+                    MsgBox("Account Pendapatan Materai " & AM.Text & " Tidak Ditemukan", MsgBoxStyle.Critical)
+                End If
+            Catch ex As Exception
+                MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+            End Try
+        End With
+        AM3.Text = Format(Convert.ToDecimal(AM1.Text) - Convert.ToDecimal(AM2.Text), "###,##0")
+        If CDbl(AM3.Text) <> 0 Then
+            AM3.BackColor = Color.Red
+        Else
+            AM3.BackColor = Color.Aqua
+        End If
+    End Sub
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+    Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The totals start at zero for each run. Administrasi and Materai_Read run last and
+        ' display whatever the earlier steps left in these fields.
+        Adm = 0 : Materai = 0
+        ' Value must never go above Maximum or the ProgressBar throws. A new step needs a matching
+        ' increase in Maximum.
+        PB.Value = 0 : PB.Maximum = 13 'total sub
+
+        DEL_PI() : PB.Value += 1
+        DEL_PA() : PB.Value += 1
+        COPY_PI() : PB.Value += 1
+        COPY_PA() : PB.Value += 1
+        DELETE_Periodic() : PB.Value += 1
+        INS_Periodic() : PB.Value += 1
+        Kredit() : PB.Value += 1
+        RC() : PB.Value += 1
+        Tabungan() : PB.Value += 1
+        CALDATRO() : PB.Value += 1
+        Deposito() : PB.Value += 1
+        Administrasi() : PB.Value += 1
+        Materai_Read() : PB.Value += 1
+        ' The rebuild buttons become usable only after a full check, because the rebuild reads the
+        ' difference boxes that the check fills in.
+        btnRejurnalKredit.Enabled = True
+        btnRejurnalKRK.Enabled = True
+        btnRejurnalTBS.Enabled = True
+        btnRejurnalCALDATRO.Enabled = True
+        btnReJurnalTBJ.Enabled = True
+    End Sub
+
+    Private Sub btnRejurnalKredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The four loan differences are summed, so differences of opposite sign cancel out. For
+        ' example, +500 in one box and -500 in another give 0 and count as balanced.
+        If Convert.ToDecimal(KK3.Text) + Convert.ToDecimal(KB3.Text) + Convert.ToDecimal(KD3.Text) + Convert.ToDecimal(KW3.Text) = 0 Then
+            MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
+        Else
+
+            Msg = MsgBox("Anda Yakin?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical)
+            If Msg = MsgBoxResult.No Then
+                Exit Sub
+            End If
+
+            ' The maximum of 2 matches the two rebuild steps below.
+            PB2.Value = 0 : PB2.Maximum = 2
+            PBR() : PB2.Value += 1
+            PBH() : PB2.Value += 1
+
+            ' Re-running the check refreshes every difference box so the result of the rebuild can
+            ' be seen. It also sets PB.Maximum back to 13 after PBR changed it.
+            btnCheck.PerformClick()
+        End If
+    End Sub
+
+    Sub PBR()
+        Dim NoPinj As String = ""
+        Dim Nm_Nasabah As String = ""
+        Dim Realisasi As Date
+        Dim No_Trx As Long
+        Dim Nominal As Double
+        Dim Pokok As Double
+        ' This local Materai hides the form-level Materai field, so rebuilding journals never
+        ' changes the total that Materai_Read shows. The local CALDATRO likewise hides the CALDATRO method
+        ' inside this procedure.
+        Dim Materai As Double
+        Dim Notaris As Double
+        Dim Asuransi As Double
+        Dim Provisi As Double
+        Dim CALDATRO As Double
+        Dim DS = New DataSet
+        Dim DT As New DataTable
+        Dim DR As DataRow
+        Dim DA As SqlDataAdapter
+        ' An exception ends the loop at once, and no transaction wraps the work. Loans already
+        ' handled keep their rebuilt journals, and the loan that failed can be left with only some
+        ' of its lines.
+        Try
+            Dim L_CMD As New SqlCommand
+            With L_CMD
+                .Connection = CONN.Open
+                .CommandType = CommandType.Text
+                ' Only loans whose three totals disagree are rebuilt, so loans that already
+                ' balance are not touched. The date range compares dates only and includes both
+                ' ends.
+                .CommandText = "Select * From CEK_PBR Where (Kredit<>Debet Or Debet<>Jumlah Or Kredit<>Jumlah) AND Realisasi Between @Dari AND @Sampai Order By No_Rek"
+                .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+                .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+                DA = New SqlDataAdapter(L_CMD)
+                DS.Clear()
+                DA.Fill(DS, "MDT_PBR")
+                CONN.Close()
+                DT = DS.Tables("MDT_PBR")
+
+                If DT.Rows.Count > 0 Then
+                    Dim a As Integer = DT.Rows.Count
+                    PB.Maximum = a : PB.Value = 0
+                    ' Close stays disabled while DoEvents lets other events run, so the form
+                    ' cannot be closed partway through the loop.
+                    Cursor = Cursors.WaitCursor : btnClose.Enabled = False
+                    For Each DR In DT.Rows
+                        Application.DoEvents()
+                        ' Columns are read by position from SELECT *, so these assignments depend
+                        ' on the column order of CEK_PBR. A DBNull in any of these columns fails
+                        ' the conversion and ends the whole run.
+                        NoPinj = DR(0)
+                        Nm_Nasabah = DR(1)
+                        Realisasi = DR(2)
+                        No_Trx = DR(3)
+                        Nominal = DR(6)
+                        Pokok = DR(7)
+                        Provisi = DR(8)
+                        Materai = DR(9)
+                        CALDATRO = DR(10)
+                        Notaris = DR(11)
+                        Asuransi = DR(12)
+
+                        Dim L_CMD1 As New SqlCommand
+                        With L_CMD1
+                            .Connection = CONN.Open
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            ' Each loan's journal is replaced whole under the same No_Trx. Detail
+                            ' rows are deleted first, then the head, and then both are inserted
+                            ' again.
+                            .CommandText = "Delete From Jurnal_Detail Where No_Trx=@No_Trx"
+                            .ExecuteNonQuery()
+                            .CommandText = "Delete From Jurnal_Head Where No_Trx=@No_Trx"
+                            .ExecuteNonQuery()
+                            ' Parameters are cleared before every statement because adding a
+                            ' parameter name that is already in the collection would give the
+                            ' command two parameters with that name.
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Jenis_Trx", "Auto")
+                            .Parameters.AddWithValue("@Nominal", Nominal)
+                            ' The values are positional, so this depends on Jurnal_Head having
+                            ' exactly these five columns in this order, with 0 going to the last
+                            ' column.
+                            .CommandText = "INSERT INTO Jurnal_Head VALUES(@No_Trx,@Tanggal,@Jenis_Trx,@Nominal,0)"
+                            .ExecuteNonQuery()
+                            'Jurnal Detail
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 1)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Piutang_Bulanan)
+                            .Parameters.AddWithValue("@NamaAkun", "Piutang Bulanan")
+                            .Parameters.AddWithValue("@Debet", Convert.ToDecimal(Pokok))
+                            .Parameters.AddWithValue("@Kredit", 0)
+                            .Parameters.AddWithValue("@Keterangan", "Realisasi Pinjaman No." & NoPinj & " AN." & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 2)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Kas)
+                            .Parameters.AddWithValue("@NamaAkun", "Kas")
+                            .Parameters.AddWithValue("@Debet", 0)
+                            .Parameters.AddWithValue("@Kredit", Convert.ToDecimal(Pokok))
+                            .Parameters.AddWithValue("@Keterangan", "Realisasi Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 3)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Kas)
+                            .Parameters.AddWithValue("@NamaAkun", "Kas")
+                            ' Debits for one loan total Nominal (Pokok here plus Nominal - Pokok),
+                            ' while credits total Pokok plus Provisi, Materai, Notaris, Asuransi
+                            ' and CALDATRO. The journal balances only when Nominal equals that sum. For
+                            ' example, with Nominal 10,000,000 and Pokok 9,500,000, the five fee
+                            ' lines must add up to 500,000.
+                            .Parameters.AddWithValue("@Debet", (Nominal - Pokok))
+                            .Parameters.AddWithValue("@Kredit", 0)
+                            .Parameters.AddWithValue("@Keterangan", "Potongan Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 4)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Pendapatan_Adm)
+                            .Parameters.AddWithValue("@NamaAkun", "Pendapatan Administrasi/Provisi")
+                            .Parameters.AddWithValue("@Debet", 0)
+                            .Parameters.AddWithValue("@Kredit", Provisi)
+                            .Parameters.AddWithValue("@Keterangan", "Provisi/Adm Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 5)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Materai)
+                            .Parameters.AddWithValue("@NamaAkun", "Materai")
+                            .Parameters.AddWithValue("@Debet", 0)
+                            .Parameters.AddWithValue("@Kredit", Materai)
+                            .Parameters.AddWithValue("@Keterangan", "Materai Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 6)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Notaris)
+                            .Parameters.AddWithValue("@NamaAkun", "Titipan Notaris")
+                            .Parameters.AddWithValue("@Debet", 0)
+                            .Parameters.AddWithValue("@Kredit", Convert.ToDecimal(Notaris))
+                            .Parameters.AddWithValue("@Keterangan", "Notaris Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 7)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Asuransi)
+                            .Parameters.AddWithValue("@NamaAkun", "Titipan Asuransi")
+                            .Parameters.AddWithValue("@Debet", 0)
+                            .Parameters.AddWithValue("@Kredit", Convert.ToDecimal(Asuransi))
+                            .Parameters.AddWithValue("@Keterangan", "Asuransi Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@No_Trx", No_Trx)
+                            .Parameters.AddWithValue("@Tanggal", Realisasi)
+                            .Parameters.AddWithValue("@Idx", 8)
+                            .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Tab_Wajib)
+                            .Parameters.AddWithValue("@NamaAkun", "Tabungan Wajib")
+                            .Parameters.AddWithValue("@Debet", 0)
+                            .Parameters.AddWithValue("@Kredit", CALDATRO)
+                            .Parameters.AddWithValue("@Keterangan", "Tabungan Wajib Pinjaman No." & NoPinj & " AN. " & Nm_Nasabah & "")
+                            .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
+                        "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
+                            .ExecuteNonQuery()
+                        End With
+                    Next
+                    Cursor = Cursors.Default : btnClose.Enabled = True
+                End If
+            End With
+        Catch ex As Exception
+            MsgBox("ERROR PBR " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+End Class

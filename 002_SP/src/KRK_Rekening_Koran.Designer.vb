@@ -1,0 +1,274 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class KRK_Rekening_Koran
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(KRK_Rekening_Koran))
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.txtNama = New System.Windows.Forms.TextBox()
+        Me.txtNo_Rek = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.dtSampai = New System.Windows.Forms.DateTimePicker()
+        Me.dtDari = New System.Windows.Forms.DateTimePicker()
+        Me.btnRecalulate = New System.Windows.Forms.Button()
+        Me.PB = New System.Windows.Forms.ProgressBar()
+        Me.cboBulan = New System.Windows.Forms.ComboBox()
+        Me.cboTahun = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.btnTutup = New System.Windows.Forms.Button()
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'btnPrint
+        '
+        Me.btnPrint.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnPrint.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPrint.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnPrint.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPrint.ForeColor = System.Drawing.Color.Black
+        Me.btnPrint.Image = CType(resources.GetObject("btnPrint.Image"), System.Drawing.Image)
+        Me.btnPrint.Location = New System.Drawing.Point(193, 156)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(69, 57)
+        Me.btnPrint.TabIndex = 1
+        Me.btnPrint.Text = "Cetak"
+        Me.btnPrint.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnPrint.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox1.Controls.Add(Me.txtNama)
+        Me.GroupBox1.Controls.Add(Me.txtNo_Rek)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 56)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(331, 94)
+        Me.GroupBox1.TabIndex = 229
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Nasabah"
+        '
+        'txtNama
+        '
+        Me.txtNama.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.txtNama.Enabled = False
+        Me.txtNama.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNama.Location = New System.Drawing.Point(77, 60)
+        Me.txtNama.Name = "txtNama"
+        Me.txtNama.Size = New System.Drawing.Size(246, 25)
+        Me.txtNama.TabIndex = 151
+        '
+        'txtNo_Rek
+        '
+        Me.txtNo_Rek.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.txtNo_Rek.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNo_Rek.Location = New System.Drawing.Point(77, 29)
+        Me.txtNo_Rek.Name = "txtNo_Rek"
+        Me.txtNo_Rek.Size = New System.Drawing.Size(116, 25)
+        Me.txtNo_Rek.TabIndex = 0
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label3.Location = New System.Drawing.Point(21, 32)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(50, 17)
+        Me.Label3.TabIndex = 144
+        Me.Label3.Text = "No.Rek"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label1.Location = New System.Drawing.Point(167, 79)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(51, 17)
+        Me.Label1.TabIndex = 233
+        Me.Label1.Text = "Sampai"
+        Me.Label1.Visible = False
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label5.Location = New System.Drawing.Point(3, 79)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(32, 17)
+        Me.Label5.TabIndex = 231
+        Me.Label5.Text = "Dari"
+        Me.Label5.Visible = False
+        '
+        'dtSampai
+        '
+        Me.dtSampai.Enabled = False
+        Me.dtSampai.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtSampai.Location = New System.Drawing.Point(224, 75)
+        Me.dtSampai.Name = "dtSampai"
+        Me.dtSampai.Size = New System.Drawing.Size(113, 25)
+        Me.dtSampai.TabIndex = 232
+        Me.dtSampai.Visible = False
+        '
+        'dtDari
+        '
+        Me.dtDari.Enabled = False
+        Me.dtDari.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.dtDari.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtDari.Location = New System.Drawing.Point(41, 75)
+        Me.dtDari.Name = "dtDari"
+        Me.dtDari.Size = New System.Drawing.Size(113, 25)
+        Me.dtDari.TabIndex = 230
+        Me.dtDari.Visible = False
+        '
+        'btnRecalulate
+        '
+        Me.btnRecalulate.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnRecalulate.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.btnRecalulate.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnRecalulate.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnRecalulate.ForeColor = System.Drawing.Color.Black
+        Me.btnRecalulate.Image = CType(resources.GetObject("btnRecalulate.Image"), System.Drawing.Image)
+        Me.btnRecalulate.Location = New System.Drawing.Point(6, 156)
+        Me.btnRecalulate.Name = "btnRecalulate"
+        Me.btnRecalulate.Size = New System.Drawing.Size(148, 57)
+        Me.btnRecalulate.TabIndex = 234
+        Me.btnRecalulate.Text = "&Kalkulasi Ulang Saldo"
+        Me.btnRecalulate.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnRecalulate.UseVisualStyleBackColor = True
+        '
+        'PB
+        '
+        Me.PB.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PB.Location = New System.Drawing.Point(8, 219)
+        Me.PB.Name = "PB"
+        Me.PB.Size = New System.Drawing.Size(329, 22)
+        Me.PB.TabIndex = 235
+        '
+        'cboBulan
+        '
+        Me.cboBulan.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.cboBulan.FormattingEnabled = True
+        Me.cboBulan.Location = New System.Drawing.Point(83, 12)
+        Me.cboBulan.Name = "cboBulan"
+        Me.cboBulan.Size = New System.Drawing.Size(69, 25)
+        Me.cboBulan.TabIndex = 236
+        '
+        'cboTahun
+        '
+        Me.cboTahun.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.cboTahun.FormattingEnabled = True
+        Me.cboTahun.Location = New System.Drawing.Point(224, 12)
+        Me.cboTahun.Name = "cboTahun"
+        Me.cboTahun.Size = New System.Drawing.Size(113, 25)
+        Me.cboTahun.TabIndex = 237
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label2.Location = New System.Drawing.Point(38, 15)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(39, 17)
+        Me.Label2.TabIndex = 238
+        Me.Label2.Text = "Bulan"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label4.Location = New System.Drawing.Point(175, 15)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(43, 17)
+        Me.Label4.TabIndex = 239
+        Me.Label4.Text = "Tahun"
+        '
+        'btnTutup
+        '
+        Me.btnTutup.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnTutup.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.btnTutup.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnTutup.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnTutup.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnTutup.ForeColor = System.Drawing.Color.Black
+        Me.btnTutup.Image = CType(resources.GetObject("btnTutup.Image"), System.Drawing.Image)
+        Me.btnTutup.Location = New System.Drawing.Point(268, 156)
+        Me.btnTutup.Name = "btnTutup"
+        Me.btnTutup.Size = New System.Drawing.Size(69, 57)
+        Me.btnTutup.TabIndex = 240
+        Me.btnTutup.Text = "&Tutup"
+        Me.btnTutup.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnTutup.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnTutup.UseVisualStyleBackColor = True
+        '
+        'KRK_Rekening_Koran
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnTutup
+        Me.ClientSize = New System.Drawing.Size(349, 244)
+        Me.Controls.Add(Me.btnTutup)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.cboTahun)
+        Me.Controls.Add(Me.cboBulan)
+        Me.Controls.Add(Me.PB)
+        Me.Controls.Add(Me.btnRecalulate)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.btnPrint)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.dtSampai)
+        Me.Controls.Add(Me.dtDari)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "KRK_Rekening_Koran"
+        Me.Text = "Transaksi Rekening Koran Per Nasabah"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtNama As System.Windows.Forms.TextBox
+    Friend WithEvents txtNo_Rek As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents dtSampai As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtDari As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnRecalulate As System.Windows.Forms.Button
+    Friend WithEvents PB As System.Windows.Forms.ProgressBar
+    Friend WithEvents cboBulan As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTahun As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents btnTutup As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,580 @@
+Imports System.IO
+Imports System.Net
+Imports System.Xml
+Imports System.Security.Cryptography
+Imports System.Text
+Imports System.Data.SqlClient
+
+Partial Public Class MoPul
+    Inherits System.Windows.Forms.Form
+
+    Private Sub PPOB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        Me.BackColor = My.Settings.FormColour
+        ' The form height follows the MDI parent's height.
+        Me.Height = MDI_Parent.Height - 98
+        Mopul_Load()
+    End Sub
+    Private Function GetMd5Hash(ByVal md5Hash As MD5, ByVal input As String) As String
+        ' Convert the input string to a byte array and compute the hash.
+        Dim data As Byte() = md5Hash.ComputeHash(Encoding.UTF8.GetBytes(input))
+
+        ' Create a new Stringbuilder to collect the bytes
+        ' and create a string.
+        Dim sBuilder As New StringBuilder()
+
+        ' Loop through each byte of the hashed data 
+        ' and format each one as a hexadecimal string.
+        Dim i As Integer
+        For i = 0 To data.Length - 1
+            ' "x2" gives two lowercase hex digits per byte, so the 16-byte MD5 becomes 32
+            ' characters.
+            sBuilder.Append(data(i).ToString("x2"))
+        Next i
+
+        ' Return the hexadecimal string.
+        Return sBuilder.ToString()
+
+    End Function
+    Private Function CheckBalance()
+        Try
+            Dim results As String
+
+            'get signature
+
+            Using md5Hash As MD5 = MD5.Create()
+                ' The signature is the MD5 hex of username, password and a command suffix: "bl"
+                ' for balance, "pl" for price list, and the Ref_ID for top-up and inquiry.
+                signature = GetMd5Hash(md5Hash, username & pass & "bl")
+            End Using
+
+            'get doc
+            Dim xmlstring As String = "<?xml version=""1.0""?>" & vbCrLf _
+                    & "<mp>" & vbCrLf _
+                    & "<commands>balance</commands>" & vbCrLf _
+                    & "<username>" & username & "</username>" & vbCrLf _
+                    & "<sign>" & signature & "</sign>" & vbCrLf _
+                    & "</mp>"
+            Dim req As HttpWebRequest
+            Dim doc As String = xmlstring
+            ' ASCII encoding turns any non-ASCII character into "?". ContentLength must equal this
+            ' byte count.
+            Dim data() As Byte = System.Text.Encoding.ASCII.GetBytes(doc)
+            req = WebRequest.Create(URL)
+            req.Method = "POST"
+            req.ContentType = "application/xml"
+            req.ContentLength = data.Length
+            ' The timeout is 30 seconds, in milliseconds.
+            req.Timeout = 30000
+            Using stream As Stream = req.GetRequestStream()
+                stream.Write(data, 0, data.Length)
+            End Using
+
+            Dim res As HttpWebResponse
+            res = req.GetResponse
+
+            Me.doc = New XmlDocument
+            Dim reader As XmlTextReader = Nothing
+            reader = New XmlTextReader(res.GetResponseStream)
+            ' With no resolver, the reader does not fetch external resources referenced by the
+            ' response.
+            reader.XmlResolver = Nothing
+            Me.doc.Load(reader)
+            Try
+                ' The balance reply is text with "SUCCESS00" in front of the amount. For example,
+                ' "SUCCESS00150000" becomes "150,000". Text that is not a number is returned
+                ' unchanged.
+                results = Format(Convert.ToDecimal((Me.doc.InnerText.ToString.Replace("SUCCESS00", ""))), "###,##0")
+            Catch ex As Exception
+                results = Me.doc.InnerText.ToString
+            End Try
+
+            Return results
+        Catch ex As Exception
+            ' Any failure returns text starting with "ERROR" instead of throwing.
+            Return "ERROR " & vbCrLf & ex.Message.ToString & ""
+        End Try
+
+    End Function
+    Private Function Topup()
+        Dim Reff_ID As String = txtReff_ID.Text
+
+        'get signature
+        Using md5Hash As MD5 = MD5.Create()
+            signature = GetMd5Hash(md5Hash, username & pass & Reff_ID)
+        End Using
+
+        'get doc
+        Dim xmlstring As String = "<?xml version=""1.0""?>" & vbCrLf _
+                            & "<mp>" & vbCrLf _
+                            & "<commands>topup</commands>" & vbCrLf _
+                            & "<username>" & username & "</username>" & vbCrLf _
+                            & "<ref_id>" & Reff_ID & "</ref_id>" & vbCrLf _
+                            & "<hp>" & txtNumber.Text & "</hp>" & vbCrLf _
+                            & "<pulsa_code>" & txtKodePulsa.Text & "</pulsa_code>" & vbCrLf _
+                            & "<sign>" & signature & "</sign>" & vbCrLf _
+                            & "</mp>"
+        Dim req As HttpWebRequest
+        Dim doc As String = xmlstring
+        Dim data() As Byte = System.Text.Encoding.ASCII.GetBytes(doc)
+
+        Try
+            req = WebRequest.Create(URL)
+            req.Method = "POST"
+            req.ContentType = "application/xml"
+            req.ContentLength = data.Length
+            req.Timeout = 30000
+            Using stream As Stream = req.GetRequestStream()
+                stream.Write(data, 0, data.Length)
+            End Using
+
+            Dim res As HttpWebResponse
+            res = req.GetResponse
+
+            Me.doc = New XmlDocument
+            Dim reader As XmlTextReader = Nothing
+            reader = New XmlTextReader(res.GetResponseStream)
+            reader.XmlResolver = Nothing
+            Me.doc.Load(reader)
+
+            GET_Result("Topup")
+        Catch ex As Exception
+            ' A missing element in the response makes GET_Result throw and land here as well.
+            ' Me.doc is only replaced after a response is read, so this reads whatever document it
+            ' last held.
+            Try
+                Result = Me.doc.InnerText.ToString
+            Catch
+                Result = "KONEKSI ERROR"
+            End Try
+        End Try
+
+        Return Result
+    End Function
+    Private Function CekStatusPrepaid(ByVal Method As String)
+        Dim Reff_ID As String = txtReff_ID.Text
+
+        'get signature
+        Using md5Hash As MD5 = MD5.Create()
+            signature = GetMd5Hash(md5Hash, username & pass & Reff_ID)
+        End Using
+
+        'get doc
+        Dim xmlstring As String = "<?xml version=""1.0""?>" & vbCrLf _
+                            & "<mp>" & vbCrLf _
+                            & "<commands>inquiry</commands>" & vbCrLf _
+                            & "<username>" & username & "</username>" & vbCrLf _
+                            & "<ref_id>" & Reff_ID & "</ref_id>" & vbCrLf _
+                            & "<sign>" & signature & "</sign>" & vbCrLf _
+                            & "</mp>"
+        Dim req As HttpWebRequest
+        Dim doc As String = xmlstring
+        Dim data() As Byte = System.Text.Encoding.ASCII.GetBytes(doc)
+
+        Try
+            req = WebRequest.Create(URL)
+            req.Method = "POST"
+            req.ContentType = "application/xml"
+            req.ContentLength = data.Length
+            req.Timeout = 30000
+            Using stream As Stream = req.GetRequestStream()
+                stream.Write(data, 0, data.Length)
+            End Using
+
+            Dim res As HttpWebResponse
+            res = req.GetResponse
+
+            Me.doc = New XmlDocument
+            Dim reader As XmlTextReader = Nothing
+            reader = New XmlTextReader(res.GetResponseStream)
+            reader.XmlResolver = Nothing
+            Me.doc.Load(reader)
+            GET_Result(Method)
+        Catch ex As Exception
+            Try
+                Result = Me.doc.InnerText.ToString
+            Catch
+                Result = ex.Message
+            End Try
+        End Try
+
+        Return Result
+    End Function
+    ''' <summary>
+    ''' Source is "Topup" for a new sale, "Auto" for the timer inquiry and "Manual" for a user
+    ''' inquiry.
+    ''' </summary>
+    Private Sub GET_Result(ByVal Source As String)
+        ' The status text keeps a trailing line break and is stored that way by SAVE_Trx. The
+        ' checks below compare it as a number: 1 carries serial and balance, 0 has a tr_id but no
+        ' serial yet, anything else is handled as a failure.
+        status = doc.DocumentElement.GetElementsByTagName("status")(0).InnerText.ToString & vbCrLf
+        If status = 1 Then
+            message = doc.DocumentElement.GetElementsByTagName("message")(0).InnerText.ToString & vbCrLf
+            sn = doc.DocumentElement.GetElementsByTagName("sn")(0).InnerText.ToString & vbCrLf
+            balance = doc.DocumentElement.GetElementsByTagName("balance")(0).InnerText.ToString & vbCrLf
+            tr_id = doc.DocumentElement.GetElementsByTagName("tr_id")(0).InnerText.ToString & vbCrLf
+            If Tipe = "PLN Prepaid" Then
+                CekCount = 0
+                ' A prepaid electricity serial holds slash-separated fields: token, name, two
+                ' tariff parts joined back with "/", then kWh. Fewer than five fields throws here.
+                Dim sn_Split() As String = sn.Split("/")
+
+                With DP_Listrik
+                    .IDPEL = txtNumber.Text
+                    .TOKEN = sn_Split(0)
+                    .NAMA = sn_Split(1)
+                    .TARIF = (sn_Split(2) & "/" & sn_Split(3))
+                    .KWH = sn_Split(4)
+
+                    If Source = "Topup" Then
+                        .Print_To_Printer()
+                        SAVE_Trx("SAVE")
+                    ElseIf Source = "Auto" Then
+                        ' The "Auto" inquiry comes from the timer, so polling stops before the
+                        ' sale is recorded and the receipt printed.
+                        TimerCekStatus.Stop()
+                        If cboCaraBayar.Text <> "Kas" Then
+                            ' For payments other than "Kas", these three calls run before the sale
+                            ' is inserted, in this order.
+                            GET_NUM()
+                            INS_NUM()
+                            UPDATE_Transaksi()
+                        End If
+                        ' Margin is Harga minus HPP taken from the text boxes. Either box holding
+                        ' non-numeric text throws here.
+                        INSERT_Transaksi(tr_id, cboTipe.Text, txtKodePulsa.Text, txtHPP.Text, txtHarga.Text, Convert.ToDecimal(txtHarga.Text) - Convert.ToDecimal(txtHPP.Text), txtNo_Rek.Text, txtNo_Trx.Text)
+                        .Print_To_Printer()
+                        SAVE_Trx("UPDATE")
+                    ElseIf Source = "Manual" Then
+                        Msg = MsgBox("Cetak?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
+                        If Msg = MsgBoxResult.Yes Then
+                            .Print_To_Printer()
+                        End If
+                        SAVE_Trx("UPDATE")
+                    End If
+                End With
+            Else
+                SAVE_Trx("UPDATE")
+            End If
+
+            ' message already ends with a line break.
+            Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
+            Clear_MopulText()
+            GET_Reff()
+        ElseIf status = 0 Then
+            message = doc.DocumentElement.GetElementsByTagName("message")(0).InnerText.ToString & vbCrLf
+            sn = ""
+            balance = ""
+            tr_id = doc.DocumentElement.GetElementsByTagName("tr_id")(0).InnerText.ToString & vbCrLf
+            ' A pending top-up is recorded as a sale right away. Later inquiries only update the
+            ' row.
+            If Source = "Topup" Then
+                SAVE_Trx("SAVE")
+
+                If cboCaraBayar.Text <> "Kas" Then
+                    GET_NUM()
+                    INS_NUM()
+                    UPDATE_Transaksi()
+                End If
+                INSERT_Transaksi(tr_id, cboTipe.Text, txtKodePulsa.Text, txtHPP.Text, txtHarga.Text, Convert.ToDecimal(txtHarga.Text) - Convert.ToDecimal(txtHPP.Text), txtNo_Rek.Text, txtNo_Trx.Text)
+
+                ' Prepaid electricity sent with status 0 starts the timer. The form is not cleared
+                ' and no new Ref_ID is made, so the polled inquiry reuses the same Ref_ID.
+                If Tipe = "PLN Prepaid" Then
+                    TimerCekStatus.Start()
+                Else
+                    Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
+                    Clear_MopulText()
+                    GET_Reff()
+                End If
+            Else
+                If Tipe = "PLN Prepaid" And Source = "Auto" Then
+                    ' Shows the tries left. For example, CekCount 3 shows "(7)". CekCount is only
+                    ' read here; at 10 polling stops and the row keeps the pending status.
+                    Result = "CEK TRANSAKSI OTOMATIS" & vbCrLf & "MOHON TUNGGU...(" & 10 - CekCount & ")"
+
+                    If CekCount = 10 Then
+                        TimerCekStatus.Stop()
+                        SAVE_Trx("UPDATE")
+                        Clear_MopulText()
+                        GET_Reff()
+                    End If
+                Else
+                    Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
+                    Clear_MopulText()
+                    GET_Reff()
+                End If
+            End If
+        Else
+            ' Any status other than 0 or 1 ends polling and resets the counter. A top-up inserts
+            ' its row, while inquiries update the existing one.
+            TimerCekStatus.Stop()
+            CekCount = 0
+
+            message = doc.DocumentElement.GetElementsByTagName("message")(0).InnerText.ToString & vbCrLf
+            balance = ""
+            tr_id = ""
+            sn = ""
+            Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
+
+            If Source = "Topup" Then
+                SAVE_Trx("SAVE")
+            Else
+                SAVE_Trx("UPDATE")
+            End If
+            Clear_MopulText()
+            GET_Reff()
+        End If
+    End Sub
+    Function GetPriceList()
+        Try
+            'get signature
+            Using md5Hash As MD5 = MD5.Create()
+                signature = GetMd5Hash(md5Hash, username & pass & "pl")
+            End Using
+
+            'get doc
+            Dim xmlstring As String = "<?xml version=""1.0""?>" & vbCrLf _
+                                     & "<mp>" & vbCrLf _
+                                     & "<commands>pricelist</commands>" & vbCrLf _
+                                     & "<username>" & username & "</username>" & vbCrLf _
+                                     & "<sign>" & signature & "</sign>" & vbCrLf _
+                                     & "<status>active</status>" & vbCrLf _
+                                     & "</mp>"
+            Dim req As HttpWebRequest
+            Dim doc As String = xmlstring
+            Dim data() As Byte = System.Text.Encoding.ASCII.GetBytes(doc)
+            req = WebRequest.Create(URL)
+            req.Method = "POST"
+            req.ContentType = "application/xml"
+            req.ContentLength = data.Length
+            req.Timeout = 30000
+            Using stream As Stream = req.GetRequestStream()
+                stream.Write(data, 0, data.Length)
+            End Using
+
+            Dim res As HttpWebResponse
+            res = req.GetResponse
+
+            Dim xmlDoc As New XmlDocument
+            Dim reader As XmlTextReader = Nothing
+            reader = New XmlTextReader(res.GetResponseStream)
+            reader.XmlResolver = Nothing
+            xmlDoc.Load(reader)
+            Dim xmlReader As XmlNodeReader
+
+            xmlReader = New XmlNodeReader(xmlDoc)
+            Dim ds As New DataSet
+
+            ds.ReadXml(xmlReader)
+
+            ' The first inferred table is taken to hold one row per product.
+            Dim dt As DataTable = ds.Tables(0)
+            Dim res1 As DataRow()
+
+            'Malaysia
+            res1 = dt.Select("pulsa_type='malaysia'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Bangladesh
+            res1 = dt.Select("pulsa_type='bangladesh'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Srilanka
+            res1 = dt.Select("pulsa_type='srilanka'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Nepal
+            res1 = dt.Select("pulsa_type='nepal'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Taiwan
+            res1 = dt.Select("pulsa_type='taiwan'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'China
+            res1 = dt.Select("pulsa_type='china'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'philipines
+            res1 = dt.Select("pulsa_type='philipines'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Singapore
+            res1 = dt.Select("pulsa_type='singapore'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Thailand
+            res1 = dt.Select("pulsa_type='thailand'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Vietnam
+            res1 = dt.Select("pulsa_type='vietnam'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Voucher
+            res1 = dt.Select("pulsa_type='voucher'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+            'Game
+            res1 = dt.Select("pulsa_type='game'")
+            For Each row As DataRow In res1
+                row.Delete()
+            Next
+
+            Dim cmd As New SqlCommand
+            With cmd
+                .Connection = CONN.Open
+                ' The whole stored list is replaced by this response.
+                .CommandText = "DELETE FROM MoPulPriceList"
+                .ExecuteNonQuery()
+            End With
+
+            For Each dr As DataRow In dt.Rows
+                With cmd
+                    .Parameters.Clear()
+                    Dim Kode As String = dr("pulsa_op")
+                    Dim Nominal As String = dr("pulsa_nominal")
+                    ' These locals hide the form's Nominal and Tipe fields, so the form's Tipe is
+                    ' not changed here.
+                    Dim Tipe As String = dr("pulsa_type")
+                    Dim HPP As Double = Convert.ToDecimal(dr("pulsa_price"))
+                    Dim Harga As Double
+                    Dim Nominal_CalResult As Double
+
+                    If Kode.ToUpper = "PLN" Then
+                        ' A numeric PLN nominal is priced at cost plus 2500. Otherwise the 5% rule
+                        ' applies.
+                        Harga = HPP + 2500
+                        Try
+                            Nominal_CalResult = Convert.ToDecimal(Nominal)
+                            Nominal = Format(Nominal_CalResult, "###,##0")
+                        Catch ex As Exception
+                            ' Adds 5% to cost and rounds up to the next thousand. For example, HPP
+                            ' 20,150 gives 21,157.5, which becomes 22,000.
+                            Harga = Math.Ceiling((HPP + (HPP * 5 / 100)) / 1000) * 1000
+                            Nominal = Nominal_CalResult
+                        End Try
+                    Else
+                        If Tipe.ToUpper = "PULSA" Then
+                            Try
+                                Nominal_CalResult = Convert.ToDecimal(Nominal)
+                                ' Numeric pulsa is priced from the face value, not the cost. For
+                                ' example, nominal 10,000 sells at 12,000.
+                                Harga = Nominal_CalResult + 2000
+                                Nominal = Format(Nominal_CalResult, "###,##0")
+                            Catch ex As Exception
+                                Harga = Math.Ceiling((HPP + (HPP * 5 / 100)) / 1000) * 1000
+                                Nominal = Nominal_CalResult
+                            End Try
+                        Else
+                            Harga = Math.Ceiling((HPP + (HPP * 5 / 100)) / 1000) * 1000
+                        End If
+                    End If
+                    .Parameters.AddWithValue("@Kode", dr("pulsa_code"))
+                    .Parameters.AddWithValue("@Operator", dr("pulsa_op"))
+                    .Parameters.AddWithValue("@Nominal", Nominal)
+                    .Parameters.AddWithValue("@HPP", Convert.ToDecimal(dr("pulsa_price")))
+                    .Parameters.AddWithValue("@Harga", Harga)
+                    .Parameters.AddWithValue("@Tipe", dr("pulsa_type"))
+                    .Parameters.AddWithValue("@MasaAktif", dr("masaaktif"))
+                    If Tipe.ToUpper = "PULSA" Or Tipe.ToUpper = "DATA" Or Tipe.ToUpper = "PLN" Then
+                        .Parameters.AddWithValue("@NamaBrg", (dr("pulsa_op") & " " & Nominal))
+                    Else
+                        .Parameters.AddWithValue("@NamaBrg", dr("pulsa_nominal"))
+                    End If
+                    ' No column list is given, so the values must follow the table's column order.
+                    .CommandText = "INSERT INTO MoPulPriceList VALUES(@Kode,@Operator,@Nominal,@HPP,@Harga,@Tipe,@MasaAktif)"
+                    .ExecuteNonQuery()
+                End With
+            Next
+
+            ' Returns Nothing on success and "ERROR" after showing the message.
+            Return Nothing
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return "ERROR"
+        End Try
+    End Function
+    Public Sub GET_Reff()
+        Dim Query As New SqlCommand("SELECT MAX([Ref_ID]) AS MaxID FROM MoPulPrepaid WHERE Ref_ID LIKE @Prefix", CONN.Open)
+        ' The prefix includes today's date, so the counter restarts at 0001 each day and for each
+        ' computer.
+        Query.Parameters.AddWithValue("@Prefix", My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Today, "yyMMdd") & "%")
+        Dim Data = Query.ExecuteScalar
+        Dim Num As Int32
+        Dim Nilai As String
+        If Data Is System.DBNull.Value Then
+            Num = 1
+            Nilai = 1
+        Else
+            ' Dropping 8 characters leaves only the counter. This requires KodeCabang and
+            ' IDKomputer together to be two characters, since the date adds six.
+            Num = Data.Remove(0, 8)
+            Num += 1
+            Nilai = Num.ToString
+        End If
+        Dim Temp As Int32 = Nilai.Length
+        Dim Kode As String
+        If Temp = 1 Then
+            Kode = "000"
+        ElseIf Temp = 2 Then
+            Kode = "00"
+        ElseIf Temp = 3 Then
+            Kode = "0"
+        ElseIf Temp = 4 Then
+            Kode = ""
+        End If
+        ' The counter is padded to four digits. For example, a last ID ending in 0042 gives one
+        ' ending in 0043.
+        Nilai = (My.Settings.KodeCabang & "") & My.Settings.IDKomputer & Format(Date.Today, "yyMMdd") & Kode & Num.ToString
+        txtReff_ID.Text = Nilai
+    End Sub
+    Private Sub SAVE_Trx(ByVal SaveTipe As String)
+        Dim Query As New SqlCommand
+        With Query
+            .Connection = CONN.Open
+            .Parameters.AddWithValue("@Ref_ID", txtReff_ID.Text)
+            .Parameters.AddWithValue("@Tujuan", txtNumber.Text)
+            .Parameters.AddWithValue("@Code", txtKodePulsa.Text)
+            .Parameters.AddWithValue("@Status", status)
+            .Parameters.AddWithValue("@Message", message)
+            .Parameters.AddWithValue("@SN", sn)
+            .Parameters.AddWithValue("@Balance", balance)
+            .Parameters.AddWithValue("@tr_id", tr_id)
+            .Parameters.AddWithValue("@Tgl_Trx", Date.Today.Date)
+            .Parameters.AddWithValue("@Pay_Tipe", cboTipe.Text)
+            ' "SAVE" inserts a new row. Any other value updates by Ref_ID and leaves Tgl_Trx and
+            ' Pay_Tipe as first saved.
+            If SaveTipe = "SAVE" Then
+                .CommandText = "INSERT INTO MoPulPrepaid (Ref_ID,Tujuan,Code,Status,Message,SN,Balance,tr_id,Tgl_Trx,Pay_Tipe) Values (@Ref_ID,@Tujuan,@Code,@Status,@Message,@SN,@Balance,@tr_id,@Tgl_Trx,@Pay_Tipe)"
+            Else
+                .CommandText = "UPDATE MoPulPrepaid SET Tujuan=@Tujuan,Code=@Code,Status=@Status,Message=@Message,SN=@SN,Balance=@Balance,tr_id=@tr_id WHERE Ref_ID=@Ref_ID"
+            End If
+            .ExecuteNonQuery()
+        End With
+    End Sub
+
+    Private Sub btnNewReff_ID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewReff_ID.Click
+        message = "FIX Auto"
+        balance = ""
+        tr_id = ""
+        sn = ""
+        ' The current Ref_ID is recorded with empty result fields so it is used up before the next
+        ' one is made.
+        SAVE_Trx("SAVE")
+        GET_Reff()
+    End Sub
+End Class

@@ -1,0 +1,424 @@
+Imports System.Data.SqlClient
+Partial Public Class PB_Angsuran
+    Inherits System.Windows.Forms.Form
+
+    Sub DELETE_Piutang_B_Head()
+        Dim CMD As New SqlCommand
+        With CMD
+            .Connection = CONN.Open
+            .CommandText = "DELETE From PIUTANG_B_Header WHERE No_Trx=@No_Trx"
+            .Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
+            Try
+                .ExecuteNonQuery()
+                CONN.Close()
+            Catch ex As DataException
+                MessageBox.Show(ex.Message)
+                CONN.Close()
+            End Try
+        End With
+    End Sub
+
+    Sub Simpan()
+        If Not cboCaraBayar.Text = "Cash" Then
+            GET_NUM_TBS()
+            ' The placeholder row must exist before UPDATE_TBS_Transaksi, because that update
+            ' finds the row by TBS_NoTrx.
+            INS_NUM_TBS()
+            ' The debit uses Jumlah and Saldo_Lalu as Cek_Saldo last set them. Cek_Saldo must
+            ' therefore have run on the current amount before saving.
+            UPDATE_TBS_Transaksi()
+        End If
+
+        UPDATE_Piutang_B_Head()
+        UPDATE_Piutang_B_Kurang()
+        ' Called only when Tunggakan is positive. Zero or a negative value skips it.
+        If Tunggakan > 0 Then INSERT_Piutang_B_Kurang()
+        ' txtSisa must already hold the new outstanding balance, because it becomes the
+        ' collateral's Saldo_Kredit.
+        Update_TBS_Jaminan()
+        MsgBox("Data Tersimpan", MsgBoxStyle.Information)
+        SELECT_Piutang_B_Head()
+        DG_Piutang_B_Head()
+        btnSimpan.Enabled = False
+        btnPrint.Enabled = False
+        ' Resetting to Cash means the next payment needs a new balance check before any debit.
+        cboCaraBayar.Text = "Cash"
+    End Sub
+
+    Sub CLEAR_Text()
+        txtNo_Trx.Text = ""
+        txtJurnal_ID.Text = ""
+        dtTanggal.Text = ""
+        dtTanggal.Value = Date.Today.Date
+        txtNo_Rek.Text = ""
+        txtNo_Angsuran.Text = ""
+        txtTgl_Angsuran.Text = ""
+        txtTgl_Angsuran2.Text = ""
+        txtKeterlambatan.Text = ""
+        txtJumlah.Text = ""
+        txtMinimum.Text = ""
+        txtMinimum2.Text = ""
+        txtPokok.Text = ""
+        txtBunga.Text = ""
+        txtDenda.Text = ""
+        txtSisa2.Text = ""
+        txtNo_Rek2.Text = ""
+        txtNama.Text = ""
+        txtAlamat.Text = ""
+        txtSuku_Bunga.Text = ""
+        txtJenis.Text = ""
+        txtRealisasi.Text = ""
+        txtJW.Text = ""
+        txtJT.Text = ""
+        txtPinjaman.Text = ""
+        txtAngsuran.Text = ""
+        txtSisa.Text = ""
+        txtKeterangan.Text = ""
+
+        SELECT_Piutang_B_Head()
+        DG_Piutang_B_Head()
+
+        ' EditBunga decides whether interest and penalty can be typed by hand.
+        If EditBunga = False Then
+            txtBunga.Enabled = False
+            txtDenda.Enabled = False
+        Else
+            txtBunga.Enabled = True
+            txtDenda.Enabled = True
+        End If
+
+        txtJumlah.Enabled = True
+        txtNo_Angsuran.Enabled = True
+        txtNo_Rek.Enabled = True
+        btnCari.Enabled = True
+        lblBunga.Text = "Bunga"
+        lblDenda.Text = "Denda"
+    End Sub
+
+    Sub DG_To_Text()
+        ' Grid column order: 0 number, 1 account, 2 instalment, 3 date, 4 due date, 5 to 8
+        ' amounts, 9 journal.
+        txtNo_Trx.Text = DG.Item(0, DG.CurrentRow.Index).Value
+        txtJurnal_ID.Text = DG.Item(9, DG.CurrentRow.Index).Value
+        txtNo_Rek.Text = DG.Item(1, DG.CurrentRow.Index).Value
+        txtNo_Angsuran.Text = DG.Item(2, DG.CurrentRow.Index).Value
+        dtTanggal.Text = DG.Item(3, DG.CurrentRow.Index).Value
+        txtTgl_Angsuran.Text = DG.Item(4, DG.CurrentRow.Index).Value
+        txtPokok.Text = Format(CDec(DG.Item(5, DG.CurrentRow.Index).Value), "###,##0")
+        txtBunga.Text = Format(CDec(DG.Item(6, DG.CurrentRow.Index).Value), "###,##0")
+        txtDenda.Text = Format(CDec(DG.Item(7, DG.CurrentRow.Index).Value), "###,##0")
+        txtJumlah.Text = Format(CDec(DG.Item(8, DG.CurrentRow.Index).Value), "###,##0")
+    End Sub
+
+    Sub Cek_Angsuran()
+
+        Dim CMD As New SqlCommand
+        With CMD
+            .Connection = CONN.Open
+            ' Any row at or beyond the entered number means that instalment is already paid or has
+            ' been passed.
+            .CommandText = "Select * From PIUTANG_B_Header WHERE No_Rek=@No_Rek AND No_Angsuran>=@No_Angsuran"
+            .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
+            .Parameters.AddWithValue("@No_Angsuran", txtNo_Angsuran.Text)
+        End With
+
+        Try
+            Reader = CMD.ExecuteReader
+            If Reader.Read Then
+                ' For Anuitas loans the method stops here, without computing interest or penalty.
+                If txtJenis.Text = "Anuitas" Then
+                    MsgBox("No Angsuran " & txtNo_Angsuran.Text & " sudah ada. Lanjutkan pembayaran tanpa bunga dan denda.?", MsgBoxStyle.Critical)
+                    Exit Sub
+                Else
+                    Msg = MsgBox("No Angsuran " & txtNo_Angsuran.Text & " sudah ada. Lanjutkan pembayaran tanpa bunga dan denda.?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+                    If Msg = MsgBoxResult.Yes Then
+                        ' The field tells HITUNG_Bunga_Denda that the user accepted a repeat
+                        ' payment without interest and penalty.
+                        Status_Bunga_Denda = False
+                        HITUNG_Bunga_Denda()
+                        txtJumlah.Select()
+                    Else
+                        txtNo_Angsuran.Enabled = True
+                        txtNo_Angsuran.SelectAll()
+                    End If
+                End If
+
+            Else
+                ' VB converts the text to Double before comparing it with the integer. Non-numeric
+                ' text throws and is reported by the Catch below.
+                If txtNo_Angsuran.Text = Nomor_Angsuran Then
+                    Status_Bunga_Denda = True
+                    HITUNG_Bunga_Denda()
+                    txtJumlah.Select()
+                    If txtJenis.Text = "Anuitas" Then
+                        txtJumlah.Text = txtMinimum2.Text
+                        txtJumlah.SelectAll()
+                    End If
+
+                ElseIf txtNo_Angsuran.Text > Nomor_Angsuran Then
+                    MsgBox("Angsuran Ke " & Nomor_Angsuran & " belum dibayar")
+                    txtNo_Angsuran.Select()
+                ElseIf txtNo_Angsuran.Text < Nomor_Angsuran Then
+
+                    Msg = MsgBox("Pembayaran Nasabah ini seharusnya sudah sampai pada Angsuran Ke- " & Nomor_Angsuran & ". Lanjutkan pembayaran hanya sampai Angsuran Ke-" & txtNo_Angsuran.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+                    If Msg = MsgBoxResult.Yes Then
+                        ' This counts the instalments covered from the last one paid. For example,
+                        ' last paid 3 and entered 5 gives 2.
+                        Jumlah_Angsuran = txtNo_Angsuran.Text - LastAngsuran
+                        Status_Bunga_Denda = True
+                        HITUNG_Bunga_Denda()
+                        txtJumlah.Select()
+                        If txtJenis.Text = "Anuitas" Then
+                            txtJumlah.Text = txtMinimum2.Text
+                            txtJumlah.SelectAll()
+                        End If
+                    Else
+                        txtNo_Angsuran.Text = Nomor_Angsuran
+                        txtNo_Angsuran.Select()
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+        CONN.Close()
+    End Sub
+
+    Sub CEK_Max_Angsuran()
+        Dim Bulan As Integer
+        Dim CMD4 As New SqlCommand("SELECT MAX([Tgl_Angsuran]) AS MaxID FROM PIUTANG_B_Header WHERE No_Rek=@No_Rek", CONN.Open)
+        CMD4.Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
+        Dim _Last As Object = CMD4.ExecuteScalar()
+        Dim Last As Date
+        If _Last Is DBNull.Value Then
+            ' DateDiff counts month boundaries crossed, not full months. The last day of one month
+            ' and the first day of the next give 1.
+            Bulan = DateDiff(DateInterval.Month, Realisasi, Date.Today.Date)
+            Last = Realisasi
+        Else
+            Last = _Last
+            Bulan = DateDiff(DateInterval.Month, Last, Date.Today.Date)
+        End If
+
+        dtLastPay.Text = Last
+
+        'Cek Untuk Menentukan Jumlah_Angsuran
+        If Bulan <= 0 Then
+            Jumlah_Angsuran = 1
+        Else
+            Jumlah_Angsuran = Bulan
+        End If
+
+        If Bulan > 1 Then
+            ' Harian loans get no merge notice, but Jumlah_Angsuran is still set.
+            If txtJenis.Text <> "Harian" Then
+                MsgBox("Transaksi ini akan digabung menjadi transaksi selama " & Jumlah_Angsuran & " bulan.", MsgBoxStyle.Information)
+            End If
+        End If
+
+        CONN.Close()
+    End Sub
+
+    Sub HITUNG_MANUAL()
+        Dim Bayar_Bunga, Bayar_Denda, Minimum As Double
+
+        Bayar_Bunga = txtBunga.Text
+        Bayar_Denda = txtDenda.Text
+
+        ' For example, interest 50,000 plus penalty 10,000 gives a minimum of 60,000. With
+        ' principal 500,000, the full instalment is 560,000.
+        Minimum = Bayar_Bunga + Bayar_Denda
+
+        txtBunga.Text = Format(CDec(Bayar_Bunga), "###,##0")
+        txtDenda.Text = Format(CDec(Bayar_Denda), "###,##0")
+
+        txtMinimum.Text = Format(CDec(Minimum), "###,##0")
+        ' With a numeric operand, + converts the principal text to a number instead of joining
+        ' strings.
+        txtMinimum2.Text = Format(CDec(Minimum + txtPokok.Text), "###,##0")
+
+        If txtJenis.Text = "Anuitas" Then txtJumlah.Text = txtMinimum2.Text
+
+    End Sub
+
+    Private Sub Jumlah_Entered()
+
+        If txtJenis.Text = "Anuitas" Then
+            ' Decimal comparison of the two texts, so formatting differences such as separators do
+            ' not count as a change.
+            If Convert.ToDecimal(txtJumlah.Text) <> Convert.ToDecimal(txtMinimum2.Text) Then
+                Msg = MsgBox("Pembayaran Angsuran Kredit Anuitas yang Tidak Sesuai dengan Angsuran yang Telah Ditetapkan Akan Merusak Seluruh Perhitungan Anuitas. Lanjutkan?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
+                ' Answering No leaves the notes, the balance check and the amount in words
+                ' unchanged.
+                If Msg = vbNo Then
+                    Exit Sub
+                Else
+                    Ubah_Anuitas = True
+                End If
+            End If
+        End If
+
+        txtKeterangan.Text = Jumlah_Angsuran & " X Angsuran"
+        ' The principal split is recomputed only for new entries.
+        If Status = "New" Then
+            HITUNG_Pokok()
+        End If
+
+        ' Cek_Saldo can switch the method back to Cash, so it runs before the amount is put into
+        ' words.
+        If cboCaraBayar.Text <> "Cash" Then Cek_Saldo()
+
+        ' CLng rounds to the nearest whole rupiah, with halves going to even.
+        Bilangan = Terbilang(CLng(Convert.ToDecimal(Convert.ToDecimal(txtJumlah.Text)))) & " Rupiah"
+
+        ' Interest and penalty are locked once the amount has been accepted.
+        txtBunga.Enabled = False
+        txtDenda.Enabled = False
+    End Sub
+
+    Sub CEK_TBS()
+        Dim CMD As New SqlCommand
+        With CMD
+            .Connection = CONN.Open
+            .CommandText = "SELECT * From TBS_Nasabah_Q WHERE No_Rek=@No_Rek"
+            .Parameters.AddWithValue("@No_Rek", txtTBS_Rek.Text)
+        End With
+
+        Try
+            Reader = CMD.ExecuteReader
+            If Reader.Read Then
+                ' A missing account or any read error gives a balance of 0. A positive payment is
+                ' then refused for auto debit.
+                Saldo_Lalu = Reader("Saldo")
+            Else
+                Saldo_Lalu = 0
+            End If
+        Catch ex As Exception
+            Saldo_Lalu = 0
+        End Try
+    End Sub
+
+    Public Sub Cek_Saldo()
+        ' Only "Auto Debet" is checked here. Every failure path falls back to Cash.
+        If cboCaraBayar.Text = "Auto Debet" Then
+            If txtTBS_Rek.Text <> "" Then
+                If txtJumlah.Text = "" Then
+                    MsgBox("Masukan Jumlah Pembayaran Terlebih Dahulu", vbExclamation)
+                    cboCaraBayar.Text = "Cash"
+                    txtJumlah.Select()
+                Else
+                    Jumlah = txtJumlah.Text
+                    CEK_TBS()
+                    ' A balance exactly equal to the payment is accepted.
+                    If Saldo_Lalu < Jumlah Then
+                        MsgBox("Saldo Tabungan Tidak Mencukupi Untuk Auto Debet. Saldo Tabungan " & Format(CDec(Saldo_Lalu), "###,##0") & "", MsgBoxStyle.Critical)
+                        cboCaraBayar.Text = "Cash"
+                    End If
+                End If
+            Else
+                MsgBox("Nasabah ini tidak terdaftar untuk transaksi Auto Debet", MsgBoxStyle.Critical)
+                cboCaraBayar.Text = "Cash"
+            End If
+        End If
+    End Sub
+
+    Sub GET_NUM_TBS()
+        Dim Hitung As String
+        Dim Num As String
+        Dim Serial As Integer
+        Dim CMD As New SqlCommand("SELECT MAX([No_Trx]) AS MaxID FROM TBS_Transaksi WHERE No_Trx LIKE @Prefix", CONN.Open)
+        CMD.Parameters.AddWithValue("@Prefix", My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Today, "yyMMdd") & "%")
+        Dim MaxID As Object = CMD.ExecuteScalar()
+        'INSERT DATA
+        If MaxID Is DBNull.Value Then
+            Serial = 1
+            Num = 1
+        Else
+            ' Removing 8 characters leaves only the serial when the branch code and computer ID
+            ' together are 2 characters long. Example: a maximum serial of 00041 becomes 41, and
+            ' the next serial is 42.
+            Serial = MaxID.Remove(0, 8)
+            Serial = Serial + 1
+            Num = Serial.ToString
+        End If
+        ' The serial is zero-padded to 5 digits, so MAX over the text keeps numeric order up to
+        ' 99999. For example, 42 becomes 00042.
+        Dim Panjang As Integer = Num.Length
+        If Panjang = 1 Then
+            Hitung = "0000"
+        ElseIf Panjang = 2 Then
+            Hitung = "000"
+        ElseIf Panjang = 3 Then
+            Hitung = "00"
+        ElseIf Panjang = 4 Then
+            Hitung = "0"
+        ElseIf Panjang = 5 Then
+            Hitung = ""
+        End If
+        Num = (My.Settings.KodeCabang & "" & My.Settings.IDKomputer & "" & Format(Date.Today, "yyMMdd")) & Hitung & Serial.ToString
+        TBS_NoTrx = Num
+        CONN.Close()
+    End Sub
+
+    Sub INS_NUM_TBS()
+        Dim CMD As New SqlCommand
+        With CMD
+            .Connection = CONN.Open
+            ' Only the number is inserted first, which claims it before the details are written.
+            .CommandText = "Insert Into TBS_Transaksi (No_Trx) VALUES(@No_Trx)"
+            .Parameters.Clear()
+            .Parameters.AddWithValue("@No_Trx", TBS_NoTrx)
+            .ExecuteNonQuery()
+        End With
+    End Sub
+
+    Sub UPDATE_TBS_Transaksi()
+        Dim CMD As New SqlCommand
+        With CMD
+            .Connection = CONN.Open
+            .Parameters.AddWithValue("@No_Trx", TBS_NoTrx)
+            .Parameters.AddWithValue("@No_Rek", txtTBS_Rek.Text)
+            .Parameters.AddWithValue("@Tgl_Trx", Date.Today.Date)
+            .Parameters.AddWithValue("@Kode_Trx", 2003)
+            .Parameters.AddWithValue("@Debet", Jumlah)
+            .Parameters.AddWithValue("@Kredit", 0)
+            ' The new savings balance is the prior balance minus the payment. For example,
+            ' 1,000,000 - 560,000 = 440,000.
+            .Parameters.AddWithValue("@Saldo", Saldo_Lalu - Jumlah)
+            .Parameters.AddWithValue("@Keterangan", "Auto Debet Kredit Rek. " & txtNo_Rek2.Text & "")
+            .Parameters.AddWithValue("@Jurnal_ID", "Auto_Debet")
+            .Parameters.AddWithValue("@User_ID", User_ID)
+            .CommandText = "UPDATE TBS_Transaksi SET No_Trx=@No_Trx,No_Rek=@No_Rek,Tgl_Trx=@Tgl_Trx,Kode_Trx=@Kode_trx,Debet=@Debet,Kredit=@Kredit,Saldo=@Saldo,Keterangan=@Keterangan,Jurnal_ID=@Jurnal_ID,User_ID=@User_ID WHERE No_Trx=@No_Trx"
+            .ExecuteNonQuery()
+        End With
+    End Sub
+    Sub Update_TBS_Jaminan()
+        Try
+            Dim CMD As New SqlCommand
+            With CMD
+                'TBS_Jaminan
+                .Connection = CONN.Open
+                ' The same two parameters serve both statements. If the first statement fails, the
+                ' second is skipped.
+                .CommandText = "Update TBS_Jaminan SET Saldo_Kredit=@Saldo_Kredit WHERE No_Rek_Kredit=@No_Rek_Kredit"
+                .Parameters.AddWithValue("@Saldo_Kredit", Convert.ToDecimal(txtSisa.Text))
+                .Parameters.AddWithValue("@No_Rek_Kredit", txtNo_Rek.Text)
+                .ExecuteNonQuery()
+
+                'TBJ_Jaminan
+                .CommandText = "Update TBJ_Jaminan SET Saldo_Kredit=@Saldo_Kredit WHERE No_Rek_Kredit=@No_Rek_Kredit"
+                .ExecuteNonQuery()
+
+            End With
+
+        Catch ex As Exception
+            MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+
+    End Sub
+
+    Sub GET_NUM_JURNAL()
+        txtJurnal_ID.Text = "Auto"
+    End Sub
+
+End Class

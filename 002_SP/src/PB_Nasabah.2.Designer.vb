@@ -1,0 +1,60 @@
+Partial Class PB_Nasabah
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents txtNo_ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtJT As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtTab_Wajib As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtAdm As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtPinjaman As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnTutup As System.Windows.Forms.Button
+    Friend WithEvents btnSimpan As System.Windows.Forms.Button
+    Friend WithEvents btnBatal As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtBunga As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtNo_Rek As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents btnCari As System.Windows.Forms.Button
+    Friend WithEvents txtJaminan As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtJW As System.Windows.Forms.TextBox
+    Friend WithEvents txtNama As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cboJenis As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblJW As System.Windows.Forms.Label
+    Friend WithEvents txtAngsuran As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtAdmIDR As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtTab_WajibIDR As System.Windows.Forms.TextBox
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents txtJurnal_ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtRealisasi As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnNewRek As System.Windows.Forms.Button
+    Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DetailNasabahKartuKreditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuktiKasKeluarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CR As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend WithEvents IlustrasiPembayaranToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuktiKasMasukToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtMaterai As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Chk_Lama As System.Windows.Forms.CheckBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents btnCariTBS As System.Windows.Forms.Button
+    Friend WithEvents txtTBS_Rek As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents RincianPenerimaanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+End Class
