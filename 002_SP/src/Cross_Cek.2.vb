@@ -294,7 +294,7 @@ Partial Public Class Cross_Cek
     End Sub
 
 
-    Private Sub btnRejurnalKRK_Click(sender As Object, e As EventArgs)
+    Private Sub btnRejurnalKRK_Click(sender As Object, e As EventArgs) Handles btnRejurnalKRK.Click
         ' Convert.ToDecimal throws on empty or non-numeric text, and this handler has no Catch, so
         ' RR3, RB3 and RG3 must hold numbers. A zero in RR3 means the balances already agree and
         ' nothing is re-posted.

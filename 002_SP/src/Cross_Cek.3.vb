@@ -144,7 +144,7 @@ Partial Public Class Cross_Cek
     ''' advances once per step. A TT3 value of zero means there is nothing to rejournal.
     ''' Convert.ToDecimal throws if the text is not a number.
     ''' </summary>
-    Private Sub btnRejurnalTBS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRejurnalTBS_Click(sender As System.Object, e As System.EventArgs) Handles btnRejurnalTBS.Click
         If Convert.ToDecimal(TT3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
             Exit Sub
@@ -436,7 +436,7 @@ Partial Public Class Cross_Cek
     ''' Runs the same checks and confirmation for term savings, then runs a single step, so PB2 has
     ''' a maximum of 1.
     ''' </summary>
-    Private Sub btnRejurnalCALDATRO_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRejurnalCALDATRO_Click(sender As System.Object, e As System.EventArgs) Handles btnRejurnalCALDATRO.Click
         If Convert.ToDecimal(BT3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
             Exit Sub

@@ -174,7 +174,7 @@ Partial Public Class Cross_Cek
 #End Region
 
 #Region "Reset Deposito"
-    Private Sub btnReJurnalTBJ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReJurnalTBJ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJurnalTBJ.Click
         ' Convert.ToDecimal throws on empty or non-numeric text, and this handler has no Try. A
         ' zero difference in DD3 means nothing needs re-journaling.
         If Convert.ToDecimal(DD3.Text) = 0 Then
@@ -409,7 +409,7 @@ Partial Public Class Cross_Cek
     ''' Changing the start date disables every re-journal button, so a re-journal can't run on
     ''' results checked for a different range.
     ''' </summary>
-    Private Sub dtDari_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtDari_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtDari.ValueChanged
         PB.Value = 0
         btnRejurnalKredit.Enabled = False
         btnRejurnalKRK.Enabled = False
@@ -420,7 +420,7 @@ Partial Public Class Cross_Cek
     ''' <summary>
     ''' Same reset as dtDari_ValueChanged, for the end date.
     ''' </summary>
-    Private Sub dtSampai_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtSampai_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtSampai.ValueChanged
         PB.Value = 0
         btnRejurnalKredit.Enabled = False
         btnRejurnalKRK.Enabled = False

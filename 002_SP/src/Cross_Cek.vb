@@ -103,10 +103,10 @@ Partial Public Class Cross_Cek
             AM3.BackColor = Color.Aqua
         End If
     End Sub
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
-    Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheck.Click
         ' The totals start at zero for each run. Administrasi and Materai_Read run last and
         ' display whatever the earlier steps left in these fields.
         Adm = 0 : Materai = 0
@@ -136,7 +136,7 @@ Partial Public Class Cross_Cek
         btnReJurnalTBJ.Enabled = True
     End Sub
 
-    Private Sub btnRejurnalKredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRejurnalKredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRejurnalKredit.Click
         ' The four loan differences are summed, so differences of opposite sign cancel out. For
         ' example, +500 in one box and -500 in another give 0 and count as balanced.
         If Convert.ToDecimal(KK3.Text) + Convert.ToDecimal(KB3.Text) + Convert.ToDecimal(KD3.Text) + Convert.ToDecimal(KW3.Text) = 0 Then
@@ -356,4 +356,174 @@ Partial Public Class Cross_Cek
             MsgBox("ERROR PBR " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
+
+#Region "Check"
+    ''' <summary>
+    ''' Empties the journal copy of the period (Jurnal_PI) that rpt_Neraca_Saldo reads.
+    ''' </summary>
+    Sub DEL_PI()
+        RUN_SQL("DELETE FROM Jurnal_PI")
+    End Sub
+
+    ''' <summary>
+    ''' Empties the journal copy of the days after the period (Jurnal_PA).
+    ''' </summary>
+    Sub DEL_PA()
+        RUN_SQL("DELETE FROM Jurnal_PA")
+    End Sub
+
+    ''' <summary>
+    ''' Copies the unposted journal lines of the period into Jurnal_PI.
+    ''' </summary>
+    Sub COPY_PI()
+        RUN_SQL("Insert Into Jurnal_PI (No_Trx,Tanggal,Idx,KodeAkun,Debet,Kredit) SELECT No_Trx,Tanggal,Idx,KodeAkun,Debet,Kredit FROM Jurnal_Detail WHERE Posted=0 And Tanggal BETWEEN @Dari AND @Sampai")
+    End Sub
+
+    ''' <summary>
+    ''' Copies the unposted journal lines after the period into Jurnal_PA.
+    ''' </summary>
+    Sub COPY_PA()
+        RUN_SQL("Insert Into Jurnal_PA (No_Trx,Tanggal,Idx,KodeAkun,Debet,Kredit) SELECT No_Trx,Tanggal,Idx,KodeAkun,Debet,Kredit FROM Jurnal_Detail WHERE Posted=0 And Tanggal > @Sampai")
+    End Sub
+
+    ''' <summary>
+    ''' Empties the *_Periodic tables, the same step the periodic customer lists take.
+    ''' </summary>
+    Sub DELETE_Periodic()
+        Periodic_Daftar_Nasabah.DELETE_Periodic()
+    End Sub
+
+    ''' <summary>
+    ''' Refills the *_Periodic tables for this form's period.
+    ''' </summary>
+    Sub INS_Periodic()
+        Periodic_Daftar_Nasabah.INS_Periodic(dtDari.Value.Date, dtSampai.Value.Date)
+    End Sub
+
+    ''' <summary>
+    ''' Tab Kredit: loans realised less principal repaid, interest, fines and compulsory savings of
+    ''' the period, each against its ledger account. Adds the loans' administration and stamp duty
+    ''' to the totals that Administrasi and Materai_Read show.
+    ''' </summary>
+    Sub Kredit()
+        Dim Realisasi As String = " FROM PIUTANG_B_Nasabah WHERE Realisasi BETWEEN @Dari AND @Sampai"
+        Dim Bayar As String = " FROM PIUTANG_B_Header WHERE Tgl_Bayar BETWEEN @Dari AND @Sampai"
+        AA.Text = MDI_Parent.Pendapatan_Adm : AM.Text = MDI_Parent.Materai
+        Adm += SUM_Periode("SELECT SUM(Adm)" & Realisasi)
+        Materai += SUM_Periode("SELECT SUM(Materai)" & Realisasi)
+        CEK_Akun(KK, MDI_Parent.Piutang_Bulanan, SUM_Periode("SELECT SUM(Pinjaman)" & Realisasi) - SUM_Periode("SELECT SUM(Pokok)" & Bayar), KK1, KK2, KK3, True)
+        CEK_Akun(KB, MDI_Parent.Pendapatan_Bunga, SUM_Periode("SELECT SUM(Bunga)" & Bayar), KB1, KB2, KB3, False)
+        CEK_Akun(KD, MDI_Parent.Pendapatan_Denda, SUM_Periode("SELECT SUM(Denda)" & Bayar), KD1, KD2, KD3, False)
+        CEK_Akun(KW, MDI_Parent.Tab_Wajib, SUM_Periode("SELECT SUM(Tab_Wajib)" & Realisasi), KW1, KW2, KW3, False)
+    End Sub
+
+    ''' <summary>
+    ''' Tab Rekening Koran: credit-line movements, their interest (codes 4001/4004) and the
+    ''' current-account interest (codes 5001/4004), on the sides Proses_Jurnal posts them.
+    ''' </summary>
+    Sub RC()
+        Dim Trx As String = " FROM KRK_Transaksi WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"
+        Dim Buka As String = " FROM KRK_Nasabah WHERE Tgl_Buka BETWEEN @Dari AND @Sampai"
+        Adm += SUM_Periode("SELECT SUM(Adm)" & Buka)
+        Materai += SUM_Periode("SELECT SUM(Materai)" & Buka)
+        CEK_Akun(RR, MDI_Parent.KRK, SUM_Periode("SELECT SUM(Debet)-SUM(Kredit)" & Trx), RR1, RR2, RR3, True)
+        CEK_Akun(RB, MDI_Parent.Bunga_KRK, SUM_Periode("SELECT SUM(Debet)-SUM(Kredit)" & Trx & " AND (Kode_Trx=4001 OR Kode_Trx=4004)"), RB1, RB2, RB3, False)
+        CEK_Akun(RG, MDI_Parent.Bunga_Giro, SUM_Periode("SELECT SUM(Kredit)-SUM(Debet)" & Trx & " AND (Kode_Trx=5001 OR Kode_Trx=4004)"), RG1, RG2, RG3, True)
+    End Sub
+
+    ''' <summary>
+    ''' Tab Tabungan: savings movements and the interest paid on them (code 4001).
+    ''' </summary>
+    Sub Tabungan()
+        Dim Trx As String = " FROM TBS_Transaksi WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"
+        CEK_Akun(TT, MDI_Parent.Simpanan_Sukarela, SUM_Periode("SELECT SUM(Kredit)-SUM(Debet)" & Trx), TT1, TT2, TT3, False)
+        CEK_Akun(TB, MDI_Parent.By_Bunga_SS, SUM_Periode("SELECT SUM(Kredit)" & Trx & " AND Kode_Trx=4001"), TB1, TB2, TB3, True)
+    End Sub
+
+    ''' <summary>
+    ''' Tab Tabungan Berjangka: term-savings movements and their interest (code 4001).
+    ''' </summary>
+    Sub CALDATRO()
+        Dim Trx As String = " FROM CALDATRO_Transaksi WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"
+        CEK_Akun(BT, MDI_Parent.CALDATRO, SUM_Periode("SELECT SUM(Kredit)-SUM(Debet)" & Trx), BT1, BT2, BT3, False)
+        CEK_Akun(BB, MDI_Parent.Bunga_CALDATRO, SUM_Periode("SELECT SUM(Kredit)-SUM(Debet)" & Trx & " AND Kode_Trx=4001"), BB1, BB2, BB3, True)
+    End Sub
+
+    ''' <summary>
+    ''' Tab Deposito: deposits placed less deposits withdrawn, and the automatic deposit interest.
+    ''' </summary>
+    Sub Deposito()
+        CEK_Akun(DD, MDI_Parent.Deposito, SUM_Periode("SELECT SUM(Simpanan) FROM TBJ_Nasabah WHERE Data_Lama=0 AND Tgl_Simpan BETWEEN @Dari AND @Sampai") - SUM_Periode("SELECT SUM(Jumlah) FROM TBJ_Transaksi WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"), DD1, DD2, DD3, False)
+        CEK_Akun(DB, MDI_Parent.By_Bunga_deposito, SUM_Periode("SELECT SUM(Jumlah) FROM TBJ_Bunga_Auto WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"), DB1, DB2, DB3, True)
+    End Sub
+
+    ''' <summary>
+    ''' Runs one statement with this form's period as @Dari and @Sampai.
+    ''' </summary>
+    Sub RUN_SQL(ByVal SQL As String)
+        Dim L_CMD As New SqlCommand
+        With L_CMD
+            Try
+                .Connection = CONN.Open
+                .CommandText = SQL
+                .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+                .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+                .ExecuteNonQuery()
+            Catch ex As Exception
+                MsgBox(SQL & " " & ex.Message, MsgBoxStyle.Critical)
+            End Try
+        End With
+        CONN.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Returns the single value of a SUM over this form's period, 0 when there are no rows.
+    ''' </summary>
+    Function SUM_Periode(ByVal SQL As String) As Decimal
+        Dim L_CMD As New SqlCommand
+        SUM_Periode = 0
+        With L_CMD
+            Try
+                .Connection = CONN.Open
+                .CommandText = SQL
+                .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+                .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+                Dim Nilai As Object = .ExecuteScalar
+                If Nilai IsNot Nothing AndAlso Not IsDBNull(Nilai) Then SUM_Periode = CDec(Nilai)
+            Catch ex As Exception
+                MsgBox(SQL & " " & ex.Message, MsgBoxStyle.Critical)
+            End Try
+        End With
+        CONN.Close()
+    End Function
+
+    ''' <summary>
+    ''' Shows one account row of a tab: the account code, the subledger figure, the ledger figure
+    ''' from rpt_Neraca_Saldo (Debet less Kredit for a debit account, the reverse otherwise) and the
+    ''' difference, marked red when it is not zero, as Administrasi does.
+    ''' </summary>
+    Sub CEK_Akun(ByVal Akun As TextBox, ByVal KodeAkun As String, ByVal Saldo As Decimal, ByVal T1 As TextBox, ByVal T2 As TextBox, ByVal T3 As TextBox, ByVal Debet As Boolean)
+        Dim Neraca As Decimal = 0
+        Akun.Text = KodeAkun
+        T1.Text = Format(Saldo, "###,##0")
+        Dim L_CMD As New SqlCommand
+        With L_CMD
+            Try
+                .Connection = CONN.Open
+                .CommandText = "SELECT ISNULL(SUM(Debet),0), ISNULL(SUM(Kredit),0) FROM rpt_Neraca_Saldo WHERE KodeAkun=@KodeAkun"
+                .Parameters.AddWithValue("@KodeAkun", If(KodeAkun, ""))
+                Reader = .ExecuteReader
+                If Reader.Read Then Neraca = CDec(Reader.GetValue(0)) - CDec(Reader.GetValue(1))
+                Reader.Close()
+            Catch ex As Exception
+                MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+            End Try
+        End With
+        CONN.Close()
+        If Not Debet Then Neraca = -Neraca
+        T2.Text = Format(Neraca, "###,##0")
+        T3.Text = Format(Saldo - Neraca, "###,##0")
+        T3.BackColor = If(Saldo - Neraca <> 0, Color.Red, Color.Aqua)
+    End Sub
+#End Region
 End Class

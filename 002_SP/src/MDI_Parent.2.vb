@@ -148,7 +148,7 @@ Partial Public Class MDI_Parent
         End Try
     End Sub
 
-    Private Sub NasabahToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NasabahToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNasabah.Click
         With Nasabah_List
             ' In "Basic" mode the list opens as a separate top-level window instead of an MDI
             ' child.
@@ -336,7 +336,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub MDI_Parent_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub MDI_Parent_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A logout closes this form once without ending the program; the flag is reset so the next
         ' close goes on to the backup prompt.
         If Logout = True Then

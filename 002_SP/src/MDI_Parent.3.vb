@@ -12,7 +12,7 @@ Imports agsXMPP
 Partial Public Class MDI_Parent
     Inherits System.Windows.Forms.Form
 
-    Private Sub MDI_Parent_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MDI_Parent_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each C As Control In Me.Controls
             If TypeOf C Is MdiClient Then
                 ' MdiClient exposes SetStyle only as a non-public method, so it is reached by
@@ -106,7 +106,7 @@ Partial Public Class MDI_Parent
         TimerConnect.Start()
     End Sub
 
-    Private Sub TimerConnect_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerConnect_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerConnect.Tick
 
         _Wait = _Wait + 1
         If _Wait = 10 Then
@@ -153,7 +153,7 @@ Partial Public Class MDI_Parent
     ''' another connection and restarts TimerConnect. An exception only turns the dot red and does
     ''' not reconnect.
     ''' </summary>
-    Private Sub TimerConnection_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerConnection_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerConnection.Tick
 
         Try
             If xmpp.XmppConnectionState.ToString = "SessionStarted" And xmpp.Authenticated.ToString = "True" Then
@@ -176,7 +176,7 @@ Partial Public Class MDI_Parent
 
     End Sub
 
-    Private Sub imgStatus_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub imgStatus_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgStatus.ButtonClick
         XMPP_Connect()
     End Sub
 
@@ -184,7 +184,7 @@ Partial Public Class MDI_Parent
     ''' In "Basic" mode the form opens as its own top-level window; in any other mode it opens as a
     ''' child of this window.
     ''' </summary>
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPB_Transaksi.Click
         With PB_Angsuran_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -192,7 +192,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarSimpananSukarelaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarSimpananSukarelaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBS.Click
         With TBS_Nasabah_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -200,7 +200,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub TransaksiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TransaksiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBS_Transaksi.Click
         With TBS_Transaksi_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -210,7 +210,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BungaSimpananToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BungaSimpananToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBS_Bunga.Click
         Dim cmd As New SqlClient.SqlCommand
         With cmd
             .Connection = CONN.Open
@@ -248,7 +248,7 @@ Partial Public Class MDI_Parent
 
     End Sub
 
-    Private Sub KasBankMasukToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KasBankMasukToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBKM.Click
         ' One List_Transaksi form serves BKM, BKK, MUT, JUM and Auto. List_Type must be set before
         ' the refresh so the list loads that type, and the title shows it.
         List_Type = "BKM"
@@ -261,7 +261,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub KasBankKeluarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KasBankKeluarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBKK.Click
         List_Type = "BKK"
         With List_Transaksi
             If Mode <> "Basic" Then .MdiParent = Me
@@ -272,7 +272,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub MutasiKasBankToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MutasiKasBankToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMUT.Click
         List_Type = "MUT"
         With List_Transaksi
             If Mode <> "Basic" Then .MdiParent = Me
@@ -283,7 +283,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub JurnalUmumToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JurnalUmumToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNonKas.Click
         List_Type = "JUM"
         With List_Transaksi
             If Mode <> "Basic" Then .MdiParent = Me
@@ -294,7 +294,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ListTransaksiOtomatisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListTransaksiOtomatisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAuto_Trx.Click
         List_Type = "Auto"
         With List_Transaksi
             If Mode <> "Basic" Then .MdiParent = Me
@@ -305,7 +305,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub JurnalUmumToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JurnalUmumToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLAJUM.Click
         ' Jurnal_Umum serves both the general journal and the transaction search, chosen by
         ' Jurnal_Type.
         Jurnal_Type = "Jurnal Umum"
@@ -317,7 +317,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BukuBesarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BukuBesarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLABB.Click
         With Buku_Besar
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -325,7 +325,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PencarianTransaksiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PencarianTransaksiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPencarian.Click
         Jurnal_Type = "Pencarian Transaksi"
         With Jurnal_Umum
             If Mode <> "Basic" Then .MdiParent = Me
@@ -335,7 +335,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountList.Click
         With Account
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -343,7 +343,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SetupSaldoAwalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetupSaldoAwalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaldoAwal.Click
         With Saldo_Awal
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -351,7 +351,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SetupAccountTerhubungToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetupAccountTerhubungToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAutoJurnal.Click
         With Conected_Account
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -359,7 +359,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub TutupBukuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TutupBukuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTutupBuku.Click
         With Tutup_Buku
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -367,7 +367,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BatalTutupBukuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BatalTutupBukuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBatalTutupBuku.Click
         With Tutup_Buku_Batal
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -375,7 +375,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetting.Click
         With Settings
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -383,7 +383,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub JatuhTempoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JatuhTempoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLPB_JT.Click
         ' ReportType picks what Reports_General shows and must be set before it opens.
         ReportType = "PB Jatuh Tempo"
         With Reports_General
@@ -393,7 +393,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarSimpananBerjangkaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarSimpananBerjangkaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeposito.Click
         With TBJ_Nasabah_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -401,7 +401,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PenarikanDepositoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PenarikanDepositoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBJ_Transaksi.Click
         With TBJ_Transaksi_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -410,7 +410,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BebanBungaBulananToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BebanBungaBulananToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLTBS_Bunga.Click
         Msg = MsgBox("Laporan Beban Bunga Bulanan Dapat Dicetak Pada Transaksi Bunga Bulanan. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If Msg = vbYes Then
             With TBS_Transaksi_List
@@ -426,7 +426,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub PenarikanBungaDepositoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PenarikanBungaDepositoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBJ_Bunga.Click
         With TBJ_Nasabah_List
             .Status_Transaksi = "From Menu"
             If Mode <> "Basic" Then .MdiParent = Me
@@ -440,7 +440,7 @@ Partial Public Class MDI_Parent
 
     End Sub
 
-    Private Sub DaftarNasabahToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNasabahToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLTBJ_Nasabah.Click
         ReportType = "TBJ Daftar Nasabah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -449,7 +449,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BebanBungaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BebanBungaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLTBJ_Bunga.Click
         With TBJ_Auto_Bunga_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -458,7 +458,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub UsersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UsersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUser.Click
         With Users
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -466,7 +466,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PerusahaanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PerusahaanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPerusahaan.Click
         ' In trial mode this menu is refused before the form is touched.
         If Status_Aktivasi = "Uji Coba" Then
             MsgBox("Menu Ini Tidak Bisa Diakses Pada Masa Uji Coba. Mohon Lakukan Aktivasi Untuk Mengakses Menu Ini", MsgBoxStyle.Critical)
@@ -479,7 +479,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub JatuhTempoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JatuhTempoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLTBJ_JT.Click
         ReportType = "TBJ JT"
         With Reports_WithDate
             ' The due-date report needs no start date, so its From field is hidden.
@@ -491,7 +491,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub AktivasiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AktivasiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AktivasiToolStripMenuItem.Click
         If Status_Aktivasi = "Uji Coba" Then
             ' Activation always opens as an MDI child, whatever Mode is. Any status other than the
             ' two tested does nothing.
@@ -502,7 +502,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub PenarikanTabunganWajibToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PenarikanTabunganWajibToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPB_TW.Click
         With TB_Header_List
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -511,7 +511,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarNominatifToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNominatifToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLPB_Nominatif.Click
         ReportType = "PB Daftar Nominatif"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -626,4 +626,114 @@ Partial Public Class MDI_Parent
         End With
 
     End Sub
+
+#Region "Settings"
+    ''' <summary>
+    ''' Loads the account codes of the single Settings row into the public account fields, in the
+    ''' column order Conected_Account reads and writes. The cash account comes from My.Settings.
+    ''' </summary>
+    Public Sub Read_Setting()
+        Try
+            Dim CMD As New SqlCommand("Select * From Settings", CONN.Open)
+            Reader = CMD.ExecuteReader
+            While Reader.Read = True
+                Kas = My.Settings.DefaultKas
+                Piutang_Bulanan = Reader.GetValue(1).ToString
+                Piutang_Musiman = Reader.GetValue(2).ToString
+                Pendapatan_YMH_Diterima = Reader.GetValue(3).ToString
+                Pendapatan_Bunga = Reader.GetValue(4).ToString
+                Pendapatan_Denda = Reader.GetValue(5).ToString
+                Pendapatan_Adm = Reader.GetValue(6).ToString
+                Tab_Wajib = Reader.GetValue(7).ToString
+                Simpanan_Sukarela = Reader.GetValue(8).ToString
+                By_Bunga_SS = Reader.GetValue(9).ToString
+                Deposito = Reader.GetValue(10).ToString
+                By_Bunga_deposito = Reader.GetValue(11).ToString
+                Biaya_Stok = Reader.GetValue(12).ToString
+                Laba_Ditahan = Reader.GetValue(13).ToString
+                SimpananPokok = Reader.GetValue(14).ToString
+                SimpananWajib = Reader.GetValue(15).ToString
+                SimpananSukarela = Reader.GetValue(16).ToString
+                CALDATRO = Reader.GetValue(17).ToString
+                Bunga_CALDATRO = Reader.GetValue(18).ToString
+                KRK = Reader.GetValue(19).ToString
+                Bunga_KRK = Reader.GetValue(20).ToString
+                Denda_KRK = Reader.GetValue(21).ToString
+                Bunga_Giro = Reader.GetValue(22).ToString
+                Materai = Reader.GetValue(23).ToString
+                Notaris = Reader.GetValue(24).ToString
+                Asuransi = Reader.GetValue(25).ToString
+                BS = Reader.GetValue(26).ToString
+                BS_Debet = Reader.GetValue(27).ToString
+                Pajak_Bunga = Reader("Pajak_Bunga").ToString
+                TBS_Splited = Reader("TBS_Splited").ToString
+                TBJ_Splited = Reader("TBJ_Splited").ToString
+                PPOB = Reader("PPOB").ToString
+                PPPOB = Reader("PPPOB").ToString
+            End While
+        Catch ex As Exception
+            MsgBox("ERROR Read Setting " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+        CONN.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Copies the shared My_Setting row into My.Settings (as Settings.SELECT_Settings does) and
+    ''' takes the deposit interest tax from it.
+    ''' </summary>
+    Public Sub Read_My_Setting()
+        Dim Data As New DataTable
+        DTCreate("SELECT * FROM My_Setting", Data)
+        Try
+            For Each dr As DataRow In Data.Rows
+                My.Settings.PB_Denda = dr.Item("PB_Denda")
+                My.Settings.TBS_Saldo_Minimum = dr.Item("TBS_Saldo_Minimum")
+                My.Settings.PB_Perhitungan_Denda = dr.Item("PB_Perhitungan_Denda")
+                My.Settings.Toleransi = dr.Item("Toleransi")
+                My.Settings.TBS_Saldo_Minimum_Bunga = dr.Item("TBS_Saldo_Minimum_Bunga")
+                My.Settings.Pembulatan = dr.Item("Pembulatan")
+                My.Settings.CALDATROPerhitunganBunga = dr.Item("CALDATROPerhitunganBunga")
+                My.Settings.CALDATROPembulatan = dr.Item("CALDATROPembulatan")
+                My.Settings.Send_SMS = dr.Item("SMS")
+                My.Settings.TBS_Splited = dr.Item("TBS_Splited")
+                My.Settings.TBS_SMS_Min = dr.Item("TBS_SMS_Min")
+                My.Settings.MoPulUser = dr.Item("MoPulUser")
+                My.Settings.MoPulKey = dr.Item("MoPulKey")
+                My.Settings.PostpaidUpselling = dr.Item("PostpaidUpselling")
+                My.Settings.PLNUpselling = dr.Item("PLNUpselling")
+                My.Settings.PulsaUpselling = dr.Item("PulsaUpselling")
+                My.Settings.BPD_VA = dr.Item("BPD_VA")
+                My.Settings.BPD_HashKey = dr.Item("BPD_HashKey")
+                My.Settings.BPD_ByAntarRek = dr.Item("BPD_ByAntarRek")
+                My.Settings.BPD_ByAntarBank = dr.Item("BPD_ByAntarBank")
+                My.Settings.BPD_TransferLimit = dr.Item("BPD_TransferLimit")
+                Pajak_Bunga_Deposito = dr.Item("TBJ_Pajak")
+            Next
+            My.Settings.Save()
+        Catch ex As Exception
+            MsgBox("ERROR Read My_Setting " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the SMS templates of SMS_Format into the template variables; a template missing from
+    ''' the table becomes empty.
+    ''' </summary>
+    Public Sub Read_F_SMS()
+        Dim Data As New DataTable
+        DTCreate("SELECT * FROM SMS_Format", Data)
+        _Module.F_TBS_Trx = "" : _Module.F_CALDATRO_Trx = "" : _Module.F_KRK_Trx = ""
+        _Module.F_PB_Trx = "" : _Module.F_TBS_Blast = "" : _Module.F_PB_Blast = ""
+        For Each dr As DataRow In Data.Rows
+            Select Case dr.Item("Transaksi").ToString
+                Case "TBS_Trx" : _Module.F_TBS_Trx = dr.Item("Format").ToString
+                Case "CALDATRO_Trx" : _Module.F_CALDATRO_Trx = dr.Item("Format").ToString
+                Case "KRK_Trx" : _Module.F_KRK_Trx = dr.Item("Format").ToString
+                Case "PB_Trx" : _Module.F_PB_Trx = dr.Item("Format").ToString
+                Case "TBS_Blast" : _Module.F_TBS_Blast = dr.Item("Format").ToString
+                Case "PB_Blast" : _Module.F_PB_Blast = dr.Item("Format").ToString
+            End Select
+        Next
+    End Sub
+#End Region
 End Class

@@ -34,11 +34,11 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Close()
     End Sub
 
-    Private Sub AktivaTetapToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AktivaTetapToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AktivaTetapToolStripMenuItem.Click
         With Aktiva_List
             ' In "Basic" mode each screen opens as its own top-level window instead of an MDI
             ' child of this form.
@@ -50,7 +50,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub footerWeb_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub footerWeb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles footerWeb.Click
         Dim Web As String = My.Settings.Web
         If Web Is Nothing Then
             Web = ""
@@ -61,7 +61,7 @@ Partial Public Class MDI_Parent
         Process.Start(Web)
     End Sub
 
-    Private Sub SemuaNasabahToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SemuaNasabahToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SemuaNasabahToolStripMenuItem.Click
         Msg = MsgBox("Laporan Penerimaan Angsuran Dapat Dicetak Pada Daftar Transaksi Penerimaan Angsuran. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             With PB_Angsuran_List
@@ -78,7 +78,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub PerNasabahToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PerNasabahToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerNasabahToolStripMenuItem.Click
         With PB_Angsuran_Per_Nasabah
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -88,7 +88,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SemuaNasabahToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SemuaNasabahToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SemuaNasabahToolStripMenuItem1.Click
         Msg = MsgBox("Laporan Transaksi Tabungan Dapat Dicetak Pada Transaksi Tabungan. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             With TBS_Transaksi_List
@@ -101,7 +101,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub PerNasabahToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PerNasabahToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerNasabahToolStripMenuItem1.Click
         With TBS_Transaksi_Per_Nasabah
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -111,7 +111,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PenyesuaianDataNasabahLamaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PenyesuaianDataNasabahLamaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPB_Penyesuaian.Click
         With PB_Penyesuaian_List
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -121,7 +121,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarPenarikanDepositoOtomatisToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DaftarPenarikanDepositoOtomatisToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTBJ_Bunga_List.Click
         With TBJ_Auto_Bunga_List
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -132,13 +132,13 @@ Partial Public Class MDI_Parent
     End Sub
 
 
-    Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
         FooterDate.Text = Format(Date.Today.Date, "dddd dd-MM-yyyy")
         ' "hh" is a 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09.
         footerTime.Text = Format(Now, "dd-MM-yyyy hh:mm:ss")
     End Sub
 
-    Private Sub Timer_Foot_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Foot_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Foot.Tick
         ' Each tick moves the footer to the next of six fixed texts, and the last one leads back
         ' to the first. A text outside this ring stops the rotation. The start text and every
         ' entry must match its neighbouring branch exactly.
@@ -157,7 +157,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub mnuDatabaseMaintenance_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuDatabaseMaintenance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMaintenance.Click
         With DB_Maintenance
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -167,7 +167,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ServerSettingsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ServerSettingsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuServerSetting.Click
         With Server
             ' Status is assigned before Show so the value is in place when the form loads.
             .Status = "Setting"
@@ -179,7 +179,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BantuanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BantuanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BantuanToolStripMenuItem.Click
         Dim strPath As String
         Dim Path As String = System.Windows.Forms.Application.StartupPath.ToString
         strPath = Replace(Path, "\bin", "\Help") & "\Help.chm"
@@ -187,13 +187,13 @@ Partial Public Class MDI_Parent
         Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\Help\Help.chm")
     End Sub
 
-    Private Sub btnSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSwitch.Click
         ' Hide keeps this form and its open child windows loaded, unlike Close.
         Hide()
         Menu_Utama.Show()
     End Sub
 
-    Private Sub PerUserToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PerUserToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerUserToolStripMenuItem.Click
         With PB_Angsuran_Per_User
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -203,7 +203,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PerUserToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PerUserToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerUserToolStripMenuItem1.Click
         With TBS_Transaksi_Per_User
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -242,7 +242,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PerKolektorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PerKolektorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerKolektorToolStripMenuItem.Click
         With TBS_Transaksi_Per_Kolektor
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -255,7 +255,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarNasabahPerKolektorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNasabahPerKolektorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLTBS_NasabahKolektor.Click
         MsgBox("Silahkan Pilih Kolektor", MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
         With Find_Kolektor
             .Status = "Daftar Nasabah"
@@ -267,7 +267,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuPengurus_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuPengurus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPengurus.Click
         With Pengurus
             .MdiParent = Me
             .Show()
@@ -275,7 +275,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub HakAksesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HakAksesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHakAkses.Click
         With Hak_AksesFrm
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -285,7 +285,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuLPB_Nasabah_Jaminan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuLPB_Nasabah_Jaminan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLPB_Nasabah_Jaminan.Click
         ReportType = "PB Daftar Jaminan"
         With Reports_General
             If Mode <> "Basic" Then
@@ -296,7 +296,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuTunggakanByNoRek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTunggakanByNoRek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTunggakanByNoRek.Click
         ReportType = "PB Tunggakan By No_Rek"
         With Reports_General
             If Mode <> "Basic" Then
@@ -307,7 +307,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuTunggakanByLama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTunggakanByLama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTunggakanByLama.Click
         ReportType = "PB Tunggakan By Lama"
         With Reports_General
             If Mode <> "Basic" Then
@@ -318,7 +318,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuTunggakanByJumlah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTunggakanByJumlah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTunggakanByJumlah.Click
         ReportType = "PB Tunggakan By Jumlah"
         With Reports_General
             If Mode <> "Basic" Then
@@ -329,7 +329,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuWebUser_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuWebUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWebUser.Click
         With Users_Web
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -339,7 +339,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PenerimaanDepositoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PenerimaanDepositoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PenerimaanDepositoToolStripMenuItem.Click
         ReportType = "TBJ Penerimaan"
         With Reports_WithDate
             .MdiParent = Me
@@ -348,7 +348,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PenarikanDepositoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PenarikanDepositoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PenarikanDepositoToolStripMenuItem.Click
         ReportType = "TBJ Penarikan"
         With Reports_WithDate
             .MdiParent = Me
@@ -357,7 +357,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub OSKToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OSKToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OSKToolStripMenuItem.Click
         Try
             ' The version is compared as a number built from two concatenated digits. Major 6 and
             ' Minor 1 give "61", which is not greater, so osk.exe starts. 6.2 gives 62 and 10.0
@@ -376,7 +376,7 @@ Partial Public Class MDI_Parent
     ''' Runs on a worker thread, so it only fills Lattest, Link and Note and shows nothing. Any
     ''' exception is swallowed, and RunWorkerCompleted still runs with whatever the fields hold.
     ''' </summary>
-    Private Sub BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker.DoWork
         Dim q As String = """"
         Try
             Dim vClient As New System.Net.WebClient
@@ -415,7 +415,7 @@ Partial Public Class MDI_Parent
         End Try
     End Sub
 
-    Private Sub BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
         ' This handler runs on the UI thread when the worker was started there, so dialogs and
         ' MdiParent can be set here. Lattest must hold a number that CDbl accepts for the
         ' comparison with AppVer.
@@ -442,7 +442,7 @@ Partial Public Class MDI_Parent
     End Sub
 
 
-    Private Sub CheckUpdateToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckUpdateToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckUpdateToolStripMenuItem.Click
         Cursor = Cursors.WaitCursor
         Dim q As String = """"
         Try
@@ -501,7 +501,7 @@ Partial Public Class MDI_Parent
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub JenisTabunganBerjangkaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub JenisTabunganBerjangkaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJenisCALDATRO.Click
         With CALDATRO_Jenis
             .MdiParent = Me
             .Show()
@@ -509,7 +509,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub TabunganBerjangkaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabunganBerjangkaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCALDATRO.Click
         With CALDATRO_Nasabah_List
             .MdiParent = Me
             .Show()
@@ -517,7 +517,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuCALDATRO_Transaksi_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuCALDATRO_Transaksi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCALDATROTrx.Click
         With CALDATRO_Transaksi_List
             .MdiParent = Me
             .Show()
@@ -533,7 +533,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuCALDATRO_Bunga_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuCALDATRO_Bunga_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCALDATROBunga.Click
         Dim CMDD As New SqlCommand
         With CMDD
             .Connection = CONN.Open
@@ -576,7 +576,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub btnLogout_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnLogout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLogout.Click
         ' Logout is set before Close so it already holds True while the form is closing.
         Logout = True
         Close()
@@ -591,7 +591,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
         With CALDATRO_Transaksi_Per_Kolektor
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -601,7 +601,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         ReportType = "CALDATRO Daftar Nasabah"
         With Reports_General
             If Mode <> "Basic" Then
@@ -612,7 +612,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
         MsgBox("Silahkan Pilih Kolektor", MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
         With Find_Kolektor
             .Status = "CALDATRO Nasabah"
@@ -624,7 +624,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem17.Click
         Msg = MsgBox("Laporan Transaksi Tabungan Berjangka Dapat Dicetak Pada Transaksi Tabungan. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             With CALDATRO_Transaksi_List
@@ -637,7 +637,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem18.Click
         With CALDATRO_Transaksi_Per_Nasabah
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -647,7 +647,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click
         With CALDATRO_Transaksi_Per_User
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -657,7 +657,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
         Msg = MsgBox("Laporan Beban Bunga Bulanan Dapat Dicetak Pada Transaksi Bunga Bulanan. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             With CALDATRO_Transaksi_List
@@ -675,7 +675,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub AdministrasiKreditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AdministrasiKreditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdministrasiKreditToolStripMenuItem.Click
         With Administrasi_Kredit
             .MdiParent = Me
             .Show()
@@ -683,7 +683,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub KreditRekeningKoranToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KreditRekeningKoranToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKRK.Click
         With KRK_Nasabah_List
             .MdiParent = Me
             .Show()
@@ -691,7 +691,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub KreditBulananToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KreditBulananToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKreditBulanan.Click
         With PB_Nasabah_List
             If Mode <> "Basic" Then
                 .MdiParent = Me

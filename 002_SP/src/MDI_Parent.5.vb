@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class MDI_Parent
     Inherits System.Windows.Forms.Form
 
-    Private Sub TransaksiToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TransaksiToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKRKTrx.Click
         ' This is the form's default instance, so clicking the menu again reuses the open window
         ' instead of opening a second copy.
         With KRK_Transaksi_List
@@ -17,7 +17,7 @@ Partial Public Class MDI_Parent
     ''' already exist, it shows them in the transaction list instead of opening the interest screen
     ''' again.
     ''' </summary>
-    Private Sub ProsesBungaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProsesBungaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKRKBunga.Click
         Dim CMD As New SqlCommand
         With CMD
             .Connection = CONN.Open
@@ -90,7 +90,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PindahkanSaldoBulanLaluToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PindahkanSaldoBulanLaluToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKRKPindah.Click
         With KRK_Pemindahan_Saldo
             .MdiParent = Me
             .Show()
@@ -98,7 +98,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem30.Click
         With KRK_Transaksi_List
             ' The status must be set before the refresh, and the refresh must come before
             ' printing. Otherwise the report would print whatever rows the list held before.
@@ -111,7 +111,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem23.Click
         ' Reports_General reads the shared ReportType, so it must be set before Show. The last
         ' report menu clicked decides which report an open instance builds.
         ReportType = "KRK Daftar Nasabah"
@@ -122,7 +122,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem26.Click
         ' This report has no screen of its own. It is printed from the current-account transaction
         ' list, and that list opens only if the user answers Yes.
         Msg = MsgBox("Laporan Transaksi Dapat Dicetak Pada Transaksi Rekening Koran. Apakah Anda akan membukanya sekarang?", vbQuestion + vbYesNo)
@@ -136,7 +136,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem27.Click
         With KRK_Transaksi_Per_Nasabah
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -144,7 +144,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem29.Click
         With KRK_Transaksi_Per_User
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -152,7 +152,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SuratPeringatanToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SuratPeringatanToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuratPeringatanToolStripMenuItem1.Click
         With PB_Peringatan
             .MdiParent = Me
             .Show()
@@ -160,7 +160,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub CetakRekeningKoranToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CetakRekeningKoranToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CetakRekeningKoranToolStripMenuItem.Click
         With KRK_Rekening_Koran
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -168,7 +168,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuKRKTambahLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuKRKTambahLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKRKPerpanjang.Click
         With KRK_Perpanjang_List
             .MdiParent = Me
             .Show()
@@ -176,7 +176,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub NasabahJatuhTempoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NasabahJatuhTempoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NasabahJatuhTempoToolStripMenuItem.Click
         ReportType = "KRK Nasabah JT"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -185,7 +185,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub NasabahOverLimitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NasabahOverLimitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NasabahOverLimitToolStripMenuItem.Click
         ReportType = "KRK Nasabah Over Limit"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -194,7 +194,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub NasabahJatuhTempoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NasabahJatuhTempoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NasabahJatuhTempoToolStripMenuItem1.Click
         ReportType = "CALDATRO Nasabah JT"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -203,7 +203,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub CrossCheckTransaksiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CrossCheckTransaksiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCrossCek.Click
         With Cross_Cek
             .MdiParent = Me
             .Show()
@@ -211,7 +211,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarNasabahPeriodicToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNasabahPeriodicToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DaftarNasabahPeriodicToolStripMenuItem.Click
         With Periodic_Daftar_Nasabah
             ' One shared list screen serves every product. Status_Form chooses the product, and a
             ' later menu click switches an open instance to another product.
@@ -222,7 +222,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         With Periodic_Daftar_Nasabah
             .Status_Form = "KRK"
             .MdiParent = Me
@@ -231,7 +231,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem22.Click
         With Periodic_Daftar_Nasabah
             .Status_Form = "TBS"
             .MdiParent = Me
@@ -240,7 +240,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem24.Click
         With Periodic_Daftar_Nasabah
             .Status_Form = "CALDATRO"
             .MdiParent = Me
@@ -249,7 +249,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem28.Click
         With Periodic_Daftar_Nasabah
             .Status_Form = "TBJ"
             .MdiParent = Me
@@ -258,7 +258,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem31.Click
         With UbahPassword
             .MdiParent = Me
             .Show()
@@ -266,7 +266,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBJPerpanjang.Click
         With TBJ_Perpanjang
             .MdiParent = Me
             .Show()
@@ -274,7 +274,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCALDATROPerpanjang.Click
         With CALDATRO_Perpanjang
             .MdiParent = Me
             .Show()
@@ -282,7 +282,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPBPerpanjang.Click
         With PB_Perpanjang
             .MdiParent = Me
             .Show()
@@ -290,7 +290,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub GroupByKlasifikasiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupByKlasifikasiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupByKlasifikasiToolStripMenuItem.Click
         ReportType = "PB Tunggakan By Klasifikasi"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -299,7 +299,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PenutupanTabunganDenganKriteriaTertentuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PenutupanTabunganDenganKriteriaTertentuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBS_Tutup.Click
         ' Closing savings accounts by criteria needs edit rights. Without them the screen never
         ' opens.
         If Editing = False Then
@@ -314,7 +314,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PenutupanTabunganToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PenutupanTabunganToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PenutupanTabunganToolStripMenuItem.Click
         With TBS_Transaksi_List
             ' Status_Transaksi limits the list to closure transactions before the refresh and
             ' print run.
@@ -327,7 +327,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub AlokasiKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AlokasiKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAlokasi.Click
         With PB_Alokasi
             .MdiParent = Me
             .Show()
@@ -335,7 +335,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SektorKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SektorKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSektor.Click
         With PB_Sektor
             .MdiParent = Me
             .Show()
@@ -343,7 +343,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub WilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWilayah.Click
         With Wilayah
             ' Source tells the shared Wilayah screen which context opened it, so it has to be set
             ' before Show.
@@ -354,7 +354,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub GroupByWilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupByWilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupByWilayahToolStripMenuItem.Click
         ReportType = "PB Tunggakan By Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -363,7 +363,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem36.Click
         ReportType = "KRK Daftar Nasabah Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -372,7 +372,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarNasabahPerWilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNasabahPerWilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DaftarNasabahPerWilayahToolStripMenuItem.Click
         ReportType = "TBS Daftar Nasabah Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -381,7 +381,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem37.Click
         ReportType = "CALDATRO Daftar Nasabah Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -390,7 +390,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem38.Click
         ReportType = "TBJ Daftar Nasabah Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -399,10 +399,10 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub mnuLPB_Nasabah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuLPB_Nasabah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLPB_Nasabah.Click
     End Sub
 
-    Private Sub DaftarNasabahPerWilayahToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNasabahPerWilayahToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DaftarNasabahPerWilayahToolStripMenuItem1.Click
         ReportType = "PB Daftar Nasabah Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -411,7 +411,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DetailToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DetailToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailToolStripMenuItem1.Click
         ReportType = "PB Daftar Nasabah Sektor"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -420,7 +420,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DetailToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DetailToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailToolStripMenuItem2.Click
         ReportType = "PB Daftar Nasabah Alokasi"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -429,7 +429,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub RekapToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RekapToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RekapToolStripMenuItem1.Click
         ReportType = "PB Daftar Nasabah Sektor Rekap"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -438,7 +438,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub RekapToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RekapToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RekapToolStripMenuItem2.Click
         ReportType = "PB Daftar Nasabah Alokasi Rekap"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
@@ -447,15 +447,15 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SetupLaporanKegiatanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        With L_K
+    Private Sub SetupLaporanKegiatanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetupLK.Click
+        With SandiDalsatro
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
 
-    Private Sub InternalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InternalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InternalToolStripMenuItem.Click
         With Report_Accounting
             If Mode <> "Basic" Then .MdiParent = Me
             ' The accounting report starts at 1 January of the current year and ends today.
@@ -473,7 +473,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ResmiDinasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResmiDinasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResmiDinasToolStripMenuItem.Click
         With Report_Accounting
             If Mode <> "Basic" Then .MdiParent = Me
             ' For the official report only the start date is set, to today, and the end date keeps
@@ -489,7 +489,7 @@ Partial Public Class MDI_Parent
     ''' Reloads the date and time from the database server through ServerDate. A failure only shows
     ''' a message, so the previous date stays in use.
     ''' </summary>
-    Private Sub btnRefresh_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRefresh_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.ButtonClick
         Try
             Dim SD As New ServerDate
             SD.GetServerDateTime()
@@ -499,7 +499,7 @@ Partial Public Class MDI_Parent
         End Try
     End Sub
 
-    Private Sub mnuTBS_Pindah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTBS_Pindah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTBS_Pindah.Click
         With TBS_Pemindahan_Saldo
             .MdiParent = Me
             .Show()
@@ -507,7 +507,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ProsesJurnalHarianToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProsesJurnalHarianToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProsesJurnalHarianToolStripMenuItem.Click
         With Proses_Jurnal
             .MdiParent = Me
             .Show()
@@ -515,7 +515,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SetupKlasifikasiKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetupKlasifikasiKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetupKlasifikasi.Click
         With Klasifikasi
             .MdiParent = Me
             .Show()
@@ -523,7 +523,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub TabelPerhitunganTabunganBerjangkaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabelPerhitunganTabunganBerjangkaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCALDATROTabel.Click
         With CALDATRO_Tabel
             .MdiParent = Me
             .Show()
@@ -531,7 +531,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub KreditLunasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KreditLunasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KreditLunasToolStripMenuItem.Click
         With PB_Lunas
             .MdiParent = Me
             .Show()
@@ -539,7 +539,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ProsesLaporanKomparatifToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProsesLaporanKomparatifToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProsesLaporanKomparatifToolStripMenuItem.Click
         With Proses_Komparatif
             .MdiParent = Me
             .Show()
@@ -547,7 +547,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub SMSBlastToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SMSBlastToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SMSBlastToolStripMenuItem.Click
         With SMS_Blast
             .MdiParent = Me
             .Show()
@@ -555,7 +555,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub PerWilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PerWilayahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerWilayahToolStripMenuItem.Click
         Msg = MsgBox("Laporan Penerimaan Angsuran Dapat Dicetak Pada Daftar Transaksi Penerimaan Angsuran. Apakah Anda akan membukanya sekarang?", vbQuestion + vbYesNo)
         If Msg = vbYes Then
             With PB_Angsuran_List
@@ -569,7 +569,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub mnuLPB_Realisasi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuLPB_Realisasi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLPB_Realisasi.Click
         With PB_Realisasi
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()
@@ -577,7 +577,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub ToolStripMenuItem32_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem32_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem32.Click
         Msg = MsgBox("Laporan Transaksi Dapat Dicetak Pada Transaksi Rekening Koran. Apakah Anda akan membukanya sekarang?", vbQuestion + vbYesNo)
         If Msg = vbYes Then
             With KRK_Transaksi_List
@@ -590,7 +590,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub PerWilayahToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PerWilayahToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerWilayahToolStripMenuItem1.Click
         Msg = MsgBox("Laporan Transaksi Tabungan Dapat Dicetak Pada Transaksi Tabungan. Apakah Anda akan membukanya sekarang?", vbQuestion + vbYesNo)
         If Msg = vbYes Then
             With TBS_Transaksi_List
@@ -603,7 +603,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub PerWilayahToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PerWilayahToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerWilayahToolStripMenuItem2.Click
         Msg = MsgBox("Laporan Transaksi Tabungan Berjangka Dapat Dicetak Pada Transaksi Tabungan. Apakah Anda akan membukanya sekarang?", vbQuestion + vbYesNo)
         If Msg = vbYes Then
             With CALDATRO_Transaksi_List
@@ -614,7 +614,7 @@ Partial Public Class MDI_Parent
         End If
     End Sub
 
-    Private Sub KolektifPerKolektorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KolektifPerKolektorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KolektifPerKolektorToolStripMenuItem.Click
         With TBS_Transaksi_Per_Kolektor
             If Mode <> "Basic" Then .MdiParent = Me
             ' Source marks this as collective savings transactions. It is set before Show so the
@@ -625,7 +625,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub MasterDataSampahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MasterDataSampahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MasterDataSampahToolStripMenuItem.Click
         With BS_Sampah
             .MdiParent = Me
             .Show()
@@ -633,7 +633,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub MasterDataTabunganSampahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MasterDataTabunganSampahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MasterDataTabunganSampahToolStripMenuItem.Click
         With BS_Nasabah_List
             .MdiParent = Me
             .Show()
@@ -641,7 +641,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BankSampahmnuTransaksi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BankSampahmnuTransaksi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankSampahmnuTransaksi.Click
         With BS_Transaksi_List
             .MdiParent = Me
             .Show()
@@ -649,7 +649,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub DaftarNasabahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DaftarNasabahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DaftarNasabahToolStripMenuItem.Click
         ReportType = "BS Daftar Nasabah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me

@@ -6,7 +6,7 @@ Imports SP.Module_Report
 Partial Public Class MDI_Parent
     Inherits System.Windows.Forms.Form
 
-    Private Sub TransaksiToolStripMenuItem1_Click_2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TransaksiToolStripMenuItem1_Click_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransaksiToolStripMenuItem1.Click
         Msg = MsgBox("Laporan Transaksi Tabungan Dapat Dicetak Pada Transaksi Tabungan. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = MsgBoxResult.Yes Then
             With BS_Transaksi_List
@@ -25,7 +25,7 @@ Partial Public Class MDI_Parent
             Exit Sub
         End If
     End Sub
-    Private Sub TransaksiPerNasabahToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TransaksiPerNasabahToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransaksiPerNasabahToolStripMenuItem.Click
         With BS_Transaksi_Per_Nasabah
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -34,14 +34,14 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub mnuTBJPerubahan_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuTBJPerubahan_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTBJPerubahan.Click
         With TBJ_Perubahan_Bunga
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub KlasifikasiKreditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KlasifikasiKreditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KlasifikasiKreditToolStripMenuItem.Click
         With Periodic_Daftar_Nasabah
             ' Status_Form is set before Show so the customer list opens in its classification
             ' mode.
@@ -51,14 +51,14 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub DaftarInternetBankingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DaftarInternetBankingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaftarInternetBankingToolStripMenuItem.Click
         With Internet_Banking
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub RekapTransaksiKolektifToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RekapTransaksiKolektifToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RekapTransaksiKolektifToolStripMenuItem.Click
         With TBS_Transaksi_Per_Kolektor
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -70,35 +70,35 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub mnuJenisTBS_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuJenisTBS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJenisTBS.Click
         With TBS_Jenis
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub mnuSetupSandiNeraca_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuSetupSandiNeraca_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupSandiNeraca.Click
         With Sandi_Neraca
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub mnuSetupSandiRL_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuSetupSandiRL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupSandiRL.Click
         With Sandi_RL
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub mnuKelompok_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuKelompok_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuKelompok.Click
         With PB_Kelompok
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub ToolStripMenuItem34_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem34_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem34.Click
         ' ReportType is set before the shared report form is shown, because it selects which
         ' report Reports_General opens. Every report menu reuses Reports_General and differs only
         ' by this string.
@@ -111,7 +111,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub ToolStripMenuItem35_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem35_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem35.Click
         ReportType = "PB Daftar Nasabah Kelompok"
         With Reports_General
             If Mode <> "Basic" Then
@@ -121,14 +121,14 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub AutoDebetToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AutoDebetToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoDebetToolStripMenuItem.Click
         With CALDATRO_AutoDebet
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub InstallTelegramBOTToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InstallTelegramBOTToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InstallTelegramBOTToolStripMenuItem.Click
         Try
             ' Any failure to start the installer, such as a missing setup.exe under the Telegram
             ' folder, is swallowed with no message.
@@ -137,21 +137,21 @@ Partial Public Class MDI_Parent
 
         End Try
     End Sub
-    Private Sub PPOBToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PPOBToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PPOBToolStripMenuItem.Click
         With MoPul
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub TabunganBaruToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabunganBaruToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabunganBaruToolStripMenuItem.Click
         With TBS_Baru
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub mnuKolektor_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuKolektor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuKolektor.Click
         With Kolektors
             If Mode <> "Basic" Then
                 .MdiParent = Me
@@ -160,7 +160,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub PenarikanTabunganWajibToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PenarikanTabunganWajibToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles PenarikanTabunganWajibToolStripMenuItem.Click
         Msg = MsgBox("Laporan Pembayaran Tabungan Wajib Dapat Dicetak Pada Daftar Transaksi Tabungan Wajib. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = MsgBoxResult.Yes Then
             With TB_Header_List
@@ -177,7 +177,7 @@ Partial Public Class MDI_Parent
             Exit Sub
         End If
     End Sub
-    Private Sub DaftarSaldoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DaftarSaldoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaftarSaldoToolStripMenuItem.Click
         ReportType = "PB Tabungan Wajib"
         With Reports_General
             If Mode <> "Basic" Then
@@ -187,7 +187,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub SortByNoRekeningToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SortByNoRekeningToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortByNoRekeningToolStripMenuItem.Click
         ReportType = "PB Daftar Nasabah"
         With Reports_General
             If Mode <> "Basic" Then
@@ -197,7 +197,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub SortBySaldoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SortBySaldoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortBySaldoToolStripMenuItem.Click
         ReportType = "PB Daftar Nasabah By Saldo"
         With Reports_General
             If Mode <> "Basic" Then
@@ -207,7 +207,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub SortByNoRekeningToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SortByNoRekeningToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortByNoRekeningToolStripMenuItem1.Click
         ReportType = "TBS Daftar Nasabah"
         With Reports_General
             If Mode <> "Basic" Then
@@ -217,7 +217,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub SortBySaldoToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SortBySaldoToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortBySaldoToolStripMenuItem1.Click
         ReportType = "TBS Daftar Nasabah By Saldo"
         With Reports_General
             If Mode <> "Basic" Then
@@ -227,14 +227,14 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub NasabahUlangTahunToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NasabahUlangTahunToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NasabahUlangTahunToolStripMenuItem.Click
         With Nasabah_List_Ultah
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub RekapPerKolektorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RekapPerKolektorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RekapPerKolektorToolStripMenuItem.Click
         Msg = MsgBox("Laporan Penerimaan Angsuran Dapat Dicetak Pada Daftar Transaksi Penerimaan Angsuran. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = MsgBoxResult.Yes Then
             With PB_Angsuran_List
@@ -251,7 +251,7 @@ Partial Public Class MDI_Parent
             Exit Sub
         End If
     End Sub
-    Private Sub DetailPerKolektorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DetailPerKolektorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailPerKolektorToolStripMenuItem.Click
         Msg = MsgBox("Laporan Penerimaan Angsuran Dapat Dicetak Pada Daftar Transaksi Penerimaan Angsuran. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = MsgBoxResult.Yes Then
             With PB_Angsuran_List
@@ -268,7 +268,7 @@ Partial Public Class MDI_Parent
             Exit Sub
         End If
     End Sub
-    Private Sub ToolStripMenuItem39_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem39_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem39.Click
         ReportType = "PB Tunggakan By Kolektor"
         With Reports_General
             If Mode <> "Basic" Then
@@ -278,7 +278,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub CrystalReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CrystalReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CrystalReportToolStripMenuItem.Click
         ReportType = "PB Tagihan dan Pembayaran"
         With Reports_General
             If Mode <> "Basic" Then
@@ -288,7 +288,7 @@ Partial Public Class MDI_Parent
             .Focus()
         End With
     End Sub
-    Private Sub ExcelToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExcelToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExcelToolStripMenuItem.Click
         Dim fbd As New FolderBrowserDialog
         Dim result As DialogResult = fbd.ShowDialog()
         ' Cancelling the folder dialog exports nothing and leaves the cursor unchanged.
@@ -318,14 +318,14 @@ Partial Public Class MDI_Parent
             Cursor = Cursors.Default
         End If
     End Sub
-    Private Sub DaftarAktivaTetapToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DaftarAktivaTetapToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaftarAktivaTetapToolStripMenuItem.Click
         With Aktiva_List
             .MdiParent = Me
             .Show()
             .Focus()
         End With
     End Sub
-    Private Sub LogAktifitasMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LogAktifitasMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogAktifitasMenuItem.Click
         With Log_List
             .MdiParent = Me
             .Show()

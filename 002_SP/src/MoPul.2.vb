@@ -577,4 +577,293 @@ Partial Public Class MoPul
         SAVE_Trx("SAVE")
         GET_Reff()
     End Sub
+
+    Private Sub Save_Postpaid(ByVal dt As DataTable)
+        Dim Cmd As New SqlClient.SqlCommand
+        With Cmd
+            .Connection = CONN.Open()
+
+            For Each row As DataRow In dt.Rows
+                Dim LembarTagihan As Integer
+                Try
+                    LembarTagihan = Convert.ToInt16(row("lembar_tagihan"))
+                Catch ex As Exception
+                    LembarTagihan = 1
+                End Try
+                .Parameters.Clear()
+                .Parameters.AddWithValue("@ref_id", row("ref_id"))
+                .Parameters.AddWithValue("@tr_id", row("tr_id"))
+                .Parameters.AddWithValue("@code", row("code"))
+                .Parameters.AddWithValue("@hp", row("hp"))
+                .Parameters.AddWithValue("@tr_name", row("tr_name"))
+                .Parameters.AddWithValue("@period", row("period"))
+                .Parameters.AddWithValue("@nominal", row("nominal"))
+                .Parameters.AddWithValue("@admin", row("admin") + (My.Settings.PostpaidUpselling * LembarTagihan))
+                Try
+                    .Parameters.AddWithValue("@denda", row("denda"))
+                Catch ex As Exception
+                    .Parameters.AddWithValue("@denda", 0)
+                End Try
+                .Parameters.AddWithValue("@response_code", row("response_code"))
+                .Parameters.AddWithValue("@message", row("message"))
+                .Parameters.AddWithValue("@price", row("price") + (My.Settings.PostpaidUpselling * LembarTagihan))
+                .Parameters.AddWithValue("@selling_price", row("selling_price") + (My.Settings.PostpaidUpselling * LembarTagihan))
+                .Parameters.AddWithValue("@lembar_tagihan", LembarTagihan)
+                Dim bayar As String
+                Try
+                    bayar = row("datetime")
+                    .Parameters.AddWithValue("@tgl_bayar", Today.Date.ToString("yyyy-MM-dd"))
+                Catch ex As Exception
+                    .Parameters.AddWithValue("@tgl_bayar", "")
+                End Try
+                Try
+                    .Parameters.AddWithValue("@noref", row("noref"))
+                Catch ex As Exception
+                    .Parameters.AddWithValue("@noref", "")
+                End Try
+                .Parameters.AddWithValue("@tgl_inquiry", Today.Date)
+                .CommandText = "IF EXISTS (SELECT * FROM MoPulPostpaid WHERE ref_id=@ref_id) BEGIN UPDATE MoPulPostpaid SET tr_id=@tr_id,code=@code,hp=@hp," &
+                                "tr_name=@tr_name,period=@period,nominal=@nominal,admin=@admin,denda=@denda,response_code=@response_code,message=@message," &
+                                "price=@price,selling_price=@selling_price,lembar_tagihan=@lembar_tagihan,tgl_bayar=@tgl_bayar,noref=@noref " &
+                                "WHERE ref_id=@ref_id End Else INSERT INTO MoPulPostpaid VALUES(@tr_id,@code,@hp,@tr_name,@period,@nominal,@admin,@denda,@ref_id," &
+                                "@response_code,@message,@price,@selling_price,@lembar_tagihan,@tgl_bayar,@noref,@tgl_inquiry,'')"
+                .ExecuteNonQuery()
+            Next
+        End With
+
+    End Sub
+
+    Private Sub Save_Empty_Postpaid()
+        Dim Cmd As New SqlClient.SqlCommand
+        With Cmd
+            .Connection = CONN.Open()
+            .Parameters.Clear()
+            .Parameters.AddWithValue("@ref_id", txtReff_ID_Postpaid.Text)
+            .Parameters.AddWithValue("@tr_id", "")
+            .Parameters.AddWithValue("@code", cboTipe.Text)
+            .Parameters.AddWithValue("@hp", txtNumber.Text)
+            .Parameters.AddWithValue("@tr_name", "")
+            .Parameters.AddWithValue("@period", "")
+            .Parameters.AddWithValue("@nominal", 0)
+            .Parameters.AddWithValue("@admin", 0)
+            .Parameters.AddWithValue("@denda", 0)
+            .Parameters.AddWithValue("@response_code", "11")
+            .Parameters.AddWithValue("@message", "DUPLICATE REFF_ID")
+            .Parameters.AddWithValue("@price", 0)
+            .Parameters.AddWithValue("@selling_price", 0)
+            .Parameters.AddWithValue("@lembar_tagihan", 0)
+            .Parameters.AddWithValue("@tgl_bayar", "")
+            .Parameters.AddWithValue("@noref", "")
+            .Parameters.AddWithValue("@tgl_inquiry", Date.Today.Date)
+
+            .CommandText = "IF EXISTS (SELECT * FROM MoPulPostpaid WHERE ref_id=@ref_id) BEGIN UPDATE MoPulPostpaid SET tr_id=@tr_id,code=@code,hp=@hp," &
+                            "tr_name=@tr_name,period=@period,nominal=@nominal,admin=@admin,denda=@denda,response_code=@response_code,message=@message," &
+                            "price=@price,selling_price=@selling_price,lembar_tagihan=@lembar_tagihan,tgl_bayar=@tgl_bayar,noref=@noref " &
+                            "WHERE ref_id=@ref_id End Else INSERT INTO MoPulPostpaid VALUES(@tr_id,@code,@hp,@tr_name,@period,@nominal,@admin,@denda,@ref_id," &
+                            "@response_code,@message,@price,@selling_price,@lembar_tagihan,@tgl_bayar,@noref,@tgl_inquiry,'')"
+            .ExecuteNonQuery()
+
+        End With
+
+    End Sub
+    Sub GET_Reff_Inquiry()
+        Dim Numbering As String
+        Dim C_Num As Integer
+        Dim CmdMaxNum As New SqlClient.SqlCommand("SELECT MAX([Ref_ID]) AS MaxID FROM MoPulPostpaid " & "WHERE Ref_ID LIKE @Prefix + '%'", CONN.Open)
+        CmdMaxNum.Parameters.AddWithValue("@Prefix", My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Today, "yyMMdd"))
+        Dim lastdigit
+        lastdigit = CmdMaxNum.ExecuteScalar
+        If lastdigit Is DBNull.Value Then
+            C_Num = 1
+            Numbering = 1
+        Else
+            C_Num = lastdigit.Remove(0, 8)
+            C_Num = C_Num + 1
+            Numbering = C_Num.ToString
+        End If
+        Dim Nol As String
+        Dim ID As Integer = Numbering.Length
+        If ID = 1 Then
+            Nol = "000"
+        ElseIf ID = 2 Then
+            Nol = "00"
+        ElseIf ID = 3 Then
+            Nol = "0"
+        ElseIf ID = 4 Then
+            Nol = ""
+        End If
+        Dim Hasil As String = My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Date.Today, "yyMMdd") & Nol & C_Num.ToString
+        txtReff_ID_Postpaid.Text = Hasil
+    End Sub
+
+    Private Function Inquiry_Postpaid(ByVal CODE As String)
+        Dim Reff_ID As String = txtReff_ID_Postpaid.Text
+        Using md5Hash As MD5 = MD5.Create()
+
+            Dim sourceString As String
+            sourceString = username & pass & Reff_ID
+            signature = GetMd5Hash(md5Hash, sourceString)
+        End Using
+
+        Dim xml_header As String
+        xml_header = "<?xml version=""1.0""?>" & vbNewLine
+        xml_header = xml_header & "<mp>" & vbNewLine
+
+        Dim xml_value_commands As String
+        xml_value_commands = "<commands>inq-pasca</commands>" & vbNewLine
+
+        Dim xml_value_username As String
+        xml_value_username = "<username>" & username & "</username>" & vbNewLine
+
+        Dim xml_value_code As String
+        xml_value_code = "<code>" & CODE & "</code>" & vbNewLine
+
+        Dim xml_value_hp As String
+        xml_value_hp = "<hp>" & txtNumber.Text & "</hp>" & vbNewLine
+
+        Dim xml_value_ref_id As String
+        xml_value_ref_id = "<ref_id>" & Reff_ID & "</ref_id>" & vbNewLine
+
+        Dim xml_value_sign As String
+        xml_value_sign = "<sign>" & signature & "</sign>" & vbNewLine
+
+        Dim xml_value_month As String
+        xml_value_month = "<month>1</month>" & vbNewLine
+
+        Dim xml_footer As String
+        xml_footer = "</mp>"
+        Dim xml_submit As String
+        xml_submit = xml_header & xml_value_commands & xml_value_username & xml_value_code & xml_value_hp & xml_value_ref_id & xml_value_sign & xml_value_month & xml_footer
+
+        Try
+            'Create a new request
+            Dim request As HttpWebRequest = HttpWebRequest.Create(URL_Bill)
+
+            'Send the data via post method
+            Dim postString As String = xml_submit
+            Dim postData As Byte() = Encoding.ASCII.GetBytes(postString)
+
+            request.Method = "POST"
+            request.ContentType = "application/xml"
+            request.ContentLength = postData.Length
+
+            'your request timeout
+            'default : 100 seconds (100000 milliseconds)
+            request.Timeout = 30000
+
+            Using requestStream As Stream = request.GetRequestStream()
+                requestStream.Write(postData, 0, postData.Length)
+            End Using
+
+            ' Get Response
+            Dim response As HttpWebResponse = request.GetResponse()
+
+            'Get result
+            doc = New XmlDocument()
+
+            Dim xmlReader As XmlTextReader = Nothing
+
+            xmlReader = New XmlTextReader(response.GetResponseStream())
+            doc.Load(xmlReader)
+
+            GET_Inquiry_Result(CODE)
+
+        Catch ex As Exception
+            InquiryResult = Nothing
+            RTBResponse.Text = "KONEKSI ERROR"
+        End Try
+        
+        Return InquiryResult
+    End Function
+    Private Sub GET_Inquiry_Result(ByVal CODE As String)
+        response_code = doc.DocumentElement.GetElementsByTagName("response_code")(0).InnerText.ToString
+        If response_code = 0 Then
+            tr_id = doc.DocumentElement.GetElementsByTagName("tr_id")(0).InnerText.ToString
+
+            Dim myReader As New XmlNodeReader(doc)
+            Dim myXML As New DataSet()
+            myXML.ReadXml(myReader)
+            InquiryResult = myXML.Tables(0)
+
+            Save_Postpaid(myXML.Tables(0))
+
+
+            With Postpaid_Result
+                .MdiParent = MDI_Parent
+                .CODE = doc.DocumentElement.GetElementsByTagName("code")(0).InnerText.ToString
+                .Text = "INQUIRY " & cboTipe.Text
+                .str_id = tr_id
+                .Show()
+                .BringToFront()
+                .Read_MoPulPostpaid(tr_id, txtReff_ID_Postpaid.Text)
+            End With
+
+        Else
+            Try
+                tr_id = doc.DocumentElement.GetElementsByTagName("tr_id")(0).InnerText.ToString
+            Catch ex As Exception
+                tr_id = ""
+            End Try
+            Dim CekRowes() As DataRow
+            CekRowes = dtResponse.Select("Code='" & response_code & "'")
+            For Each r As DataRow In CekRowes
+                Result = r("Description") & vbNewLine & "Status : " & r("Status")
+            Next
+            RTBResponse.Text = Result
+            'REff_ID Duplicate, maka generate yang baru
+            If response_code = "11" Then
+                Save_Empty_Postpaid()
+                GET_Reff_Inquiry()
+            End If
+
+        End If
+
+    End Sub
+
+    Private Sub btnNewReff_ID_Postpaid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewReff_ID_Postpaid.Click
+        Save_Empty_Postpaid()
+        GET_Reff_Inquiry()
+
+    End Sub
+
+    Private Sub Mopul_Load()
+        Me.Cursor = Cursors.Default
+
+        GET_Reff()
+        GET_Reff_Inquiry()
+        txtNumber.Select()
+
+        If My.Settings.PPOB_DevMode = False Then
+            username = My.Settings.MoPulUser
+            pass = My.Settings.MoPulKey
+            URL = "http://203.0.113.10:8003/v1/legacy/index"
+            URL_Bill = "http://203.0.113.10:8999/api/v1/bill/check"
+        Else
+            username = "YOUR_DEV_USERNAME"
+            pass = "YOUR_DEV_API_KEY"
+
+            URL = "https://testprepaid.mobilepulsa.net/v1/legacy/index"
+            URL_Bill = "https://testpostpaid.mobilepulsa.net/api/v1/bill/check"
+        End If
+
+        cboTipe.SelectedIndex = 0
+        Create_Response_Dataset()
+
+        With cboCaraBayar
+            .Items.Clear()
+            .Items.Add("Kas")
+            .Items.Add("Tabungan")
+            .SelectedItem = cboCaraBayar.Items.Item(0)
+        End With
+
+    End Sub
+
+    Sub Create_Response_Dataset()
+        Dim strSelect As String = "SELECT * FROM MoPulPostpaidResponse"
+        Dim adapter As New SqlClient.SqlDataAdapter(strSelect, CONN.Open)
+        Dim ds As New DataSet
+        adapter.Fill(ds, "ResponseCode")
+        dtResponse = ds.Tables(0)
+
+    End Sub
 End Class

@@ -4,10 +4,6 @@ Imports CrystalDecisions.Shared
 Partial Public Class Reports_General
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnPrint_Click(sender As System.Object, e As System.EventArgs)
-        cryRpt.PrintToPrinter(1, False, 1, 0)
-    End Sub
-
     Private Sub btnTutup_Click(sender As System.Object, e As System.EventArgs) Handles btnTutup.Click
         Me.Close()
     End Sub

@@ -257,6 +257,200 @@ Partial Public Class Settings
     Private Sub btnTutup_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
+    ''' <summary>
+    ''' Writes every control back to where SELECT_Settings read it from: My.Settings, the My_Setting
+    ''' row and the SMS port of System. The new background and layout are shown at once.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Try
+            If Not FormColor.IsEmpty Then My.Settings.FormColour = FormColor
+            My.Settings.BckImage = txtBackImage.Text
+            My.Settings.Mode = cboMode.Text
+            My.Settings.Layout = cboLayout.Text
+            My.Settings.Data_Awal = cboDataAwal.Text
+            My.Settings.PB_Perhitungan_Denda = cboAngsur.Text
+            My.Settings.ESC_Command = cboESC_Command.Text
+            My.Settings.Alamat = txtAlamat.Text
+            My.Settings.Kota = txtKota.Text
+            My.Settings.Provinsi = txtProvinsi.Text
+            My.Settings.Pekerjaan = txtPekerjaan.Text
+            My.Settings.Agama = txtAgama.Text
+            My.Settings.Auto_Print = chkPrint.Checked
+            My.Settings.Backup = txtBackup.Text
+            My.Settings.Send_SMS = chkSMS.Checked
+            My.Settings.TBS_Bunga = CDec(txtTBS_Bunga.Text)
+            My.Settings.TBS_Saldo_Minimum_Bunga = CDec(txtTBS_Min_Bunga.Text)
+            My.Settings.TBS_Saldo_Minimum = CDec(txtTBS_Min_Saldo.Text)
+            My.Settings.TBS_Administrasi = CDec(txtTbs_Administrasi.Text)
+            My.Settings.PB_Denda = CDec(txtPBDenda.Text)
+            My.Settings.Toleransi = txtPBToleransi.Text
+            My.Settings.PB_BM = CDec(txtPBBM.Text)
+            My.Settings.PB_BT = CDec(txtPBBT.Text)
+            My.Settings.TBJ_Bunga = CDec(txtTBJBunga.Text)
+            My.Settings.AutoNum = chkAutoNum.Checked
+            My.Settings.KodeCabang = txtKodeCabang.Text
+            My.Settings.IDKomputer = txtIDKomputer.Text
+            My.Settings.Pusat = chkPusat.Checked
+            My.Settings.AutoUpdate = chkAutoUpdate.Checked
+            My.Settings.KRK_Bunga = CDec(txtKRK_Bunga.Text)
+            My.Settings.KRK_Bunga_Giro = CDec(txtKRK_Bunga_Giro.Text)
+            My.Settings.KRK_Pajak_Giro = CDec(txtKRK_Pajak.Text)
+            My.Settings.KRK_Adm = CDec(txtKRK_Adm.Text)
+            My.Settings.Pembulatan = cboPembulatan.Text
+            My.Settings.CALDATROPerhitunganBunga = cboCALDATROPerhitunganBunga.Text
+            My.Settings.CALDATROPembulatan = chkCALDATROPembulatan.Checked
+            My.Settings.Printer_Passbook = cboPrinterPassbook.Text
+            My.Settings.TBS_Baris = txtTBSBaris.Text
+            My.Settings.CALDATRO_Baris = txtCALDATROBaris.Text
+            My.Settings.PB_Baris = txtPBBaris.Text
+            My.Settings.Bank_Sampah = chkBankSampah.Checked
+            My.Settings.TBS_SMS_Min = CDec(txtTBS_SMS_Min.Text)
+            My.Settings.TBS_Splited = CDec(txtTBS_Splited.Text)
+            My.Settings.XMPP_Auth = chkXMPP_Auth.Checked
+            My.Settings.JID_Sender = txtJID_Sender.Text
+            My.Settings.JID_Password = txtJID_Password.Text
+            My.Settings.JID_Reciever = txtJID_Reciever.Text
+            My.Settings.PPOB_DevMode = chkPPOB_DevMode.Checked
+            My.Settings.MoPulUser = txtMoPulUser.Text
+            My.Settings.MoPulKey = txtMoPulKey.Text
+            My.Settings.PostpaidUpselling = CDec(txtPostpaidUpselling.Text)
+            My.Settings.PLNUpselling = CDec(txtPLNUpselling.Text)
+            My.Settings.PulsaUpselling = CDec(txtPulsaUpselling.Text)
+            My.Settings.PrinterPPOB = cboPrinterPPOB.Text
+            My.Settings.PrinterPPOB_CPL = txtPrinterPPOB_CPL.Text
+            My.Settings.PPOBAutostart = chkAutoStart.Checked
+            My.Settings.PPOBAutoCut = chkAutoCut.Checked
+            My.Settings.BPD_VA = txtBPD_VA.Text
+            My.Settings.BPD_HashKey = txtBPD_HashKey.Text
+            My.Settings.BPD_ByAntarRek = CDec(txtBPD_ByAntarRek.Text)
+            My.Settings.BPD_ByAntarBank = CDec(txtBPD_ByAntarBank.Text)
+            My.Settings.BPD_TransferLimit = CDec(txtBPD_TransferLimit.Text)
+
+            Dim cmd As New SqlClient.SqlCommand
+            With cmd
+                .Connection = CONN.Open
+                .CommandText = "UPDATE My_Setting SET PB_Denda=@PB_Denda, TBS_Saldo_Minimum=@TBS_Saldo_Minimum, PB_Perhitungan_Denda=@PB_Perhitungan_Denda, " & _
+                    "Toleransi=@Toleransi, TBS_Saldo_Minimum_Bunga=@TBS_Saldo_Minimum_Bunga, Pembulatan=@Pembulatan, CALDATROPerhitunganBunga=@CALDATROPerhitunganBunga, " & _
+                    "CALDATROPembulatan=@CALDATROPembulatan, SMS=@SMS, TBS_Splited=@TBS_Splited, TBS_SMS_Min=@TBS_SMS_Min, TBS_Pajak_Min=@TBS_Pajak_Min, " & _
+                    "TBS_Pajak=@TBS_Pajak, TBJ_Pajak=@TBJ_Pajak, PB_Otorisasi=@PB_Otorisasi, KRK_Otorisasi=@KRK_Otorisasi, TBS_Otorisasi=@TBS_Otorisasi, " & _
+                    "TBJ_Otorisasi=@TBJ_Otorisasi, CALDATRO_Otorisasi=@CALDATRO_Otorisasi, TBJ_Pajak_Min=@TBJ_Pajak_Min, MoPulUser=@MoPulUser, MoPulKey=@MoPulKey, " & _
+                    "PostpaidUpselling=@PostpaidUpselling, PLNUpselling=@PLNUpselling, PulsaUpselling=@PulsaUpselling, BPD_VA=@BPD_VA, BPD_HashKey=@BPD_HashKey, " & _
+                    "BPD_ByAntarRek=@BPD_ByAntarRek, BPD_ByAntarBank=@BPD_ByAntarBank, BPD_TransferLimit=@BPD_TransferLimit"
+                .Parameters.AddWithValue("@PB_Denda", My.Settings.PB_Denda)
+                .Parameters.AddWithValue("@TBS_Saldo_Minimum", My.Settings.TBS_Saldo_Minimum)
+                .Parameters.AddWithValue("@PB_Perhitungan_Denda", My.Settings.PB_Perhitungan_Denda)
+                .Parameters.AddWithValue("@Toleransi", My.Settings.Toleransi)
+                .Parameters.AddWithValue("@TBS_Saldo_Minimum_Bunga", My.Settings.TBS_Saldo_Minimum_Bunga)
+                .Parameters.AddWithValue("@Pembulatan", My.Settings.Pembulatan)
+                .Parameters.AddWithValue("@CALDATROPerhitunganBunga", My.Settings.CALDATROPerhitunganBunga)
+                .Parameters.AddWithValue("@CALDATROPembulatan", My.Settings.CALDATROPembulatan)
+                .Parameters.AddWithValue("@SMS", My.Settings.Send_SMS)
+                .Parameters.AddWithValue("@TBS_Splited", My.Settings.TBS_Splited)
+                .Parameters.AddWithValue("@TBS_SMS_Min", My.Settings.TBS_SMS_Min)
+                .Parameters.AddWithValue("@TBS_Pajak_Min", CDec(txtTBS_Pajak_Min.Text))
+                .Parameters.AddWithValue("@TBS_Pajak", CDec(txtTBS_Pajak.Text))
+                .Parameters.AddWithValue("@TBJ_Pajak", CDec(txtTBJ_Pajak.Text))
+                .Parameters.AddWithValue("@PB_Otorisasi", CDec(txtPB_Otorisasi.Text))
+                .Parameters.AddWithValue("@KRK_Otorisasi", CDec(txtKRK_Otorisasi.Text))
+                .Parameters.AddWithValue("@TBS_Otorisasi", CDec(txtTBS_Otorisasi.Text))
+                .Parameters.AddWithValue("@TBJ_Otorisasi", CDec(txtTBJ_Otorisasi.Text))
+                .Parameters.AddWithValue("@CALDATRO_Otorisasi", CDec(txtCALDATRO_Otorisasi.Text))
+                .Parameters.AddWithValue("@TBJ_Pajak_Min", CDec(txtTBJ_Pajak_Min.Text))
+                .Parameters.AddWithValue("@MoPulUser", My.Settings.MoPulUser)
+                .Parameters.AddWithValue("@MoPulKey", My.Settings.MoPulKey)
+                .Parameters.AddWithValue("@PostpaidUpselling", My.Settings.PostpaidUpselling)
+                .Parameters.AddWithValue("@PLNUpselling", My.Settings.PLNUpselling)
+                .Parameters.AddWithValue("@PulsaUpselling", My.Settings.PulsaUpselling)
+                .Parameters.AddWithValue("@BPD_VA", My.Settings.BPD_VA)
+                .Parameters.AddWithValue("@BPD_HashKey", My.Settings.BPD_HashKey)
+                .Parameters.AddWithValue("@BPD_ByAntarRek", My.Settings.BPD_ByAntarRek)
+                .Parameters.AddWithValue("@BPD_ByAntarBank", My.Settings.BPD_ByAntarBank)
+                .Parameters.AddWithValue("@BPD_TransferLimit", My.Settings.BPD_TransferLimit)
+                .ExecuteNonQuery()
+                .Parameters.Clear()
+                .CommandText = "UPDATE System SET Port_SMS=@Port_SMS"
+                .Parameters.AddWithValue("@Port_SMS", txtSMS_Port.Text)
+                .ExecuteNonQuery()
+            End With
+            CONN.Close()
+            My.Settings.Save()
+            MDI_Parent.Change_Image()
+            MsgBox("Setting Tersimpan", MsgBoxStyle.Information)
+        Catch ex As Exception
+            CONN.Close()
+            MsgBox("ERROR Save Setting " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Picks the form colour; it is kept by btnSave.
+    ''' </summary>
+    Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor.Click
+        Dim Dialog As New ColorDialog
+        Dialog.Color = Me.BackColor
+        If Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            FormColor = Dialog.Color
+            Me.BackColor = FormColor
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Picks the backup folder.
+    ''' </summary>
+    Private Sub btnOpen2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen2.Click
+        Dim Dialog As New FolderBrowserDialog
+        Dialog.SelectedPath = txtBackup.Text
+        If Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then txtBackup.Text = Dialog.SelectedPath
+    End Sub
+
+    ''' <summary>
+    ''' Picks the background image of the main window.
+    ''' </summary>
+    Private Sub btnOpen3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen3.Click
+        OpenFileDialog.Filter = "Image Files|*.jpg;*.jpeg;*.png;*.bmp;*.gif|All Files|*.*"
+        If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then txtBackImage.Text = OpenFileDialog.FileName
+    End Sub
+
+    ''' <summary>
+    ''' Shows the chosen layout on the main window's background at once.
+    ''' </summary>
+    Private Sub cboLayout_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLayout.SelectedIndexChanged
+        Select Case cboLayout.Text
+            Case "Stretch" : MDI_Parent.BackgroundImageLayout = ImageLayout.Stretch
+            Case "Center" : MDI_Parent.BackgroundImageLayout = ImageLayout.Center
+            Case Else : MDI_Parent.BackgroundImageLayout = ImageLayout.Tile
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The SMS templates and the SMS minimum only matter while SMS receipts are sent.
+    ''' </summary>
+    Private Sub chkSMS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSMS.CheckedChanged
+        btnFSMS.Enabled = chkSMS.Checked
+        txtTBS_SMS_Min.Enabled = chkSMS.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Opens the SMS template editor.
+    ''' </summary>
+    Private Sub btnFSMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFSMS.Click
+        With F_SMS
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Opens the tiered savings interest table.
+    ''' </summary>
+    Private Sub btnBungaBertingkat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBungaBertingkat.Click
+        With TBS_BungaBertingkat
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
+            .Show()
+            .Focus()
+        End With
+    End Sub
 #End Region
 
 #Region "Load"

@@ -1,0 +1,239 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class BS_Sampah
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BS_Sampah))
+        Me.DG = New System.Windows.Forms.DataGridView()
+        Me.btnHapus = New System.Windows.Forms.Button()
+        Me.btnTutup = New System.Windows.Forms.Button()
+        Me.btnSimpan = New System.Windows.Forms.Button()
+        Me.btnBatal = New System.Windows.Forms.Button()
+        Me.txtKode = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtNama = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtH_Beli = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.txtSatuan = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        CType(Me.DG, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'DG
+        '
+        Me.DG.AllowUserToAddRows = False
+        Me.DG.AllowUserToDeleteRows = False
+        Me.DG.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.DG.BackgroundColor = System.Drawing.SystemColors.Window
+        Me.DG.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DG.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.DG.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.DG.Location = New System.Drawing.Point(0, 182)
+        Me.DG.Name = "DG"
+        Me.DG.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DG.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DG.Size = New System.Drawing.Size(370, 276)
+        Me.DG.TabIndex = 12
+        '
+        'btnHapus
+        '
+        Me.btnHapus.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnHapus.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnHapus.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnHapus.ForeColor = System.Drawing.Color.Black
+        Me.btnHapus.Image = CType(resources.GetObject("btnHapus.Image"), System.Drawing.Image)
+        Me.btnHapus.Location = New System.Drawing.Point(232, 136)
+        Me.btnHapus.Name = "btnHapus"
+        Me.btnHapus.Size = New System.Drawing.Size(60, 39)
+        Me.btnHapus.TabIndex = 6
+        Me.btnHapus.Text = "&Hapus"
+        Me.btnHapus.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnHapus.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnHapus.UseVisualStyleBackColor = True
+        '
+        'btnTutup
+        '
+        Me.btnTutup.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnTutup.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnTutup.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnTutup.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnTutup.ForeColor = System.Drawing.Color.Black
+        Me.btnTutup.Image = CType(resources.GetObject("btnTutup.Image"), System.Drawing.Image)
+        Me.btnTutup.Location = New System.Drawing.Point(298, 136)
+        Me.btnTutup.Name = "btnTutup"
+        Me.btnTutup.Size = New System.Drawing.Size(60, 39)
+        Me.btnTutup.TabIndex = 7
+        Me.btnTutup.Text = "&Tutup"
+        Me.btnTutup.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnTutup.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnTutup.UseVisualStyleBackColor = True
+        '
+        'btnSimpan
+        '
+        Me.btnSimpan.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnSimpan.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnSimpan.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSimpan.ForeColor = System.Drawing.Color.Black
+        Me.btnSimpan.Image = CType(resources.GetObject("btnSimpan.Image"), System.Drawing.Image)
+        Me.btnSimpan.Location = New System.Drawing.Point(100, 136)
+        Me.btnSimpan.Name = "btnSimpan"
+        Me.btnSimpan.Size = New System.Drawing.Size(60, 39)
+        Me.btnSimpan.TabIndex = 4
+        Me.btnSimpan.Text = "Simpan"
+        Me.btnSimpan.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnSimpan.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnSimpan.UseVisualStyleBackColor = True
+        '
+        'btnBatal
+        '
+        Me.btnBatal.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnBatal.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnBatal.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnBatal.ForeColor = System.Drawing.Color.Black
+        Me.btnBatal.Image = CType(resources.GetObject("btnBatal.Image"), System.Drawing.Image)
+        Me.btnBatal.Location = New System.Drawing.Point(166, 136)
+        Me.btnBatal.Name = "btnBatal"
+        Me.btnBatal.Size = New System.Drawing.Size(60, 39)
+        Me.btnBatal.TabIndex = 5
+        Me.btnBatal.Text = "&Batal"
+        Me.btnBatal.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnBatal.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnBatal.UseVisualStyleBackColor = True
+        '
+        'txtKode
+        '
+        Me.txtKode.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.txtKode.Location = New System.Drawing.Point(100, 12)
+        Me.txtKode.Name = "txtKode"
+        Me.txtKode.Size = New System.Drawing.Size(258, 25)
+        Me.txtKode.TabIndex = 0
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(67, 17)
+        Me.Label1.TabIndex = 100
+        Me.Label1.Text = "Kode"
+        '
+        'txtNama
+        '
+        Me.txtNama.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.txtNama.Location = New System.Drawing.Point(100, 43)
+        Me.txtNama.Name = "txtNama"
+        Me.txtNama.Size = New System.Drawing.Size(258, 25)
+        Me.txtNama.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label2.Location = New System.Drawing.Point(12, 46)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(67, 17)
+        Me.Label2.TabIndex = 101
+        Me.Label2.Text = "Nama"
+        '
+        'txtH_Beli
+        '
+        Me.txtH_Beli.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.txtH_Beli.Location = New System.Drawing.Point(100, 74)
+        Me.txtH_Beli.Name = "txtH_Beli"
+        Me.txtH_Beli.Size = New System.Drawing.Size(258, 25)
+        Me.txtH_Beli.TabIndex = 2
+        Me.txtH_Beli.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label3.Location = New System.Drawing.Point(12, 77)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(67, 17)
+        Me.Label3.TabIndex = 102
+        Me.Label3.Text = "Harga Beli"
+        '
+        'txtSatuan
+        '
+        Me.txtSatuan.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.txtSatuan.Location = New System.Drawing.Point(100, 105)
+        Me.txtSatuan.Name = "txtSatuan"
+        Me.txtSatuan.Size = New System.Drawing.Size(258, 25)
+        Me.txtSatuan.TabIndex = 3
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Label4.Location = New System.Drawing.Point(12, 108)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(67, 17)
+        Me.Label4.TabIndex = 103
+        Me.Label4.Text = "Satuan"
+        '
+        'BS_Sampah
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnTutup
+        Me.ClientSize = New System.Drawing.Size(370, 458)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.txtSatuan)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtH_Beli)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtNama)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtKode)
+        Me.Controls.Add(Me.btnBatal)
+        Me.Controls.Add(Me.btnSimpan)
+        Me.Controls.Add(Me.btnTutup)
+        Me.Controls.Add(Me.btnHapus)
+        Me.Controls.Add(Me.DG)
+        Me.Name = "BS_Sampah"
+        Me.Text = "Sampah"
+        CType(Me.DG, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents DG As System.Windows.Forms.DataGridView
+    Friend WithEvents btnHapus As System.Windows.Forms.Button
+    Friend WithEvents btnTutup As System.Windows.Forms.Button
+    Friend WithEvents btnSimpan As System.Windows.Forms.Button
+    Friend WithEvents btnBatal As System.Windows.Forms.Button
+    Friend WithEvents txtKode As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtNama As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtH_Beli As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtSatuan As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,3 @@
+CREATE TABLE CALDATRO_Jenis (
+    Jenis nvarchar(50) NOT NULL PRIMARY KEY
+)

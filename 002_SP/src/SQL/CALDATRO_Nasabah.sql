@@ -1,0 +1,20 @@
+CREATE TABLE CALDATRO_Nasabah (
+    No_Rek nvarchar(50) NOT NULL PRIMARY KEY,
+    No_ID nvarchar(50) NULL,
+    Jenis nvarchar(50) NULL,
+    Suku_Bunga decimal(18,2) NULL,
+    Tgl_Buka datetime NULL,
+    JW int NULL,
+    JT datetime NULL,
+    Premi money NULL,
+    Penalti money NULL,
+    Saldo_Awal money NULL,
+    Jurnal_ID nvarchar(50) NULL,
+    Data_Lama bit NULL,
+    Aktif bit NULL,
+    Kolektor nvarchar(50) NULL,
+    Kas_ID nvarchar(50) NULL,
+    TBS_Rek nvarchar(50) NULL,
+    Bunga_Lalu bit NOT NULL DEFAULT 0,
+    Bunga_B1 bit NOT NULL DEFAULT 0
+)

@@ -1,0 +1,23 @@
+CREATE TABLE KRK_Nasabah (
+    No_Rek nvarchar(50) NOT NULL PRIMARY KEY,
+    No_ID nvarchar(50) NULL,
+    Nama nvarchar(100) NULL,
+    Suku_Bunga decimal(18,2) NULL,
+    Bunga_Giro decimal(18,2) NULL,
+    Tgl_Buka datetime NULL,
+    JW int NULL,
+    JT datetime NULL,
+    [Limit] money NULL,
+    Adm money NULL,
+    Materai money NULL,
+    Saldo_Awal money NULL,
+    Jaminan nvarchar(200) NULL,
+    No_PK nvarchar(50) NULL,
+    Data_Lama bit NULL,
+    Aktif bit NULL,
+    Jurnal_ID nvarchar(50) NULL,
+    Notaris numeric(18,2) NOT NULL DEFAULT 0,
+    Asuransi numeric(18,2) NOT NULL DEFAULT 0,
+    Kas_ID nvarchar(50) NULL,
+    Sektor nvarchar(50) NULL
+)

@@ -1,0 +1,4 @@
+CREATE TABLE MoPulPostpaidResponse (
+    Code nvarchar(10) NULL,
+    Message nvarchar(200) NULL
+)

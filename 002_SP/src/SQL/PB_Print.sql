@@ -1,0 +1,12 @@
+CREATE TABLE PB_Print (
+    No_Rek nvarchar(50) NULL,
+    Baris int NULL,
+    No_Trx nvarchar(50) NULL,
+    Tgl_Bayar datetime NULL,
+    Pokok money NULL,
+    Bunga money NULL,
+    Denda money NULL,
+    Jumlah money NULL,
+    Sisa money NULL,
+    User_ID nvarchar(50) NULL
+)

@@ -1,0 +1,4 @@
+CREATE TABLE Sandi_Dalsatro (
+    KodeAkun nvarchar(50) NULL,
+    Nama nvarchar(100) NULL
+)

@@ -1,0 +1,5 @@
+CREATE TABLE TBS_Jaminan (
+    No_Rek_Tab nvarchar(50) NULL,
+    No_Rek_Kredit nvarchar(50) NULL,
+    Saldo_Kredit money NULL
+)
