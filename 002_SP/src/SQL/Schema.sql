@@ -510,6 +510,11 @@ CREATE TABLE Klasifikasi (
     JTMax int NOT NULL DEFAULT 0
 )
 GO
+CREATE TABLE Sandi_Neraca (
+    Sandi int NOT NULL PRIMARY KEY,
+    Keterangan nvarchar(200) NULL
+)
+GO
 CREATE TABLE SPLite (
     IMEI nvarchar(100) NULL,
     Company nvarchar(100) NULL,

@@ -1,0 +1,14 @@
+CREATE TABLE KRK_Transaksi_Periodic (
+    No_Trx nvarchar(50) NOT NULL,
+    No_Rek nvarchar(50) NULL,
+    Tgl_Trx datetime NULL,
+    Kode_Trx nvarchar(10) NULL,
+    Debet money NULL,
+    Kredit money NULL,
+    Saldo money NULL,
+    Keterangan nvarchar(200) NULL,
+    Jurnal_ID nvarchar(50) NULL,
+    User_ID nvarchar(50) NULL,
+    Jam datetime NULL,
+    Kas_ID nvarchar(50) NULL
+)

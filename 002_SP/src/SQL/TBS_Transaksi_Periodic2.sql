@@ -1,0 +1,3 @@
+CREATE TABLE TBS_Transaksi_Periodic2 (
+    No_Trx nvarchar(50) NOT NULL
+)
