@@ -2,10 +2,10 @@
 ' This file: command line, the list of databases (one SQLite file each in the data folder) and
 ' the database-level commands (attach, detach, backup, restore, shrink).
 '   dotnet SqlServer.dll --port 14330 --data DIR --password PW --init NAME=script.sql ...
+' --init creates database NAME from the T-SQL script (GO-separated batches) when its file does not
+' exist yet; a script named *.txt lists scripts to run in order.
 ' The data folder holds NAME.db per database; detached.txt names the files there that are
 ' detached, attached.txt lists databases attached from files elsewhere (NAME<TAB>path).
-Imports System.Net
-Imports System.Net.Sockets
 
 Public Module Server
     Public DataDir As String = "DATA"
@@ -44,7 +44,13 @@ Public Module Server
             Using c As New SqliteConnection("Data Source=" & file & ";Pooling=False") : c.Open() : End Using
             Register(name, file)
             Dim s As New TSqlSession With {.CurrentDb = name}
-            For Each batch In Regex.Split(IO.File.ReadAllText(script), "^\s*GO\s*;?\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
+            ' a .txt script is a list of scripts (one file name a line, # comments), run in that order
+            Dim text = IO.File.ReadAllText(script)
+            If script.EndsWith(".txt", StringComparison.OrdinalIgnoreCase) Then
+                text = String.Join(vbLf & "GO" & vbLf, IO.File.ReadAllLines(script).Where(Function(l) l.Trim() <> "" AndAlso Not l.StartsWith("#")).
+                    Select(Function(l) IO.File.ReadAllText(Path.Combine(Path.GetDirectoryName(Path.GetFullPath(script)), l.Trim()))))
+            End If
+            For Each batch In Regex.Split(text, "^\s*GO\s*;?\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
                 For Each r In s.Execute(batch, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase))
                     If r.ErrorNumber <> 0 Then Console.Error.WriteLine("init " & name & ": " & r.Message & " in: " & Left(batch.Trim(), 200))
                 Next

@@ -4,8 +4,6 @@
 ' (TOP, ISNULL, + between strings, LEFT/RIGHT/LEN/CHARINDEX, DATEADD/DATEDIFF/CONVERT/CAST, dates,
 ' CREATE TABLE types, SELECT INTO, ALTER TABLE ADD, BULK INSERT ...) and run by Microsoft.Data.Sqlite.
 ' Dates are stored as text 'yyyy-MM-dd HH:mm:ss.fff'; text columns are declared COLLATE NOCASE.
-Imports System.Globalization
-Imports System.Collections.Concurrent
 
 Public Class TSqlColumn
     Public Name As String, Kind As String, Scale As Integer, Max As Boolean
@@ -149,9 +147,9 @@ Public Class TSqlSession
                     Dim starts = True
                     Select Case u
                         Case "SELECT"
-                            starts = Not ((first = "INSERT" AndAlso Not cur.Any(Function(x) x.Up = "VALUES")) OrElse first = "CREATE" OrElse
+                            starts = Not ((first = "INSERT" AndAlso Not cur.Any(Function(x) x.Up = "VALUES")) OrElse first = "CREATE" OrElse first = "WITH" OrElse
                                 {"UNION", "ALL", "EXCEPT", "INTERSECT"}.Contains(prev))
-                        Case "INSERT", "UPDATE", "DELETE" : starts = prev <> "ON"
+                        Case "INSERT", "UPDATE", "DELETE" : starts = prev <> "ON" AndAlso prev <> "BULK"
                         Case "ALTER" : starts = nxt <> "COLUMN"
                         Case "DROP" : starts = nxt <> "COLUMN" AndAlso nxt <> "CONSTRAINT"
                         Case "SET" : starts = first <> "UPDATE" AndAlso first <> "ALTER"
@@ -236,24 +234,43 @@ Public Class TSqlSession
         If g.Success Then Return TSqlResult.Fail(2627, "Violation of PRIMARY KEY constraint 'PK_" & g.Groups(1).Value & "'. Cannot insert duplicate key in object 'dbo." & g.Groups(1).Value & "'.")
         g = Regex.Match(m, "^NOT NULL constraint failed: (\w+)\.(\w+)")
         If g.Success Then Return TSqlResult.Fail(515, "Cannot insert the value NULL into column '" & g.Groups(2).Value & "', table '" & CurrentDb & ".dbo." & g.Groups(1).Value & "'; column does not allow nulls. INSERT fails.")
+        If Regex.IsMatch(m, "^table \w+ has \d+ columns but \d+ values were supplied") Then Return TSqlResult.Fail(213, "Column name or number of supplied values does not match table definition.")
         g = Regex.Match(m, "^duplicate column name: (\w+)")
         If g.Success Then Return TSqlResult.Fail(2705, "Column names in each table must be unique. Column name '" & g.Groups(1).Value & "' is specified more than once.")
+        g = Regex.Match(m, "^no such function: (\w+)")
+        If g.Success Then Return TSqlResult.Fail(195, "'" & g.Groups(1).Value & "' is not a recognized built-in function name.")
+        g = Regex.Match(m, "^ambiguous column name: (?:\w+\.)?(\w+)")
+        If g.Success Then Return TSqlResult.Fail(209, "Ambiguous column name '" & g.Groups(1).Value & "'.")
+        g = Regex.Match(m, "^Must add values for the following parameters: (@\w+)")
+        If g.Success Then Return TSqlResult.Fail(137, "Must declare the scalar variable """ & g.Groups(1).Value & """.")
         If m.StartsWith("near ") OrElse m.Contains("syntax error") Then Return TSqlResult.Fail(102, "Incorrect syntax: " & m)
         Return TSqlResult.Fail(50000, m)
     End Function
 
-    Function Open(Optional db As String = Nothing) As SqliteConnection
-        Dim c As New SqliteConnection("Data Source=" & Server.DbFile(If(db, CurrentDb)))
+    Function Open(Optional db As String = Nothing, Optional pooled As Boolean = True) As SqliteConnection
+        Dim c As New SqliteConnection("Data Source=" & Server.DbFile(If(db, CurrentDb)) & If(pooled, "", ";Pooling=False"))
         c.Open()
         AddFunctions(c)
         Return c
     End Function
 
     Function Scalar(sql As String) As Object
-        Using c = Open(), cmd = c.CreateCommand()
-            cmd.CommandText = sql : Bind(cmd, sql)
-            Return cmd.ExecuteScalar()
-        End Using
+        Return Fresh(Function(pooled)
+                         Using c = Open(, pooled), cmd = c.CreateCommand()
+                             cmd.CommandText = sql : Bind(cmd, sql)
+                             Return cmd.ExecuteScalar()
+                         End Using
+                     End Function)
+    End Function
+
+    ' A pooled connection that missed another session's new table (its schema could not be
+    ' re-read while that session was writing) says "no such table": ask once more on a new one.
+    Shared Function Fresh(Of T)(work As Func(Of Boolean, T)) As T
+        Try
+            Return work(True)
+        Catch ex As SqliteException When ex.Message.Contains("no such table")
+            Return work(False)
+        End Try
     End Function
 
     Sub Bind(cmd As SqliteCommand, sql As String)
@@ -298,6 +315,7 @@ Public Class TSqlSession
                 End If
                 Return Nothing
             Case "EXEC", "EXECUTE"
+                s = StripDbo(s)
                 Dim names As New List(Of String), vals As New List(Of Object)
                 Dim j = 2
                 While j < s.Count
@@ -372,15 +390,17 @@ Public Class TSqlSession
     End Function
 
     Function Run(sql As String, first As String) As TSqlResult
-        Using c = Open(), cmd = c.CreateCommand()
-            cmd.CommandText = sql : Bind(cmd, sql)
-            Using r = cmd.ExecuteReader()
-                If r.FieldCount = 0 Then
-                    Return New TSqlResult With {.Count = If({"INSERT", "UPDATE", "DELETE", "MERGE"}.Contains(first), CLng(r.RecordsAffected), -1)}
-                End If
-                Return ReadResult(r)
-            End Using
-        End Using
+        Return Fresh(Function(pooled)
+                         Using c = Open(, pooled), cmd = c.CreateCommand()
+                             cmd.CommandText = sql : Bind(cmd, sql)
+                             Using r = cmd.ExecuteReader()
+                                 If r.FieldCount = 0 Then
+                                     Return New TSqlResult With {.Count = If({"INSERT", "UPDATE", "DELETE", "MERGE"}.Contains(first), CLng(r.RecordsAffected), -1)}
+                                 End If
+                                 Return ReadResult(r)
+                             End Using
+                         End Using
+                     End Function)
     End Function
 
     Function CallProc(proc As String, names As List(Of String), values As List(Of Object)) As List(Of TSqlResult)
@@ -433,6 +453,29 @@ Public Class TSqlSession
                     If Not cat.TryGetValue(col, had) Then cat(col) = ty Else If Not had.Split("|"c).Contains(ty) Then cat(col) = had & "|" & ty
                 End While
             End Using
+            ' a computed view column (expr AS Alias): the number and date types of the columns its
+            ' expression names, so that an empty or whole-number result still reads as on SQL Server
+            cmd.CommandText = "SELECT sql FROM sqlite_master WHERE type = 'view' ORDER BY rowid"
+            Dim views As New List(Of String)
+            Using r = cmd.ExecuteReader()
+                While r.Read() : views.Add(r.GetString(0)) : End While
+            End Using
+            For Each v In views
+                Dim t = Tokenize(v), sel = t.FindIndex(Function(x) x.Up = "SELECT"), d = 0, e = sel + 1
+                While sel >= 0 AndAlso e < t.Count AndAlso Not (d = 0 AndAlso t(e).Up = "FROM")
+                    If t(e).Text = "(" Then d += 1
+                    If t(e).Text = ")" Then d -= 1
+                    e += 1
+                End While
+                If sel < 0 Then Continue For
+                For Each item In SplitCommas(t.Skip(sel + 1).Take(e - sel - 1).ToList())
+                    Dim a = item.FindLastIndex(Function(x) x.Up = "AS")
+                    If a < 1 OrElse a <> item.Count - 2 OrElse cat.ContainsKey(item(a + 1).Text) Then Continue For
+                    Dim types = item.Take(a).Where(Function(x, j) x.IsName() AndAlso Txt(item, j + 1) <> "(" AndAlso Txt(item, j + 1) <> "." AndAlso cat.ContainsKey(x.Text)).
+                        SelectMany(Function(x) cat(x.Text).Split("|"c)).Where(Function(ty) Not IsText(ty)).Distinct().ToList()
+                    If types.Count > 0 Then cat(item(a + 1).Text) = String.Join("|", types)
+                Next
+            Next
         End Using
         Catalogs(file) = cat
         Return cat
@@ -446,7 +489,7 @@ Public Class TSqlSession
     ' T-SQL declared type -> column kind (Nothing when not a T-SQL type).
     Shared Function MapDecl(decl As String) As TSqlColumn
         If String.IsNullOrEmpty(decl) Then Return Nothing
-        Dim m = Regex.Match(decl.ToLowerInvariant(), "^\s*(\w+)\s*(?:\(\s*(-?\d+|max)\s*(?:,\s*(\d+)\s*)?\))?")
+        Dim m = Regex.Match(Regex.Replace(decl.ToLowerInvariant(), "^\s*real_", ""), "^\s*(\w+)\s*(?:\(\s*(-?\d+|max)\s*(?:,\s*(\d+)\s*)?\))?")
         Dim n = m.Groups(1).Value, a = m.Groups(2).Value, b = m.Groups(3).Value
         Dim c As New TSqlColumn
         Select Case n
@@ -474,7 +517,7 @@ Public Class TSqlSession
             Catch
             End Try
         Next
-        If decl.Any(Function(d) d IsNot Nothing AndAlso Regex.IsMatch(d, "^(decimal|numeric)$", RegexOptions.IgnoreCase)) Then
+        If decl.Any(Function(d) d IsNot Nothing AndAlso Regex.IsMatch(d, "^(real_)?(decimal|numeric)$", RegexOptions.IgnoreCase)) Then
             ' The reader gives the declared type without its (precision,scale): take it from the table.
             Try
                 Dim st = r.GetSchemaTable()
@@ -500,17 +543,22 @@ Public Class TSqlSession
             If c Is Nothing AndAlso d = "INTEGER" AndAlso vals.All(Function(v) TypeOf v Is Long) Then c = MapDecl("int")
             If c Is Nothing Then
                 ' An expression: the type of a column it names (SUM(Saldo), ISNULL(..) AS Pokok), or COUNT -> int.
-                Dim ids = Regex.Matches(name, "[A-Za-z_][\w]*").Cast(Of Match)().Select(Function(m) m.Value).ToList()
-                If ids.Count > 0 AndAlso ids(0).ToUpperInvariant() = "COUNT" Then
+                ' names outside quotes and not function names
+                Dim ids = Regex.Matches(Regex.Replace(name, "'[^']*'", ""), "[A-Za-z_]\w*(?!\w*\s*\()").Cast(Of Match)().Select(Function(m) m.Value).ToList()
+                Dim conv = Regex.Match(name, "^\s*(CONVERT|SQL_CAST)\s*\(.*?'([^']*)'", RegexOptions.IgnoreCase)
+                If conv.Success AndAlso conv.Groups(1).Value.ToUpperInvariant() = "SQL_CAST" Then conv = Regex.Match(name, "^\s*(SQL_CAST)\s*\(.*'([^']*)'\s*\)\s*$", RegexOptions.IgnoreCase)
+                If Regex.IsMatch(name, "^\s*COUNT\s*\(", RegexOptions.IgnoreCase) Then
                     c = MapDecl("int")
+                ElseIf conv.Success Then
+                    c = MapDecl(conv.Groups(2).Value)
                 Else
                     Dim cat = Catalog()
                     For Each id In ids
                         Dim ty As String = Nothing
                         If Not cat.TryGetValue(id, ty) Then Continue For
                         ' the first of its types that the values fit, numbers before text
-                        c = ty.Split("|"c).Select(Function(x) MapDecl(x)).Where(Function(x) x IsNot Nothing AndAlso Fits(x, vals)).
-                            OrderBy(Function(x) If(x.Kind = "nvarchar", 1, 0)).FirstOrDefault()
+                        c = ty.Split("|"c).Select(Function(x) MapDecl(x)).Where(Function(x) x IsNot Nothing AndAlso Fits(x, vals, True)).
+                            OrderBy(Function(x) Array.IndexOf({"decimal", "money", "float", "real", "datetime", "bigint", "int", "smallint", "tinyint", "bit"}, x.Kind) And &HFF).FirstOrDefault()
                         If c IsNot Nothing Then Exit For
                     Next
                 End If
@@ -525,7 +573,10 @@ Public Class TSqlSession
         Return res
     End Function
 
-    Shared Function Fits(c As TSqlColumn, vals As List(Of Object)) As Boolean
+    ' strict (a type guessed from a name): whole numbers for int kinds, 0/1 for bit
+    Shared Function Fits(c As TSqlColumn, vals As List(Of Object), Optional strict As Boolean = False) As Boolean
+        If strict AndAlso {"int", "bigint", "smallint", "tinyint", "bit"}.Contains(c.Kind) AndAlso
+            Not vals.All(Function(v) TypeOf v Is Long AndAlso (c.Kind <> "bit" OrElse CLng(v) = 0 OrElse CLng(v) = 1)) Then Return False
         Select Case c.Kind
             Case "nvarchar" : Return True
             Case "varbinary" : Return vals.All(Function(v) TypeOf v Is Byte())
@@ -541,7 +592,9 @@ Public Class TSqlSession
         If vals.All(Function(v) TypeOf v Is Long) Then Return MapDecl(If(vals.All(Function(v) CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue), "int", "bigint"))
         If vals.All(Function(v) TypeOf v Is Long OrElse TypeOf v Is Double) Then Return MapDecl("float")
         If vals.All(Function(v) TypeOf v Is Byte()) Then Return MapDecl("varbinary")
-        If vals.All(Function(v) TypeOf v Is String AndAlso Regex.IsMatch(CStr(v), "^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d\.\d{3}$")) Then Return MapDecl("datetime")
+        ' stored dates, and ISNULL(MAX(date), 0) giving 0 beside them
+        Dim isDate = Function(v As Object) TypeOf v Is String AndAlso Regex.IsMatch(CStr(v), "^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d\.\d{3}$")
+        If vals.Any(isDate) AndAlso vals.All(Function(v) isDate(v) OrElse TypeOf v Is Long) Then Return MapDecl("datetime")
         Return MapDecl("nvarchar")
     End Function
 
@@ -633,9 +686,15 @@ Public Class TSqlSession
     Shared ReadOnly StrFuncs As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"SQL_LEFT", "SQL_RIGHT", "SUBSTRING", "SUBSTR", "UPPER", "LOWER",
         "LTRIM", "RTRIM", "TRIM", "REPLACE", "CHAR", "NCHAR", "SPACE", "REPLICATE", "STR", "CONCAT", "DATENAME"}
 
+    Shared ReadOnly SqliteWords As New HashSet(Of String) From {"LIMIT", "OFFSET", "GLOB", "REGEXP", "NOTNULL", "ISNULL", "INDEXED", "RAISE", "VACUUM", "PRAGMA", "AUTOINCREMENT", "DEFERRABLE"}
+
     ' T-SQL expression/statement -> SQLite text.
     Function Tr(src As List(Of Tok)) As String
         Dim t = StripDbo(src)
+        For j = 0 To t.Count - 1
+            ' names that SQL Server takes as plain names but SQLite reserves (a column named Limit)
+            If (SqliteWords.Contains(t(j).Up) AndAlso Txt(t, j + 1) <> "(") OrElse (t(j).Kind = "I"c AndAlso t(j).Text.IndexOfAny({"#"c, "$"c}) >= 0) Then t(j) = New Tok("Q"c, t(j).Text)
+        Next
         Dim i = 0
         While i < t.Count
             Dim k = t(i), u = k.Up, nx = Txt(t, i + 1)
@@ -752,7 +811,10 @@ Public Class TSqlSession
                 If forward AndAlso Txt(t, j + 1) = "." Then Return OperandIsStr(t, j + 2, True)
                 If {"CASE", "NULL", "END"}.Contains(k.Up) Then Return False
                 Dim ty As String = Nothing
-                Return CurrentDb IsNot Nothing AndAlso Catalog().TryGetValue(k.Text, ty) AndAlso ty.Split("|"c).Any(Function(x) IsText(x))
+                ' a table-qualified column has the one type of that table's column
+                If CurrentDb IsNot Nothing AndAlso j >= 2 AndAlso t(j - 1).Text = "." AndAlso Catalog().TryGetValue(t(j - 2).Text & "." & k.Text, ty) Then Return IsText(ty)
+                ' a bare column name is text when it is text in every table that has it
+                Return CurrentDb IsNot Nothing AndAlso Catalog().TryGetValue(k.Text, ty) AndAlso ty.Split("|"c).All(Function(x) IsText(x))
             Case Else
                 If forward AndAlso k.Text = "(" Then Return OperandIsStr(t, j + 1, True)
                 If Not forward AndAlso k.Text = ")" Then
@@ -810,7 +872,7 @@ Public Class TSqlSession
 
     ' A column definition: T-SQL type kept as declared type, text columns COLLATE NOCASE.
     Function ColumnDef(c As List(Of Tok), forAdd As Boolean, ByRef identity As Boolean) As String
-        Dim name = c(0).Sql()
+        Dim name = "[" & c(0).Text & "]"
         Dim j = 1
         Dim ty = If(c.Count > 1, c(1).Text, "")
         j = 2
@@ -847,6 +909,7 @@ Public Class TSqlSession
             End If
         End If
         If identity Then Return name & " INTEGER PRIMARY KEY AUTOINCREMENT " & restSql
+        ty = RealAffinity(ty)
         Return name & " " & ty & If(IsText(ty), " COLLATE NOCASE ", " ") & restSql
     End Function
 
@@ -919,9 +982,18 @@ Public Class TSqlSession
         Return New TSqlResult With {.Count = r.Rows.Count}
     End Function
 
+    ' decimal(p,s>0) and money are declared "real_..." so that SQLite keeps them as REAL (whole
+    ' amounts too): amount / count then divides as on SQL Server. MapDecl reads the T-SQL type back.
+    Shared Function RealAffinity(ty As String) As String
+        Dim k = MapDecl(ty)
+        If k IsNot Nothing AndAlso ((k.Kind = "decimal" AndAlso k.Scale > 0) OrElse k.Kind = "money") AndAlso Not ty.StartsWith("real_") Then Return "real_" & ty
+        Return ty
+    End Function
+
     Shared Function SqlType(c As TSqlColumn) As String
         Select Case c.Kind
-            Case "decimal" : Return "decimal(38," & c.Scale & ")"
+            Case "decimal" : Return RealAffinity("decimal(38," & c.Scale & ")")
+            Case "money" : Return "real_money"
             Case "nvarchar" : Return If(c.Max, "nvarchar(-1)", "nvarchar(4000)") & " COLLATE NOCASE"
             Case "varbinary" : Return "varbinary(-1)"
             Case Else : Return c.Kind

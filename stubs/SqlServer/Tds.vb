@@ -1,8 +1,6 @@
 ' Stand-in for Microsoft SQL Server (TDS endpoint over SQLite), not the real server.
 ' This file: the TDS side of one client connection (PRELOGIN, LOGIN7, SQL batches, RPC requests,
 ' result sets, DONE counts and errors), as the SqlClient of the programs speaks it.
-Imports System.Net.Sockets
-Imports System.Numerics
 
 Public Class TdsSession
     Shared NextSpid As Integer = 51
@@ -151,7 +149,7 @@ Public Class TdsSession
         Dim want = BitConverter.ToInt32(d, 8)
         Dim user = LoginString(d, 40), pwd = LoginString(d, 44, True)
         Dim db = LoginString(d, 68), attach = LoginString(d, 82)
-        If (d(25) And &H80) <> 0 OrElse user <> "sa" OrElse pwd <> Server.SaPassword Then
+        If (d(25) And &H80) <> 0 OrElse Not user.Equals("sa", StringComparison.OrdinalIgnoreCase) OrElse pwd <> Server.SaPassword Then
             WriteError(18456, 14, "Login failed for user '" & user & "'.")
             WriteDone(&HFD, 2, 0, 0) : Send()
             Return False
@@ -160,9 +158,8 @@ Public Class TdsSession
         If attach <> "" Then
             Dim msg = Server.AttachFile(db, attach)
             If msg IsNot Nothing Then
-                WriteError(5120, 16, msg)
-                WriteError(1802, 16, "CREATE DATABASE failed. Some file names listed could not be created. Check related errors.")
-                WriteError(18456, 14, "Login failed for user 'sa'.")
+                WriteError(If(msg.StartsWith("Database"), 1801, 5120), 16, msg)
+                WriteError(1832, 16, "Cannot attach the file '" & attach & "' as database '" & db & "'.")
                 WriteDone(&HFD, 2, 0, 0) : Send()
                 Return False
             End If
@@ -273,7 +270,7 @@ Public Class TdsSession
                 Dim len = d(p) : p += 1
                 If len = 0 Then Return DBNull.Value
                 Dim sign = d(p)
-                Dim mag(len - 1) As Byte
+                Dim mag(len - 1) As Byte ' unsigned little-endian magnitude, one zero byte on top
                 Array.Copy(d, p + 1, mag, 0, len - 1) : p += len
                 Dim bi As New BigInteger(mag)
                 Dim v = CDec(bi) / CDec(Math.Pow(10, scale))

@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -14,7 +15,7 @@ Public Class StandIn
 
     Public Shared ReadOnly Property RepoRoot As String
         Get
-            Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+            Dim d = New DirectoryInfo(Path.GetDirectoryName(GetType(StandIn).Assembly.Location))
             Do Until File.Exists(Path.Combine(d.FullName, "Back-end.sln"))
                 d = d.Parent
             Loop
@@ -22,11 +23,10 @@ Public Class StandIn
         End Get
     End Property
 
-    Public Shared ReadOnly Property SchemaScript As String
-        Get
-            Return Path.Combine(RepoRoot, "002_SP", "src", "SQL", "Schema.sql")
-        End Get
-    End Property
+    ' The SPKSP database of 002_SP: the list of scripts its SQL\Init.txt names, in that order.
+    Public Shared Function SpkspScript() As String
+        Return Path.Combine(RepoRoot, "002_SP", "src", "SQL", "Init.txt")
+    End Function
 
     Public ReadOnly Property Server As String
         Get
@@ -60,6 +60,29 @@ Public Class StandIn
 
     Public Function ConnectionString(database As String) As String
         Return "Data Source=" & Server & ";Initial Catalog=" & database & ";User ID=sa;Password=" & Password & ";"
+    End Function
+
+    Public Sub Exec(database As String, sql As String, ParamArray values As Object())
+        Using c As New SqlClient.SqlConnection(ConnectionString(database)), cmd As New SqlClient.SqlCommand(sql, c)
+            c.Open()
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Function Query(database As String, sql As String, ParamArray values As Object()) As DataTable
+        Dim dt As New DataTable
+        Using c As New SqlClient.SqlConnection(ConnectionString(database)), cmd As New SqlClient.SqlCommand(sql, c)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Using da As New SqlClient.SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
