@@ -1,0 +1,65 @@
+Imports System.Data.SqlClient
+''' <summary>
+''' Past instalments entered through PB_Penyesuaian (PIUTANG_B_Header rows with Jurnal_ID
+''' "Data Lama", which PB_Angsuran_List leaves out) of the period. Insert opens PB_Penyesuaian.
+''' </summary>
+Public Class PB_Penyesuaian_List
+    Sub SELECT_Transaksi()
+        Dim Command As New SqlCommand
+        With Command
+            .Connection = CONN.Open
+            .CommandText = "SELECT * FROM PIUTANG_B_Header_Q " & _
+                           "WHERE Tgl_Bayar Between @Dari AND @Sampai AND Jurnal_ID='Data Lama'"
+            .CommandText &= " Order By No_Trx"
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+        End With
+        Try
+            Dim dt As New DataTable
+            Dim da As New SqlDataAdapter(Command)
+            da.Fill(dt)
+            CONN.Close()
+            DG.DataSource = dt
+            For Each Col As String In New String() {"Pokok", "Bunga", "Denda", "Jumlah"}
+                DG.Columns(Col).DefaultCellStyle.Format = "###,##0"
+                DG.Columns(Col).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            Next
+        Catch ex As Exception
+            MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
+        End Try
+    End Sub
+
+    Private Sub PB_Penyesuaian_List_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        Me.BackColor = My.Settings.FormColour
+        dtDari.Value = GetFirstDayOfMonth(Date.Today.Date)
+        dtSampai.Value = Date.Today.Date
+        SELECT_Transaksi()
+    End Sub
+
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+        SELECT_Transaksi()
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnRefresh.Click
+        btnRefresh.PerformClick()
+    End Sub
+
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
+        With PB_Penyesuaian
+            .Status = "New"
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub mnuInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInsert.Click
+        btnNew.PerformClick()
+    End Sub
+End Class
