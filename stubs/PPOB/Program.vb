@@ -96,7 +96,15 @@ Module Program
             Case "topup"
                 Return Xml(Topup(v("ref_id"), v("hp"), v("pulsa_code")))
             Case "inquiry"
-                If Prepaid.ContainsKey(v("ref_id")) Then Return Xml(Prepaid(v("ref_id")))
+                If Prepaid.ContainsKey(v("ref_id")) Then
+                    Dim r = Prepaid(v("ref_id"))
+                    If r("status") = "0" Then
+                        r("status") = "1"
+                        r("message") = "SUCCESS"
+                        r("sn") = "SN" & r("tr_id").PadLeft(12, "0"c)
+                    End If
+                    Return Xml(r)
+                End If
                 Return Xml(New Dictionary(Of String, String) From {{"ref_id", v("ref_id")}, {"status", "2"}, {"message", "TRANSACTION NOT FOUND"}})
             Case "inq-pasca"
                 Return Xml(InquiryPostpaid(v("ref_id"), v("code"), v("hp")))
@@ -138,12 +146,14 @@ Module Program
             r("message") = "SUCCESS"
             r("balance") = Balance.ToString("0")
             r("tr_id") = NextTrId.ToString()
-            ' An electricity token's serial: token/name/tariff/power/kWh; others a plain serial.
+            ' An electricity token is issued at once: token/name/tariff/power/kWh. Other products are
+            ' in process (status 0) until an inquiry by ref_id finds them done, with their serial.
             If p("pulsa_type") = "pln" Then
                 Dim token = (CLng(NextTrId) * 7919 + CLng(hp.Length) * 104729).ToString().PadLeft(20, "0"c)
                 r("sn") = token & "/PELANGGAN " & hp & "/R1/1300VA/" & (Decimal.Parse(p("pulsa_nominal")) / 1444.7D).ToString("0.0")
             Else
-                r("sn") = "SN" & NextTrId.ToString().PadLeft(12, "0"c)
+                r("status") = "0"
+                r("message") = "PROCESS"
             End If
             Prepaid(refId) = r
             Return r

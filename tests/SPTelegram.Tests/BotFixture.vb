@@ -7,7 +7,7 @@ Imports System.Threading
 Imports Telegram.Bot
 
 ' The part started as a user starts it, on input made here: the SQL Server stand-in with the
-' schema and two members, the time stand-in, a loopback top-up supplier, and the program's own
+' schema and two members, the time stand-in, the PPOB supplier stand-in, and the program's own
 ' start (splash screen -> date check -> loads -> main window -> InitBot).
 Public Class BotFixture
     Implements IDisposable
@@ -20,7 +20,6 @@ Public Class BotFixture
     Public ReadOnly ConnString As String
     Public ReadOnly SupplierRequests As New List(Of String)
     Private ReadOnly Started As New List(Of Process)
-    Private ReadOnly Supplier As New HttpListener
     Public Splash As SPTelegram.SplashScreen
     ' Message boxes shown during the start (none expected).
     Public StartMessages As List(Of String)
@@ -43,22 +42,25 @@ Public Class BotFixture
         Dim port As Integer = FreePort()
         Dim data As String = Path.Combine(Output, "data")
         Directory.CreateDirectory(data)
-        ' The schema of 002_SP: the scripts Init.txt names, in its order, as one script.
-        Dim sqlDir As String = Path.Combine(Root, "002_SP/src/SQL")
-        Dim schema As String = Path.Combine(Output, "SPKSP.sql")
-        File.WriteAllText(schema, String.Join(vbLf & "GO" & vbLf,
-            File.ReadAllLines(Path.Combine(sqlDir, "Init.txt")).Where(Function(l) l.Trim() <> "" AndAlso Not l.StartsWith("#")).
-            Select(Function(l) File.ReadAllText(Path.Combine(sqlDir, l.Trim())))))
+        ' The schema of 002_SP: the scripts its Init.txt names, in that order.
+        Dim schema As String = Path.Combine(Root, "002_SP/src/SQL/Init.txt")
         Start(Path.Combine(Root, "stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll"),
               "--port " & port & " --data """ & data & """ --password backend --init SPKSP=""" & schema & """")
         WaitFor("127.0.0.1", port)
         ConnString = "Data Source=127.0.0.1," & port & ";Initial Catalog=SPKSP;User ID=sa;Password=backend;Connection Timeout=30;"
 
+        ' The top-up supplier: the PPOB stand-in, with the account the settings hold; every request it
+        ' gets is kept.
         Dim supplierPort As Integer = FreePort()
-        Supplier.Prefixes.Add("http://127.0.0.1:" & supplierPort & "/")
-        Supplier.Start()
-        Dim t As New Thread(AddressOf Supply) With {.IsBackground = True}
-        t.Start()
+        Start(Path.Combine(Root, "stubs/PPOB/bin/Debug/net10.0/PPOB.dll"), "--ports " & supplierPort & " --user coopuser --key coopkey",
+              Sub(sender, e)
+                  If e.Data IsNot Nothing AndAlso e.Data.Contains("<commands>") Then
+                      SyncLock SupplierRequests
+                          SupplierRequests.Add(e.Data)
+                      End SyncLock
+                  End If
+              End Sub)
+        WaitFor("127.0.0.1", supplierPort)
 
         Seed("http://127.0.0.1:" & supplierPort & "/v1/legacy/index")
 
@@ -139,42 +141,9 @@ Public Class BotFixture
         Return TelegramBotClient.Sent.Skip(before).ToList()
     End Function
 
-    ' The top-up supplier (the legacy XML API): every request is kept; a top-up is answered
-    ' "PROCESS" (status 0) with a transaction id.
-    Private Sub Supply()
-        Do
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = Supplier.GetContext()
-            Catch ex As Exception
-                Return
-            End Try
-            Dim body As String
-            Using r As New StreamReader(ctx.Request.InputStream)
-                body = r.ReadToEnd()
-            End Using
-            SyncLock SupplierRequests
-                SupplierRequests.Add(body)
-            End SyncLock
-            Dim answer As String = "<?xml version=""1.0""?><mp><ref_id>" & Between(body, "<ref_id>", "</ref_id>") &
-                "</ref_id><status>0</status><code>" & Between(body, "<pulsa_code>", "</pulsa_code>") & "</code><hp>" &
-                Between(body, "<hp>", "</hp>") & "</hp><price>10200</price><message>PROCESS</message><balance>990000</balance><tr_id>778899</tr_id><rc>39</rc></mp>"
-            Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(answer)
-            ctx.Response.ContentType = "application/xml"
-            ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
-            ctx.Response.Close()
-        Loop
-    End Sub
-
-    Private Shared Function Between(s As String, a As String, b As String) As String
-        Dim i As Integer = s.IndexOf(a)
-        If i < 0 Then Return ""
-        i += a.Length
-        Return s.Substring(i, s.IndexOf(b, i) - i)
-    End Function
-
-    Private Sub Start(dll As String, args As String)
+    Private Sub Start(dll As String, args As String, Optional onLine As DataReceivedEventHandler = Nothing)
         Dim p As Process = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        If onLine IsNot Nothing Then AddHandler p.OutputDataReceived, onLine
         p.BeginOutputReadLine()
         p.BeginErrorReadLine()
         Started.Add(p)
@@ -206,10 +175,6 @@ Public Class BotFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Try
-            Supplier.Stop()
-        Catch ex As Exception
-        End Try
         For Each p In Started
             Try
                 p.Kill()
