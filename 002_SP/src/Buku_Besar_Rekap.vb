@@ -330,7 +330,7 @@ Public Class Buku_Besar_Rekap
   End Sub
 
   Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
-    strSQLBB_Rekap = "SELECT * FROM BB_Rekap Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai ORDER BY Tanggal"
+    strSQLBB_Rekap = "SELECT * FROM BB_Rekap Where Tanggal BETWEEN @Dari AND @Sampai ORDER BY Tanggal"
 
     strSQLBB_RekapQ = "SELECT * FROM BB_Rekap_Q Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai ORDER BY Tanggal"
 

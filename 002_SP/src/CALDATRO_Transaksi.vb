@@ -16,8 +16,9 @@ Public Class CALDATRO_Transaksi
     Private Aktif As Boolean
 
     ''' <summary>
-    ''' Next number for today: KodeCabang &amp; IDKomputer &amp; yyMMdd &amp; a five-digit counter,
-    ''' in the format TBS_Transaksi uses. The counter is what follows the prefix.
+    ''' Next number for today: KodeCabang &amp; IDKomputer &amp; yyMMdd &amp; a four-digit counter,
+    ''' the format CALDATRO_Bunga and CALDATRO_AutoDebet number their rows in. The counter is what
+    ''' follows the prefix.
     ''' </summary>
     Function GET_NUM() As String
         Dim cmd As New SqlCommand("SELECT MAX([No_Trx]) AS MaxID FROM CALDATRO_Transaksi WHERE No_Trx LIKE @Prefix", CONN.Open)
@@ -27,7 +28,7 @@ Public Class CALDATRO_Transaksi
         Dim No_Urut As Integer = 1
         If Not val Is DBNull.Value Then No_Urut = CInt(CStr(val).Substring(Prefix.Length)) + 1
         CONN.Close()
-        Return Prefix & No_Urut.ToString.PadLeft(5, "0")
+        Return Prefix & No_Urut.ToString.PadLeft(4, "0")
     End Function
 
     Sub SELECT_Jenis()

@@ -528,15 +528,15 @@ Public Class Conected_Account
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Delete_Setting()
         INS_Setting()
-        ' The main window re-reads the table so journaling uses the new accounts without a
-        ' restart.
-        MDI_Parent.Read_Setting()
         ' CheckState converts to the boolean setting: Unchecked (0) gives False, Checked (1) gives
         ' True. The form never sets the indeterminate state.
         My.Settings.Auto_Journal = chkAuto_Jurnal.CheckState
         ' Kas is also kept in user settings, and Read_Setting shows this copy on the next open.
         My.Settings.DefaultKas = txtKas_ID.Text
         My.Settings.Save()
+        ' The main window re-reads the table (and Kas from the settings just saved) so journaling
+        ' uses the new accounts without a restart.
+        MDI_Parent.Read_Setting()
         ' The log entry is written on every save, whether or not the insert succeeded.
         LOG("Edit/Insert", "Connected Account", "", 0, "Modifikasi Koneksi Akun Akuntansi Standard")
     End Sub

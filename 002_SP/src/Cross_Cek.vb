@@ -406,7 +406,8 @@ Partial Public Class Cross_Cek
     ''' to the totals that Administrasi and Materai_Read show.
     ''' </summary>
     Sub Kredit()
-        Dim Realisasi As String = " FROM PIUTANG_B_Nasabah WHERE Realisasi BETWEEN @Dari AND @Sampai"
+        ' Old loans (Data_Lama=1) stand in the opening balances, not in the journal.
+        Dim Realisasi As String = " FROM PIUTANG_B_Nasabah WHERE Data_Lama=0 AND Realisasi BETWEEN @Dari AND @Sampai"
         Dim Bayar As String = " FROM PIUTANG_B_Header WHERE Tgl_Bayar BETWEEN @Dari AND @Sampai"
         AA.Text = MDI_Parent.Pendapatan_Adm : AM.Text = MDI_Parent.Materai
         Adm += SUM_Periode("SELECT SUM(Adm)" & Realisasi)
@@ -414,7 +415,8 @@ Partial Public Class Cross_Cek
         CEK_Akun(KK, MDI_Parent.Piutang_Bulanan, SUM_Periode("SELECT SUM(Pinjaman)" & Realisasi) - SUM_Periode("SELECT SUM(Pokok)" & Bayar), KK1, KK2, KK3, True)
         CEK_Akun(KB, MDI_Parent.Pendapatan_Bunga, SUM_Periode("SELECT SUM(Bunga)" & Bayar), KB1, KB2, KB3, False)
         CEK_Akun(KD, MDI_Parent.Pendapatan_Denda, SUM_Periode("SELECT SUM(Denda)" & Bayar), KD1, KD2, KD3, False)
-        CEK_Akun(KW, MDI_Parent.Tab_Wajib, SUM_Periode("SELECT SUM(Tab_Wajib)" & Realisasi), KW1, KW2, KW3, False)
+        ' Mandatory savings withheld at realisation less those withdrawn (TB_Header), as journalled.
+        CEK_Akun(KW, MDI_Parent.Tab_Wajib, SUM_Periode("SELECT SUM(Tab_Wajib)" & Realisasi) - SUM_Periode("SELECT SUM(Penarikan) FROM TB_Header WHERE Tgl_Transaksi BETWEEN @Dari AND @Sampai"), KW1, KW2, KW3, False)
     End Sub
 
     ''' <summary>
@@ -423,7 +425,7 @@ Partial Public Class Cross_Cek
     ''' </summary>
     Sub RC()
         Dim Trx As String = " FROM KRK_Transaksi WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"
-        Dim Buka As String = " FROM KRK_Nasabah WHERE Tgl_Buka BETWEEN @Dari AND @Sampai"
+        Dim Buka As String = " FROM KRK_Nasabah WHERE Data_Lama=0 AND Tgl_Buka BETWEEN @Dari AND @Sampai"
         Adm += SUM_Periode("SELECT SUM(Adm)" & Buka)
         Materai += SUM_Periode("SELECT SUM(Materai)" & Buka)
         CEK_Akun(RR, MDI_Parent.KRK, SUM_Periode("SELECT SUM(Debet)-SUM(Kredit)" & Trx), RR1, RR2, RR3, True)
@@ -498,9 +500,10 @@ Partial Public Class Cross_Cek
     End Function
 
     ''' <summary>
-    ''' Shows one account row of a tab: the account code, the subledger figure, the ledger figure
-    ''' from rpt_Neraca_Saldo (Debet less Kredit for a debit account, the reverse otherwise) and the
-    ''' difference, marked red when it is not zero, as Administrasi does.
+    ''' Shows one account row of a tab: the account code, the subledger figure of the period, the
+    ''' ledger's movement on the account in the same period (Debet less Kredit for a debit account,
+    ''' the reverse otherwise) and the difference, marked red when it is not zero, as Administrasi
+    ''' does.
     ''' </summary>
     Sub CEK_Akun(ByVal Akun As TextBox, ByVal KodeAkun As String, ByVal Saldo As Decimal, ByVal T1 As TextBox, ByVal T2 As TextBox, ByVal T3 As TextBox, ByVal Debet As Boolean)
         Dim Neraca As Decimal = 0
@@ -510,8 +513,10 @@ Partial Public Class Cross_Cek
         With L_CMD
             Try
                 .Connection = CONN.Open
-                .CommandText = "SELECT ISNULL(SUM(Debet),0), ISNULL(SUM(Kredit),0) FROM rpt_Neraca_Saldo WHERE KodeAkun=@KodeAkun"
+                .CommandText = "SELECT ISNULL(SUM(Debet),0), ISNULL(SUM(Kredit),0) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai"
                 .Parameters.AddWithValue("@KodeAkun", If(KodeAkun, ""))
+                .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+                .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
                 Reader = .ExecuteReader
                 If Reader.Read Then Neraca = CDec(Reader.GetValue(0)) - CDec(Reader.GetValue(1))
                 Reader.Close()

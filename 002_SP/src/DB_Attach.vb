@@ -223,7 +223,7 @@ Public Class DB_Attach
         Me.Close()
         If Status = "Setting" Then
             With Server
-                .MdiParent = MDI_Parent
+                If Mode <> "Basic" Then .MdiParent = MDI_Parent
                 .Show()
                 .Focus()
             End With

@@ -75,7 +75,7 @@ Public Class DB_Maintenance
 
     Private Sub btnQuery_Click(sender As System.Object, e As System.EventArgs) Handles btnQuery.Click
         With QueryRunner
-            .MdiParent = MDI_Parent
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -96,7 +96,7 @@ Public Class DB_Maintenance
 
     Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click
         With Import_Data
-            .MdiParent = MDI_Parent
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             Me.Close()
@@ -105,7 +105,7 @@ Public Class DB_Maintenance
 
     Private Sub btnReset_Click(sender As System.Object, e As System.EventArgs) Handles btnReset.Click
         With Reset_Jurnal
-            .MdiParent = MDI_Parent
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With

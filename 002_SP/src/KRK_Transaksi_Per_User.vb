@@ -36,7 +36,7 @@ Public Class KRK_Transaksi_Per_User
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        ReportType = "{rt}"
+        ReportType = "KRK Transaksi Per User"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()

@@ -92,6 +92,9 @@ Partial Public Class MDI_Parent
 
     Public Sub XMPP_Connect()
 
+        ' The account is the one saved in Settings (JID_Sender, JID_Password).
+        jidSender = New agsXMPP.Jid(My.Settings.JID_Sender)
+        JID_Password = My.Settings.JID_Password
         ' Each call builds a new connection object and replaces the one held in xmpp.
         xmpp = New XmppClientConnection(jidSender.Server)
         Try

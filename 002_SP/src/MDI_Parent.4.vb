@@ -191,6 +191,7 @@ Partial Public Class MDI_Parent
         ' Hide keeps this form and its open child windows loaded, unlike Close.
         Hide()
         Menu_Utama.Show()
+        Mode = "Basic"
     End Sub
 
     Private Sub PerUserToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerUserToolStripMenuItem.Click

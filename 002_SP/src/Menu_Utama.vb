@@ -169,6 +169,12 @@ Public Class Menu_Utama
 
     Private Sub Main_Menu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Mode = "Basic"
+        ' The linked accounts, settings, cash accounts and SMS templates the screens read, as
+        ' MDI_Parent loads them in Advance mode.
+        MDI_Parent.Read_Setting()
+        MDI_Parent.Read_My_Setting()
+        Fungsi.SELECT_Akun_Startup()
+        MDI_Parent.Read_F_SMS()
         FooterLicence.Text = Dalsatro
         FooterCopyRight.Text = "BELRAVIO Computer"
         FooterUserName.Text = Username

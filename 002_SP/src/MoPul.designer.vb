@@ -393,6 +393,7 @@ Partial Class MoPul
         Me.cboTipe.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboTipe.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboTipe.FormattingEnabled = True
+        Me.cboTipe.Items.AddRange(New Object() {"Pulsa/Data", "PLN Prepaid", "Mandiri E-Toll"})
         Me.cboTipe.Location = New System.Drawing.Point(7, 127)
         Me.cboTipe.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.cboTipe.Name = "cboTipe"

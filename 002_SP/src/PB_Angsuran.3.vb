@@ -311,7 +311,7 @@ Partial Public Class PB_Angsuran
     Sub UPDATE_Piutang_B_Head()
         'Update PB_Head
         Dim cmdUP_Piutang_B_Head As New SqlCommand
-        With cmdPiutang_B_Head
+        With cmdUP_Piutang_B_Head
             .Connection = CONN.Open
             .Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
@@ -335,7 +335,7 @@ Partial Public Class PB_Angsuran
             .CommandText = "UPDATE PIUTANG_B_Header SET No_Trx=@No_Trx,No_Rek=@No_Rek,No_Angsuran=@No_Angsuran,Tgl_Bayar=@Tgl_Bayar,Tgl_Angsuran=@Tgl_Angsuran,Pokok=@Pokok,Bunga=@Bunga,Denda=@Denda,Jumlah=@Jumlah,Jurnal_ID=@Jurnal_ID, Keterangan=@Keterangan, User_ID=@User_ID, TBS_ID=@TBS_ID, Kas_ID=@Kas_ID WHERE No_Trx=@No_Trx"
         End With
         Try
-            cmdPiutang_B_Head.ExecuteNonQuery()
+            cmdUP_Piutang_B_Head.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR Update PB_Head " & ex.Message, MsgBoxStyle.Critical)
         End Try

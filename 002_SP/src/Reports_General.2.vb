@@ -30,7 +30,7 @@ Partial Public Class Reports_General
                 crParameterDiscreteValue.Value = BS_Transaksi_Per_Nasabah.dtDari.Value.Date
 
             Case "PB Angsuran Wilayah"
-                crParameterDiscreteValue.Value = PB_Angsuran_Per_User.dtDari.Value.Date
+                crParameterDiscreteValue.Value = PB_Angsuran_List.dtDari.Value.Date
             Case "KRK Transaksi Wilayah"
                 crParameterDiscreteValue.Value = KRK_Transaksi_List.dtDari.Value.Date
             Case "KRK Transaksi Bunga Wilayah"

@@ -226,14 +226,14 @@ Partial Public Class Reports_General
                 crParameterFieldLocation = crParameterFieldDefinitions("UserID")
                 crParameterValues = crParameterFieldLocation.CurrentValues
                 crParameterDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
-                crParameterDiscreteValue.Value = CALDATRO_Transaksi_Per_User.txtUserID.Text
+                crParameterDiscreteValue.Value = KRK_Transaksi_Per_User.txtUserID.Text
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
                 crParameterFieldLocation = crParameterFieldDefinitions("UserName")
                 crParameterValues = crParameterFieldLocation.CurrentValues
                 crParameterDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
-                crParameterDiscreteValue.Value = CALDATRO_Transaksi_Per_User.txtUsername.Text
+                crParameterDiscreteValue.Value = KRK_Transaksi_Per_User.txtUsername.Text
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 

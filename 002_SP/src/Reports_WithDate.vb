@@ -112,8 +112,9 @@ Public Class Reports_WithDate
 
         Bulan = Format(Date.Today, "MM")
         Tahun = Format(Date.Today, "yyyy")
-        ' Sets the start date to the first day of the current month. The picker parses this text.
-        dtDari.Text = " " & Tahun & "-" & Bulan & "-01"
+        ' Sets the start date to the first day of the current month (Mono's picker parses Text only
+        ' in its own display format, so the date is parsed here).
+        dtDari.Value = CDate(Tahun & "-" & Bulan & "-01")
         Call GET_System()
     End Sub
 

@@ -225,7 +225,7 @@ Public Class Server
 		Me.Close()
 		If Status = "Setting" Then
 			With DB_Attach
-				.MdiParent = MDI_Parent
+				If Mode <> "Basic" Then .MdiParent = MDI_Parent
 				.Show()
 				.Focus()
 			End With

@@ -776,7 +776,7 @@ Public Class TBJ_Nasabah_List
     ''' </summary>
     Private Sub JadikanJaminanKreditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JadikanJaminanKreditToolStripMenuItem.Click
         With TBJ_Jaminan
-            .MdiParent = MDI_Parent
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .txtNo_Rek_Tab.Text = DG.Item(0, DG.CurrentRow.Index).Value

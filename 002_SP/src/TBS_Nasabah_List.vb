@@ -642,7 +642,7 @@ Public Class TBS_Nasabah_List
     Private Sub JadikanJaminanKreditToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles JadikanJaminanKreditToolStripMenuItem.Click
         If DG.RowCount > 0 Then
             With TBS_Jaminan
-                .MdiParent = MDI_Parent
+                If Mode <> "Basic" Then .MdiParent = MDI_Parent
                 .Show()
                 .Focus()
                 .txtNo_Rek_Tab.Text = DG.Item(0, DG.CurrentRow.Index).Value

@@ -37,7 +37,7 @@ Public Class TBS_Transaksi_Per_User
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        ReportType = "{rt}"
+        ReportType = "TBS Transaksi Per User"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()

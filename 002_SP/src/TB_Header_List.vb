@@ -133,7 +133,7 @@ Public Class TB_Header_List
         Bulan = Format(Date.Today, "MM")
         Tahun = Format(Date.Today, "yyyy")
         ' The period defaults to the first day of the current month through today.
-        Me.dtDari.Text = Bulan & "/01/ " & Tahun & ""
+        Me.dtDari.Value = Bulan & "/01/ " & Tahun & ""
         Me.dtSampai.Text = Date.Today
         ' Pusat installations start with all branches and computers shown. Others start limited to
         ' this computer.

@@ -471,6 +471,8 @@ Public Class TSqlSession
                 For Each item In SplitCommas(t.Skip(sel + 1).Take(e - sel - 1).ToList())
                     Dim a = item.FindLastIndex(Function(x) x.Up = "AS")
                     If a < 1 OrElse a <> item.Count - 2 OrElse cat.ContainsKey(item(a + 1).Text) Then Continue For
+                    ' CASE ... THEN 'text' ...: a text column, whatever its condition names
+                    If item.Take(a).Where(Function(x, j) (x.Up = "THEN" OrElse x.Up = "ELSE") AndAlso j + 1 < a AndAlso item(j + 1).Kind = "S"c).Any() Then cat(item(a + 1).Text) = "nvarchar" : Continue For
                     Dim types = item.Take(a).Where(Function(x, j) x.IsName() AndAlso Txt(item, j + 1) <> "(" AndAlso Txt(item, j + 1) <> "." AndAlso cat.ContainsKey(x.Text)).
                         SelectMany(Function(x) cat(x.Text).Split("|"c)).Where(Function(ty) Not IsText(ty)).Distinct().ToList()
                     If types.Count > 0 Then cat(item(a + 1).Text) = String.Join("|", types)
@@ -540,7 +542,7 @@ Public Class TSqlSession
             Dim c As TSqlColumn = Nothing
             Dim d = decl(i)
             If d IsNot Nothing AndAlso Not {"INTEGER", "REAL", "TEXT", "BLOB", "NUMERIC", ""}.Contains(d) Then c = MapDecl(d)
-            If c Is Nothing AndAlso d = "INTEGER" AndAlso vals.All(Function(v) TypeOf v Is Long) Then c = MapDecl("int")
+            If c Is Nothing AndAlso d = "INTEGER" AndAlso vals.All(Function(v) TypeOf v Is Long) Then c = Infer(vals)
             If c Is Nothing Then
                 ' An expression: the type of a column it names (SUM(Saldo), ISNULL(..) AS Pokok), or COUNT -> int.
                 ' names outside quotes and not function names
@@ -577,6 +579,8 @@ Public Class TSqlSession
     Shared Function Fits(c As TSqlColumn, vals As List(Of Object), Optional strict As Boolean = False) As Boolean
         If strict AndAlso {"int", "bigint", "smallint", "tinyint", "bit"}.Contains(c.Kind) AndAlso
             Not vals.All(Function(v) TypeOf v Is Long AndAlso (c.Kind <> "bit" OrElse CLng(v) = 0 OrElse CLng(v) = 1)) Then Return False
+        ' a whole number beyond Int32 (journal numbers yyMMddNNNN) does not fit an int column
+        If c.Kind = "int" AndAlso vals.Any(Function(v) TypeOf v Is Long AndAlso (CLng(v) > Integer.MaxValue OrElse CLng(v) < Integer.MinValue)) Then Return False
         Select Case c.Kind
             Case "nvarchar" : Return True
             Case "varbinary" : Return vals.All(Function(v) TypeOf v Is Byte())

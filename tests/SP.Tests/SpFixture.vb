@@ -14,6 +14,7 @@ Public Class SpFixture
         Directory.CreateDirectory(Output)
         Environment.SetEnvironmentVariable("BACKEND_OUTPUT", Output)
         Db = New StandIn("SPKSP=" & StandIn.SpkspScript())
+        Dialogs.Guard(10)
         With SP.My.MySettings.Default
             .Server = Db.Server
             .TCP = False

@@ -342,7 +342,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("1111011001")> _
         Public Property DefaultKas() As String
             Get
                 Return CType(Me("DefaultKas"), String)

@@ -9,6 +9,6 @@ CREATE TABLE KRK_Transaksi (
     Keterangan nvarchar(200) NULL,
     Jurnal_ID nvarchar(50) NULL,
     User_ID nvarchar(50) NULL,
-    Jam datetime NULL,
+    Jam nvarchar(50) NULL,
     Kas_ID nvarchar(50) NULL
 )

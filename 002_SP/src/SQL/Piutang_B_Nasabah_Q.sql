@@ -3,7 +3,9 @@ SELECT PIUTANG_B_Nasabah.No_Rek, PIUTANG_B_Nasabah.No_ID, TBLNasabah.Nama_Nasaba
     PIUTANG_B_Nasabah.Bunga, PIUTANG_B_Nasabah.Realisasi, PIUTANG_B_Nasabah.JW,
     DATEADD(month, PIUTANG_B_Nasabah.JW, PIUTANG_B_Nasabah.Realisasi) AS JT,
     PIUTANG_B_Nasabah.Pinjaman,
-    CASE WHEN PIUTANG_B_Nasabah.JW > 0 THEN PIUTANG_B_Nasabah.Pinjaman * 1.0 / PIUTANG_B_Nasabah.JW + PIUTANG_B_Nasabah.Pinjaman * PIUTANG_B_Nasabah.Bunga / 100.0 ELSE 0 END AS Angsuran,
+    CASE WHEN PIUTANG_B_Nasabah.JW > 0 AND Piutang_B_Jenis.Jenis = 'Anuitas' AND PIUTANG_B_Nasabah.Bunga > 0
+        THEN CEILING(PIUTANG_B_Nasabah.Pinjaman * PIUTANG_B_Nasabah.Bunga / 100.0 / (1 - POWER(1 + PIUTANG_B_Nasabah.Bunga / 100.0, -PIUTANG_B_Nasabah.JW)) / 1000) * 1000
+        WHEN PIUTANG_B_Nasabah.JW > 0 THEN PIUTANG_B_Nasabah.Pinjaman * 1.0 / PIUTANG_B_Nasabah.JW ELSE 0 END AS Angsuran,
     ISNULL(H.Pokok, 0) AS Pokok_Bayar,
     ISNULL(PIUTANG_B_Nasabah.Pinjaman, 0) - ISNULL(H.Pokok, 0) AS Sisa,
     PIUTANG_B_Nasabah.Adm, PIUTANG_B_Nasabah.Tab_Wajib, PIUTANG_B_Nasabah.Jurnal_ID, PIUTANG_B_Nasabah.Materai,

@@ -322,7 +322,6 @@ CREATE TABLE Saham_Bulanan (
     NoAnggota int NULL,
     SP float NULL,
     SW float NULL,
-    SS float NULL,
     Jumlah money NULL
 )
 GO
@@ -710,9 +709,9 @@ INSERT INTO BS_Jenis_Trx VALUES ('1001', 'Setoran', 'Kredit')
 GO
 INSERT INTO BS_Jenis_Trx VALUES ('2001', 'Penarikan', 'Debet')
 GO
-INSERT INTO Piutang_B_Jenis VALUES ('1', 'Menetap')
+INSERT INTO Piutang_B_Jenis VALUES ('1', 'Menurun')
 GO
-INSERT INTO Piutang_B_Jenis VALUES ('2', 'Menurun')
+INSERT INTO Piutang_B_Jenis VALUES ('2', 'Menetap')
 GO
 INSERT INTO Piutang_B_Jenis VALUES ('3', 'Anuitas')
 GO
