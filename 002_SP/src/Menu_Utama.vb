@@ -169,8 +169,9 @@ Public Class Menu_Utama
 
     Private Sub Main_Menu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Mode = "Basic"
-        ' The linked accounts, settings, cash accounts and SMS templates the screens read, as
-        ' MDI_Parent loads them in Advance mode.
+        ' The company header, linked accounts, settings, cash accounts and SMS templates the screens
+        ' read, as MDI_Parent loads them in Advance mode.
+        MDI_Parent.GET_System()
         MDI_Parent.Read_Setting()
         MDI_Parent.Read_My_Setting()
         Fungsi.SELECT_Akun_Startup()
