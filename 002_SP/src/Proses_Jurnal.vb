@@ -2247,7 +2247,6 @@ Public Class Proses_Jurnal
         Try
             Msg = MsgBox("Anda Yakin?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) : If Msg = vbYes Then
 
-                DELETE_Jurnal()
                 ' The same range rule as processing: endP at 23:59:59 so that the last day is
                 ' included.
                 startP = dtDari.Value.Date : endP = dtSampai.Value.Date & " 23:59:59" : CurrD = startP

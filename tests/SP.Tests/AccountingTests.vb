@@ -505,6 +505,24 @@ Public Class AccountingTests
         Assert.Equal(0, Count("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=@p0", jid))
     End Sub
 
+    ' G2: cancelling one day of a processed range (6-7 May 2019) leaves the other day's journal.
+    <Fact>
+    Public Sub G2_cancelling_one_days_journal_leaves_the_other_days()
+        Using d As New Dialogs With {.Answer = DialogResult.Yes}
+            Forms.MDI_Parent.ProsesJurnalHarianToolStripMenuItem.PerformClick()
+            Dim p = Forms.Proses_Jurnal
+            p.dtDari.Value = #5/6/2019#
+            p.dtSampai.Value = #5/7/2019#
+            p.btnProses.PerformClick()
+            p.dtSampai.Value = #5/6/2019#
+            p.btnBatal.PerformClick()
+            Assert.Equal("Sukses.", d.Last)
+            p.Close()
+        End Using
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=1905061000"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=1905071000"))
+    End Sub
+
     ' Picks an account in the account finder as the user does: the row, then Enter.
     Private Shared Sub Pick(code As String)
         Dim g = Forms.Find_Account.DGAkun
