@@ -336,8 +336,7 @@ Public Class Buku_Besar
 
     Private Sub btnRekap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRekap.Click
         With Buku_Besar_Rekap
-            ' Unlike the other forms, this one is always made an MDI child, whatever the Mode.
-            .MdiParent = MDI_Parent
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             ' The fields are filled after Show, so the Rekap form's Load handler runs before it

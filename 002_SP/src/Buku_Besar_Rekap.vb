@@ -57,9 +57,9 @@ Public Class Buku_Besar_Rekap
   End Sub
 
   ''' <summary>
-  ''' Rebuilds BB_Rekap from the rows of dtBB_RekapQ, so SELECT_BB_RekapQ and GET_Awal must run
+  ''' Rebuilds BB_Rekap from the rows of dtBB_RekapQ, so SELECT_BB_RekapQ and HITUNG_Before must run
   ''' first. Each row's Saldo is the previous row's Saldo moved by that row's debit and credit. For
-  ''' example, with a Kredit account, Awal of 700,000 and a row of debit 0 and credit 50,000, the
+  ''' example, with a Kredit account, Before of 700,000 and a row of debit 0 and credit 50,000, the
   ''' row's Saldo is 750,000.
   ''' </summary>
   Sub ProsesRekap()
@@ -71,7 +71,7 @@ Public Class Buku_Besar_Rekap
       .CommandText = "DELETE FROM BB_Rekap"
       .ExecuteNonQuery()
     End With
-    Dim Before As Double = Awal
+    Awal = Before
     If dtBB_RekapQ.Rows.Count > 0 Then
       Dim xRow As DataRow
       Dim I As Integer = dtBB_RekapQ.Rows.Count

@@ -214,7 +214,7 @@ Public Class Jurnal_Umum
 
    Private Sub btnRekap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRekap.Click
       With Jurnal_Umum_Rekap
-         .MdiParent = MDI_Parent
+         If Mode <> "Basic" Then .MdiParent = MDI_Parent
          .Show()
          .Focus()
          ' The dates are set after Show, so they replace anything the recap's Load sets. They must

@@ -523,6 +523,49 @@ Public Class AccountingTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=1905071000"))
     End Sub
 
+    ' G8/G9 in Basic mode (the Laporan Akuntansi tile): each recap opens in front, not inside the
+    ' hidden MDI_Parent, and the ledger recap runs on from the balance at its start: Kas from 12
+    ' March, 1,150,000 - 40,000 - 60,000 = 1,050,000, the ledger's closing balance.
+    <Fact>
+    Public Sub G8_G9_basic_mode_recaps_open_in_front_and_end_at_the_ledger_balance()
+        Post()
+        Dim old = SP._Module.Mode
+        SP._Module.Mode = "Basic"
+        Try
+            Using d As New Dialogs
+                Forms.Menu_Utama.Show()
+                Forms.Menu_Utama.btnLaporanAkuntansi.PerformClick()
+                Forms.Menu_LaporanAkuntansi.btnJUM.PerformClick()
+                Forms.Jurnal_Umum.btnRekap.PerformClick()
+                Assert.True(Forms.Jurnal_Umum_Rekap.Visible AndAlso Not Forms.Jurnal_Umum_Rekap.IsMdiChild)
+                Forms.Jurnal_Umum_Rekap.Close()
+                Forms.Jurnal_Umum.Close()
+                Forms.Menu_LaporanAkuntansi.btnBukuBesar.PerformClick()
+                Dim b = Forms.Buku_Besar
+                b.dtDari.Value = #3/12/2019#
+                b.dtSampai.Value = Sampai
+                b.txtNokun.Text = Kas
+                Press(b.txtNokun, Keys.Enter)
+                b.btnRefresh.PerformClick()
+                b.btnRekap.PerformClick()
+                Dim rk = Forms.Buku_Besar_Rekap
+                Assert.True(rk.Visible AndAlso Not rk.IsMdiChild)
+                rk.dtDari.Value = #3/12/2019#
+                rk.dtSampai.Value = Sampai
+                rk.btnRefresh.PerformClick()
+                Dim last = CDec(Fx.Query("SELECT Saldo FROM BB_Rekap ORDER BY Tanggal DESC").Rows(0)(0))
+                Assert.Equal({1050000D, 1050000D}, {CDec(b.txtSaldo.Text), last})
+                rk.Close()
+                b.Close()
+                Forms.Menu_LaporanAkuntansi.btnBack.PerformClick()
+                Forms.Menu_Utama.Hide()
+                Assert.Empty(d.Texts)
+            End Using
+        Finally
+            SP._Module.Mode = old
+        End Try
+    End Sub
+
     ' Picks an account in the account finder as the user does: the row, then Enter.
     Private Shared Sub Pick(code As String)
         Dim g = Forms.Find_Account.DGAkun
