@@ -193,6 +193,7 @@ Public Class KRK_Bunga
                 Jumlah_Giro = CDbl(Math.Floor(Jumlah_Giro / My.Settings.Pembulatan) * My.Settings.Pembulatan)
 
                 'Bunga RC
+                Saldo_After_Bunga = Saldo_Lalu
                 If Jumlah > 0 Then
                     ' Each insert needs a fresh number, because the next number is read from the
                     ' current maximum in KRK_Transaksi. The previous insert must be stored before

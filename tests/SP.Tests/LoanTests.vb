@@ -262,9 +262,11 @@ Public Class LoanTests
     <Fact>
     Public Sub K1_K2_K3_credit_line_drawdown_deposit_limit_and_month_end_interest()
         SP.My.MySettings.Default.KRK_Otorisasi = 0
-        SP.My.MySettings.Default.KRK_Adm = 0
+        SP.My.MySettings.Default.KRK_Adm = 5000
         Using d As New Dialogs
             OpenCreditLine("94780001", "947003", d)
+            ' A line never drawn: no interest this month, only the admin fee.
+            OpenCreditLine("94780002", "947013", d)
             Dim line = Fx.Query("SELECT Suku_Bunga,[Limit],Adm,Aktif FROM KRK_Nasabah WHERE No_Rek='94780001'").Rows(0)
             Assert.Equal({1.5D, 20000000D, 200000D}, {CDec(line("Suku_Bunga")), CDec(line("Limit")), CDec(line("Adm"))})
             Assert.Equal(1, Count("SELECT COUNT(*) FROM KRK_Transaksi WHERE No_Rek='94780001' AND Kode_Trx='1000'"))
@@ -296,6 +298,9 @@ Public Class LoanTests
         Dim expected = Math.Ceiling((150000D * 10 + 90000D * 1 + 300000D * (L - 21)) / L / 100) * 100
         Dim interest = Fx.Query("SELECT Debet,Saldo FROM KRK_Transaksi WHERE No_Rek='94780001' AND Kode_Trx='4001'").Rows(0)
         Assert.Equal({expected, 20000000D + expected}, {CDec(interest("Debet")), CDec(interest("Saldo"))})
+        ' Each admin row (5,000) carries its own line's balance.
+        Dim adm = Fx.Query("SELECT Saldo FROM KRK_Transaksi WHERE Kode_Trx='4002' AND No_Rek IN ('94780001','94780002') ORDER BY No_Rek")
+        Assert.Equal({20005000D + expected, 5000D}, adm.Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0))).ToArray())
     End Sub
 
     ' P2: the credit-application register (Master Data > Administrasi Kredit) and its print-outs.
