@@ -83,9 +83,8 @@ Public Class CALDATRO_Bunga
         Dim cmd As New SqlCommand
         With cmd
             .Connection = CONN.Open
-            ' SUM over no rows returns NULL, which is shown as 0 below. This filter also counts
-            ' accounts whose JT falls on the last day itself.
-            .CommandText = "Select SUM([Bunga])From CALDATRO_Bunga_Bulanan WHERE Bunga>0 AND JT>= @LastDay AND Tgl_Buka<@FirstDay"
+            ' SUM over no rows returns NULL, which is shown as 0 below.
+            .CommandText = "Select SUM([Bunga])From CALDATRO_Bunga_Bulanan WHERE Bunga>0 AND JT> @LastDay AND Tgl_Buka<@FirstDay"
             .Parameters.AddWithValue("@LastDay", GetLastDayOfMonth(Date.Today.Date))
             .Parameters.AddWithValue("@FirstDay", GetFirstDayOfMonth(Date.Today.Date))
         End With

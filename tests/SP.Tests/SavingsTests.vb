@@ -692,19 +692,25 @@ Public Class SavingsTests
     End Sub
 
     ' Monthly interest on last month's closing balance, yearly rate / 12, rounded down to 100:
-    ' 1,234,567 x 6% / 12 = 6,172.8 -> 6,100.
+    ' 1,234,567 x 6% / 12 = 6,172.8 -> 6,100. An account maturing on the month's last day is not
+    ' paid, nor counted in the total shown and printed.
     <Fact>
     Public Sub C5_monthly_term_interest()
         OpenTerm("77C00005", 50000, 1234567, Date.Today.AddMonths(-2))
+        OpenTerm("77C00015", 50000, 600000, Date.Today.AddMonths(-2))
+        Fx.Exec("UPDATE CALDATRO_Nasabah SET JT=@p0 WHERE No_Rek='77C00015'", SP.Fungsi.GetLastDayOfMonth(Date.Today))
         SP.My.MySettings.Default.Pusat = True
         Advance()
+        Dim shown As Decimal
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             SP.My.MyProject.Forms.MDI_Parent.mnuCALDATROBunga.PerformClick()
             Dim f = SP.My.MyProject.Forms.CALDATRO_Bunga
             Assert.True(WaitUntil(Function() f.Visible))
+            shown = CDec(f.txtBebanBunga.Text)
             f.btnSimpan.PerformClick()
             Assert.Contains("Penambahan Bunga Bulan", String.Join("|", d.Texts))
         End Using
+        Assert.Equal(CDec(Scalar("SELECT SUM(Kredit) FROM CALDATRO_Transaksi WHERE Kode_Trx='4001' AND Tgl_Trx=@p0", Date.Today)), shown)
         Dim r = Fx.Query("SELECT Kode_Trx, Kredit, Saldo FROM CALDATRO_Transaksi WHERE No_Rek='77C00005'").Rows(0)
         Assert.Equal("4001", r("Kode_Trx"))
         Assert.Equal(6100D, CDec(r("Kredit")))
