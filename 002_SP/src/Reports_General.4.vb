@@ -582,7 +582,7 @@ Partial Public Class Reports_General
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
-            Case "PB Tunggakan By No_Rek"
+            Case "PB Tunggakan By No_Rek", "PB Tunggakan"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Tunggakan.rpt")
                 ' {@Bulan} names a formula stored in the report file, so renaming it there makes
@@ -1162,7 +1162,7 @@ Partial Public Class Reports_General
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
-            Case "Daftar Anggota Periodic"
+            Case "Daftar Anggota Periodic", "Daftar Anggota"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\Periodic\rptAnggota.rpt")
 
@@ -1179,8 +1179,8 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                ' Keeps members registered on or before the cut-off date, inclusive.
-                cryRpt.RecordSelectionFormula = "{Anggota_Daftar_Q.TglRegistrasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "#"
+                ' Keeps members registered on or before the cut-off date, inclusive (the periodic list only).
+                If ReportType = "Daftar Anggota Periodic" Then cryRpt.RecordSelectionFormula = "{Anggota_Daftar_Q.TglRegistrasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "#"
 
                 GET_PARAMETER()
                 CrDBLogin()

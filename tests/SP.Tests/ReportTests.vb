@@ -75,10 +75,10 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R2_arrears_tile_has_no_report_case_while_classification_prints()
+    Public Sub R2_arrears_and_classification_print_their_reports()
         Using dl As New Dialogs
             Forms.Menu_Laporan.TunggakanToolStripMenuItem.PerformClick()
-            Assert.Equal("", Viewer())
+            Assert.Contains("rptPB_Tunggakan.rpt", Viewer())
             Forms.Menu_Laporan.KlasifikasiKreditSumariesToolStripMenuItem.PerformClick()
             Assert.Contains("Klasifikasi", Viewer())
         End Using
@@ -212,10 +212,13 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R10_member_list_has_no_report_case_while_member_savings_prints()
+    Public Sub R10_member_list_and_member_savings_print_their_reports()
         Using dl As New Dialogs
             Forms.Menu_Laporan.DaftarAnggotaToolStripMenuItem.PerformClick()
-            Assert.Equal("", Viewer())
+            Dim m = Viewer()
+            Assert.Contains("rptAnggota.rpt", m)
+            ' The menu sets no date: every member, with no registration cut-off.
+            Assert.DoesNotContain("TglRegistrasi", m)
             Forms.Menu_Laporan.SimpananAnggotaToolStripMenuItem.PerformClick()
             Dim t = WithDateViewer()
             Assert.Contains("rptAnggota_Simpanan.rpt", t)
