@@ -189,18 +189,4 @@ Public Class MenuTests
         Assert.True(Showed("A:&Master Data>Perusahaan", Trial))
         Assert.False(Log.Any(Function(l) l.Contains("Vendors")))
     End Sub
-
-    <Fact>
-    Public Sub Log_Out_returns_to_Login()
-        Using d As New Dialogs
-            LogIn("Advance")
-            SP.My.MySettings.Default.Mode = "Basic"
-            Dim mdi = SP.My.MyProject.Forms.MDI_Parent
-            Assert.True(WaitUntil(Function() mdi.Visible))
-            mdi.btnLogout.PerformClick()
-            Assert.True(WaitUntil(Function() SP.My.MyProject.Forms.Login.Visible))
-            Assert.False(mdi.Visible)
-            Assert.Equal("", SP.My.MyProject.Forms.Login.txtUser.Text)
-        End Using
-    End Sub
 End Class

@@ -135,9 +135,8 @@ Public Class MessagingTests
 
     <Fact>
     Public Sub X4_prepaid_top_up_paid_in_cash_and_from_savings_is_sold_by_the_supplier_and_recorded()
-        If Not Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().SelectMany(Function(n) n.GetIPProperties().UnicastAddresses).Any(Function(a) a.Address.ToString() = "203.0.113.10") Then
-            Return ' the supplier's address is not set on this machine (README: ip addr add 203.0.113.10/32 dev lo)
-        End If
+        Assert.True(Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().SelectMany(Function(n) n.GetIPProperties().UnicastAddresses).Any(Function(a) a.Address.ToString() = "203.0.113.10"),
+                    "the supplier's address 203.0.113.10 is not set on this machine (README: ip addr add 203.0.113.10/32 dev lo)")
         Dim psi As New ProcessStartInfo("dotnet", """" & Path.Combine(StandIn.RepoRoot, "stubs", "PPOB", "bin", "Debug", "net10.0", "PPOB.dll") & """ --bind 203.0.113.10") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using ppob = Process.Start(psi)
             Try

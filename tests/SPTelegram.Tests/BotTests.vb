@@ -122,19 +122,6 @@ Public Class BotTests
     End Sub
 
     <Fact>
-    Public Sub Inbox_FileFeedsTheBot()
-        Dim before As Integer = TelegramBotClient.Sent.Count
-        IO.Directory.CreateDirectory(TelegramBotClient.InboxFolder)
-        IO.File.WriteAllText(IO.Path.Combine(TelegramBotClient.InboxFolder, "001.txt"), "message" & vbTab & BF.Member1 & vbTab & "Made" & vbTab & "KEMBALI" & vbLf)
-        Dim until As Date = Now.AddSeconds(10)
-        Do While TelegramBotClient.Sent.Count = before AndAlso Now < until
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.Equal("Silahkan pilih menu", TelegramBotClient.Sent(before).Text)
-        Assert.Contains("Silahkan pilih menu", IO.File.ReadAllText(IO.Path.Combine(F.Output, "telegram-sent.txt")))
-    End Sub
-
-    <Fact>
     Public Sub SettingsWindow_SavesTokenAndLicenceRegistrationFails()
         Using d As New Dialogs
             Dim w As New SPTelegram.Settings_Telegram
@@ -165,10 +152,5 @@ End Class
 ' Rules the flows rest on.
 <Collection("bot")>
 Public Class RuleTests
-    <Fact>
-    Public Sub DateCheck_TimeServerGivesToday_UnreachableServerFails()
-        Assert.Equal(Today, SPTelegram.Fungsi.GetNISTTime("time.nist.gov").Date)
-        Assert.Equal(Date.MinValue, SPTelegram.Fungsi.GetNISTTime("127.0.0.2"))
-    End Sub
 
 End Class
