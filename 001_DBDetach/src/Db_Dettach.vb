@@ -82,7 +82,7 @@ Public Class Db_Dettach
         End Try
     End Sub
 
-    Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged
+    Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged, cmbAuthentication.SelectedIndexChanged
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             txtPassword.Enabled = True
         Else

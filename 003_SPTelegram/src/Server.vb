@@ -129,7 +129,7 @@ Public Class Server
 		CEK_Server()
 	End Sub
 
-	Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged
+	Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged, cmbAuthentication.SelectedIndexChanged
 		If cmbAuthentication.Text = "SQL Server Authentication" Then
 			txtPassword.Enabled = True
 			txtUserID.Enabled = True

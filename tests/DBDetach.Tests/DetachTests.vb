@@ -7,7 +7,8 @@ Public Class DetachTests
         Dim f As New Db_Dettach
         f.Show()
         f.cmbServer.Text = "127.0.0.1,1"
-        f.cmbAuthentication.Text = "SQL Server Authentication"
+        f.cmbAuthentication.SelectedIndex = f.cmbAuthentication.Items.IndexOf("SQL Server Authentication")
+        Assert.True(f.txtPassword.Enabled)
         f.txtPassword.Text = "x"
         f.txtDBName.Text = "SPKSP"
         Using d As New Dialogs
@@ -25,7 +26,9 @@ Public Class DetachTests
         Dim f As New Db_Dettach
         f.Show()
         f.cmbServer.Text = server
-        f.cmbAuthentication.Text = "SQL Server Authentication"
+        ' Picked from the drop-down list as a user picks it; the sa password box opens.
+        f.cmbAuthentication.SelectedIndex = f.cmbAuthentication.Items.IndexOf("SQL Server Authentication")
+        Assert.True(f.txtPassword.Enabled)
         f.txtPassword.Text = password
         f.txtDBName.Text = "SPKSP"
         Using d As New Dialogs
