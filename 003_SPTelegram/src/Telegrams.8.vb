@@ -22,8 +22,8 @@ Partial Module Telegrams
                 For Each drv As DataRowView In Public_Var.dvPB_Nasabah
                     Dim dr As DataRow = drv.Row
                     ' The LEFT OUTER JOIN keeps accounts that have no row in Piutang_B_Kurang_Sum,
-                    ' and for those TLalu is NULL. Pokok, Bunga_Rp and Denda are turned into 0
-                    ' when NULL, but Jumlah and TLalu are not.
+                    ' and for those TLalu is NULL. Pokok, Bunga_Rp, Denda and TLalu are turned
+                    ' into 0 when NULL, but Jumlah is not.
                     Dim sSQL As String = "SELECT PIUTANG_B_Tunggakan_Bln_2.No_Rek , PIUTANG_B_Tunggakan_Bln_2.Nama_Nasabah, " & _
                                          "PIUTANG_B_Tunggakan_Bln_2.Pinjaman, PIUTANG_B_Tunggakan_Bln_2.Bunga," & _
                                          "PIUTANG_B_Tunggakan_Bln_2.Jenis, " & _
@@ -34,7 +34,7 @@ Partial Module Telegrams
                                          "ISNULL( PIUTANG_B_Tunggakan_Bln_2.Denda,0) as Denda, " & _
                                          "PIUTANG_B_Tunggakan_Bln_2.Jumlah, " & _
                                          "PIUTANG_B_Tunggakan_Bln_2.Hari, " & _
-                                         "Piutang_B_Kurang_Sum.Jumlah AS TLalu FROM PIUTANG_B_Tunggakan_Bln_2 " & _
+                                         "ISNULL( Piutang_B_Kurang_Sum.Jumlah,0) AS TLalu FROM PIUTANG_B_Tunggakan_Bln_2 " & _
                                          "LEFT OUTER JOIN Piutang_B_Kurang_Sum Piutang_B_Kurang_Sum " & _
                                          "ON PIUTANG_B_Tunggakan_Bln_2.No_Rek = Piutang_B_Kurang_Sum.No_Rek " & _
                                          "WHERE PIUTANG_B_Tunggakan_Bln_2.No_Rek=@No_Rek"
