@@ -12,6 +12,11 @@ Partial Module Telegrams
 
         uid = e.Message.From.Id.ToString
         msg = e.Message.Text
+        ' Members, savings and loans are read again for each message, so that the answers show the
+        ' database as it stands.
+        Load_TBLNasabah()
+        Load_TBS_Nasabah()
+        Load_PB_Nasabah()
 
         If uid <> Nothing And msg <> Nothing Then
             If e.Message.Type.Equals(Types.Enums.MessageType.Text) Then

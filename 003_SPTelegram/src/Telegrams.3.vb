@@ -30,6 +30,9 @@ Partial Module Telegrams
     uid = e.CallbackQuery.From.Id.ToString
     msg = e.CallbackQuery.Data.ToString
     msgid = e.CallbackQuery.Message.MessageId
+    ' The accounts offered for a purchase show their balances as they stand now.
+    Load_TBLNasabah()
+    Load_TBS_Nasabah()
     Dim InlineID As Integer = e.CallbackQuery.InlineMessageId
 
     If uid <> Nothing And msg <> Nothing Then
