@@ -13,7 +13,7 @@ Public Class Settings_Telegram
 
     End Sub
 
-    Private Sub SELECT_System()
+    Friend Sub SELECT_System()
         Try
             Dim CMD As New SqlCommand
 

@@ -32,6 +32,8 @@ CONTINUE_PROC:
         Data_Loader.Load_Mopul_Pricelist()
         Data_Loader.SELECT_Settings()
         Data_Loader.Read_Setting()
+        ' The cooperative's name, read before the bot's messages are made from it.
+        Settings_Telegram.SELECT_System()
         PB.Value += 10
 
         Me.Hide()
