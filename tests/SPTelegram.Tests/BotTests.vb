@@ -15,6 +15,26 @@ Public Class BotTests
         Return String.Join(vbLf, items.Where(Function(i) i.Kind = "message").Select(Function(i) i.Text))
     End Function
 
+    ' Runs body while the online licence database answers: the Setting window registers the bot's
+    ' trial there (its own Save). Afterwards the licence database refuses again, as elsewhere.
+    Private Sub Licensed(body As Action)
+        Dim refused As String = SPTelegram.My.MySettings.Default.Web_Conn
+        SPTelegram.My.MySettings.Default.Web_Conn = F.ConnString.Replace("SPKSP", "SPLite")
+        Try
+            Using d As New Dialogs
+                Dim w As New SPTelegram.Settings_Telegram
+                w.Show()
+                w.btnSave.PerformClick()
+                w.Close()
+            End Using
+            Assert.False(SPTelegram.Public_Var.Expired)
+            body()
+        Finally
+            SPTelegram.My.MySettings.Default.Web_Conn = refused
+            Application.OpenForms.OfType(Of SPTelegram.Telegram_Pending).Single().btnRefreshExpired.PerformClick()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Start_ShowsMainWindowWithBotRunningAndLicenceRefused()
         Dim main = Application.OpenForms.OfType(Of SPTelegram.Telegram_Pending).SingleOrDefault()
@@ -44,6 +64,7 @@ Public Class BotTests
         Dim sent = F.Send("message" & vbTab & BF.Member1 & vbTab & "Made" & vbTab & "LOGIN")
         Assert.Contains("Selamat Datang", sent(0).Text)
         Assert.Contains("Bapak Made Wirawan", sent(0).Text)
+        Assert.Contains("Koperasi Simpan Pinjam", sent(0).Text)
         Assert.Equal("[E-COMMERCE] / [SIMPANAN] / [PINJAMAN] / [INFO SAYA] / [RESTART]", sent(0).Keyboard)
     End Sub
 
@@ -59,7 +80,7 @@ Public Class BotTests
         For Each item In {"INFO SAYA", "SIMPANAN", "PINJAMAN", "SALDO TABUNGAN", "MUTASI TABUNGAN", "MUTASI BULAN LALU", "SALDO PINJAMAN", "MUTASI PINJAMAN", "TAGIHAN"}
             Dim sent = F.Send("message" & vbTab & BF.Member1 & vbTab & "Made" & vbTab & item)
             Assert.Single(sent)
-            Assert.StartsWith("Oops.. Terjadi Kesalahan pada server", sent(0).Text)
+            Assert.Equal("Oops.. Terjadi Kesalahan pada server" & vbNewLine & "Silahkan hubungi" & vbNewLine & "Koperasi Simpan Pinjam" & vbNewLine & "untuk info lebih lanjut", sent(0).Text)
             Assert.StartsWith("[E-COMMERCE]", sent(0).Keyboard)
         Next
     End Sub
@@ -79,7 +100,7 @@ Public Class BotTests
     End Sub
 
     <Fact>
-    Public Sub Beli_WrongPinIsRefused_RightPinTopsUpAndBooks()
+    Public Sub Beli_WrongPinIsRefused_RightPinTopsUpAndBooks_SaldoTabunganShowsTheBalanceAsItStands()
         Dim uid As String = CStr(BF.Member1)
         Dim sent = F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "E-COMMERCE")
         Assert.Equal("[BELI => BELI] [BAYAR => BAYAR] / [KEMBALI => KEMBALI]", sent(0).InlineKeyboard)
@@ -119,6 +140,33 @@ Public Class BotTests
         Dim mopul = F.Query("SELECT Kode, HPP, Harga, Laba, TBS_Rek FROM MoPul_Transaksi")
         Assert.Equal(800D, CDec(mopul.Rows(0)("Laba")))
         Assert.Equal(0, F.Query("SELECT * FROM Telegram_Prepaid WHERE UID=@a AND Status=0", uid).Rows.Count)
+
+        Licensed(Sub()
+                     Assert.Contains("Saldo      : 489,000", F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "SALDO TABUNGAN")(0).Text)
+                     ' A deposit made at SP's teller while the bot runs.
+                     F.Exec("INSERT INTO TBS_Transaksi (No_Trx, No_Rek, Tgl_Trx, Kode_Trx, Debet, Kredit, Saldo, Keterangan, Jurnal_ID, User_ID, Kas_ID) VALUES (@a, @b, @c, @d, @e, @f, @g, @h, @i, @j, @k)",
+                            "TS0002", "01.0001", Today, "1001", 0D, 100000D, 589000D, "Setoran", "Auto", "admin", "1111011001")
+                     Assert.Contains("Saldo      : 589,000", F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "SALDO TABUNGAN")(0).Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tagihan_SendsABillForEachLoan_WithAndWithoutAnEarlierShortfall()
+        ' Two loans made in SP while the bot runs, three months in and unpaid; only the second has
+        ' an earlier shortfall.
+        For Each rek In {"PB.0001", "PB.0002"}
+            F.Exec("INSERT INTO PIUTANG_B_Nasabah (No_Rek, No_ID, Jenis, Bunga, Pinjaman, Realisasi, JW) VALUES (@a, @b, @c, @d, @e, @f, @g)",
+                   rek, "0001", "2", 1D, 1000000D, Today.AddMonths(-3), 10)
+        Next
+        F.Exec("INSERT INTO PIUTANG_B_Kurang (No_Trx, No_Rek, No_Angsuran, Tgl_Bayar, Jumlah, Lunas) VALUES (@a, @b, @c, @d, @e, @f)",
+               "PK0001", "PB.0002", "1", Today.AddMonths(-1), 50000D, False)
+        Licensed(Sub()
+                     Dim bills = F.Send("message" & vbTab & BF.Member1 & vbTab & "Made" & vbTab & "TAGIHAN")
+                     Assert.Equal(2, bills.Count)
+                     Assert.Contains("Rekening        : PB.0001", bills(0).Text)
+                     Assert.Contains("Tunggakan Lalu  : 0" & vbNewLine & "    Tagihan Total   : 330,000", bills(0).Text)
+                     Assert.Contains("Tunggakan Lalu  : 50,000" & vbNewLine & "    Tagihan Total   : 380,000", bills(1).Text)
+                 End Sub)
     End Sub
 
     <Fact>
@@ -148,6 +196,17 @@ Public Class BotTests
             Assert.True(SPTelegram.Public_Var.Expired)
             w.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ServerWindow_PickingSqlServerAuthenticationEnablesThePassword()
+        Dim w As New SPTelegram.Server
+        w.Show()
+        w.cmbAuthentication.SelectedIndex = w.cmbAuthentication.Items.IndexOf("Windows Authentication")
+        Assert.False(w.txtPassword.Enabled)
+        w.cmbAuthentication.SelectedIndex = w.cmbAuthentication.Items.IndexOf("SQL Server Authentication")
+        Assert.True(w.txtPassword.Enabled)
+        w.Close()
     End Sub
 
     <Fact>
