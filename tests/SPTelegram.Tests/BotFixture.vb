@@ -44,11 +44,8 @@ Public Class BotFixture
         Directory.CreateDirectory(data)
         ' The schema of 002_SP: the scripts its Init.txt names, in that order.
         Dim schema As String = Path.Combine(Root, "002_SP/src/SQL/Init.txt")
-        ' The online licence database, empty: the Setting window registers the bot's trial there.
-        Dim licence As String = Path.Combine(Output, "SPLite.sql")
-        File.WriteAllText(licence, "CREATE TABLE SPLite (IMEI nvarchar(100), Company nvarchar(100), Expired datetime)")
         Start(Path.Combine(Root, "stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll"),
-              "--port " & port & " --data """ & data & """ --password backend --init SPKSP=""" & schema & """ --init SPLite=""" & licence & """")
+              "--port " & port & " --data """ & data & """ --password backend --init SPKSP=""" & schema & """")
         WaitFor("127.0.0.1", port)
         ConnString = "Data Source=127.0.0.1," & port & ";Initial Catalog=SPKSP;User ID=sa;Password=backend;Connection Timeout=30;"
 

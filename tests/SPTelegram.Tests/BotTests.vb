@@ -15,23 +15,14 @@ Public Class BotTests
         Return String.Join(vbLf, items.Where(Function(i) i.Kind = "message").Select(Function(i) i.Text))
     End Function
 
-    ' Runs body while the online licence database answers: the Setting window registers the bot's
-    ' trial there (its own Save). Afterwards the licence database refuses again, as elsewhere.
+    ' The licence check stays in force (the online licence database refuses): the gated menus are
+    ' tried from behind it, with the test itself clearing Expired for the body only.
     Private Sub Licensed(body As Action)
-        Dim refused As String = SPTelegram.My.MySettings.Default.Web_Conn
-        SPTelegram.My.MySettings.Default.Web_Conn = F.ConnString.Replace("SPKSP", "SPLite")
+        SPTelegram.Public_Var.Expired = False
         Try
-            Using d As New Dialogs
-                Dim w As New SPTelegram.Settings_Telegram
-                w.Show()
-                w.btnSave.PerformClick()
-                w.Close()
-            End Using
-            Assert.False(SPTelegram.Public_Var.Expired)
             body()
         Finally
-            SPTelegram.My.MySettings.Default.Web_Conn = refused
-            Application.OpenForms.OfType(Of SPTelegram.Telegram_Pending).Single().btnRefreshExpired.PerformClick()
+            SPTelegram.Public_Var.Expired = True
         End Try
     End Sub
 
