@@ -198,9 +198,3 @@ Public Class BotTests
         t.Close()
     End Sub
 End Class
-
-' Rules the flows rest on.
-<Collection("bot")>
-Public Class RuleTests
-
-End Class
