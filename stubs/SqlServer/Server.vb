@@ -3,7 +3,8 @@
 ' the database-level commands (attach, detach, backup, restore, shrink).
 '   dotnet SqlServer.dll --port 14330 --data DIR --password PW --init NAME=script.sql ...
 ' --init creates database NAME from the T-SQL script (GO-separated batches) when its file does not
-' exist yet; a script named *.txt lists scripts to run in order.
+' exist yet; a script named *.txt lists scripts to run in order. A relative file path in such a
+' script (BULK INSERT ... FROM '..\Import Data\x.csv') is taken from the script's folder.
 ' The data folder holds NAME.db per database; detached.txt names the files there that are
 ' detached, attached.txt lists databases attached from files elsewhere (NAME<TAB>path).
 
@@ -43,7 +44,7 @@ Public Module Server
             If FindDb(name) IsNot Nothing OrElse IO.File.Exists(file) Then Continue For
             Using c As New SqliteConnection("Data Source=" & file & ";Pooling=False") : c.Open() : End Using
             Register(name, file)
-            Dim s As New TSqlSession With {.CurrentDb = name}
+            Dim s As New TSqlSession With {.CurrentDb = name, .BaseDir = Path.GetDirectoryName(Path.GetFullPath(script))}
             ' a .txt script is a list of scripts (one file name a line, # comments), run in that order
             Dim text = IO.File.ReadAllText(script)
             If script.EndsWith(".txt", StringComparison.OrdinalIgnoreCase) Then
@@ -119,12 +120,12 @@ Public Module Server
     End Function
 
     ' A path as written by the client: Windows paths (C:\dir\file) become the file name in the data
-    ' folder, relative paths are taken in the data folder, Unix paths stay as they are.
-    Function MapPath(p As String) As String
+    ' folder, relative paths are taken in the data folder (or in baseDir), Unix paths stay as they are.
+    Function MapPath(p As String, Optional baseDir As String = Nothing) As String
         p = p.Trim()
         If Regex.IsMatch(p, "^[A-Za-z]:[\\/]") OrElse p.StartsWith("\\") Then Return Path.Combine(DataDir, p.Substring(p.LastIndexOfAny({"\"c, "/"c}) + 1))
         p = p.Replace("\", "/")
-        Return If(p.StartsWith("/"), p, Path.Combine(DataDir, p))
+        Return If(p.StartsWith("/"), p, Path.Combine(If(baseDir, DataDir), p))
     End Function
 
     Function InUse(name As String, except As TSqlSession) As Boolean

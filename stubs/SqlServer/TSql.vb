@@ -46,6 +46,8 @@ Public Class TSqlSession
     Public Shared ReadOnly Catalogs As New ConcurrentDictionary(Of String, Dictionary(Of String, String))(StringComparer.Ordinal)
     Dim _db As String
     Dim Prm As Dictionary(Of String, Object)
+    ' The folder of the --init script this session runs, for its relative file paths; else Nothing.
+    Public BaseDir As String
     Const DateFmt = "yyyy-MM-dd HH:mm:ss.fff"
     Shared ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
 
@@ -1008,7 +1010,7 @@ Public Class TSqlSession
     Function BulkInsert(s As List(Of Tok)) As TSqlResult
         Dim t = StripDbo(s)
         Dim table = t(2).Sql()
-        Dim file = Server.MapPath(t(4).Text)
+        Dim file = Server.MapPath(t(4).Text, BaseDir)
         Dim opt = Function(n As String, def As String) As String
                       Dim k = t.FindIndex(Function(x) x.Up = n)
                       Return If(k < 0, def, t(k + 2).Text)
