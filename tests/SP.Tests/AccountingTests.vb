@@ -539,13 +539,13 @@ Public Class AccountingTests
     ' G12: the official balance-sheet, profit-and-loss and activity-report codes of an account.
     <Fact>
     Public Sub G12_official_report_codes_are_set_per_account()
-        If Count("SELECT COUNT(*) FROM Sandi_Neraca WHERE Sandi='ACC-N1'") = 0 Then
-            Fx.Exec("INSERT INTO Sandi_Neraca (Sandi, Keterangan) VALUES ('ACC-N1', 'Kas ACC')")
+        ' The balance-sheet codes are those the first start loads (131 Tabungan BPD ... 134).
+        If Count("SELECT COUNT(*) FROM Sandi WHERE Sandi='ACC-R1'") = 0 Then
             Fx.Exec("INSERT INTO Sandi (Sandi, Keterangan) VALUES ('ACC-R1', 'Pendapatan ACC')")
         End If
         Using d As New Dialogs
             Forms.MDI_Parent.mnuSetupSandiNeraca.PerformClick()
-            SetCode(Forms.Sandi_Neraca.DG, Forms.Sandi_Neraca.cboSandi, Kas, "ACC-N1")
+            SetCode(Forms.Sandi_Neraca.DG, Forms.Sandi_Neraca.cboSandi, Kas, 131)
             Forms.Sandi_Neraca.btnSimpan.PerformClick()
             Forms.Sandi_Neraca.Close()
             Forms.MDI_Parent.mnuSetupSandiRL.PerformClick()
@@ -564,12 +564,12 @@ Public Class AccountingTests
             Forms.SandiDalsatro.Close()
             Assert.Empty(d.Texts)
         End Using
-        Assert.Equal("ACC-N1", Fx.Query("SELECT Sandi FROM Akun_Daftar WHERE KodeAkun=@p0", Kas).Rows(0)(0))
+        Assert.Equal("131", Fx.Query("SELECT Sandi FROM Akun_Daftar WHERE KodeAkun=@p0", Kas).Rows(0)(0))
         Assert.Equal("ACC-R1", Fx.Query("SELECT Sandi FROM Akun_Daftar WHERE KodeAkun=@p0", Pendapatan).Rows(0)(0))
         Assert.Equal(9901D, CDec(Fx.Query("SELECT SandiDalsatro FROM Akun_Daftar WHERE KodeAkun=@p0", Pendapatan).Rows(0)(0)))
     End Sub
 
-    Private Shared Sub SetCode(g As DataGridView, cbo As ComboBox, akun As String, code As String)
+    Private Shared Sub SetCode(g As DataGridView, cbo As ComboBox, akun As String, code As Object)
         g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("KodeAkun").Value) = akun).Cells("KodeAkun")
         Press(g, Keys.Enter)
         cbo.SelectedValue = code

@@ -66,7 +66,16 @@ Public Class MessagingTests
                 .Close()
             End With
             Assert.Contains(dl.Texts, Function(t) t.EndsWith(" Pesan Diantrikan"))
+            ' "Kembalikan Format Standard" puts back the six standard formats: the first start's.
+            Forms.MDI_Parent.mnuSetting.PerformClick()
+            Forms.Settings.btnFSMS.PerformClick()
+            Forms.F_SMS.btnDefault.PerformClick()
+            Assert.Equal("Sukses", dl.Last)
+            Forms.F_SMS.Close()
+            Forms.Settings.Close()
         End Using
+        Assert.Equal({"CALDATRO_Trx=", "KRK_Trx=", "PB_Blast=", "PB_Trx=", "TBS_Blast=", "TBS_Trx="},
+                     Fx.Query("SELECT Transaksi, Format FROM SMS_Format ORDER BY Transaksi").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "=" & r(1)).ToArray())
         Dim sms = Fx.Query("SELECT Phone, Content FROM SMS WHERE Phone LIKE '08120000000%'")
         Assert.Equal(1, sms.Rows.Count)
         Assert.Equal("081200000001", CStr(sms.Rows(0)(0)))
@@ -193,6 +202,17 @@ Public Class MessagingTests
                         Assert.Equal(1, debit.Rows.Count)
                         Assert.Equal("5001|7000|3000", String.Join("|", debit.Rows(0)(0), Format(debit.Rows(0)(1), "0"), Format(debit.Rows(0)(2), "0")))
                         Assert.Equal("Tabungan", CStr(Fx.Query("SELECT CaraBayar FROM MoPul_Transaksi WHERE TBS_Rek='77700001'").Rows(0)(0)))
+
+                        ' Pascabayar lists the postpaid products; a bill inquiry is answered by the supplier.
+                        .btnPascaBayar.PerformClick()
+                        Assert.Equal({"BPJS Kesehatan", "PLN Pasca Bayar", "Telepon Pascabayar", "Telkom Speedy dan Telkom PSTN"},
+                                     .cboTipe.Items.Cast(Of Object).Select(Function(i) .cboTipe.GetItemText(i)).ToArray())
+                        .cboTipe.Text = "PLN Pasca Bayar"
+                        .cboCaraBayar.SelectedItem = "Kas"
+                        .txtNumber.Text = "532110000001"
+                        .btnTopup.PerformClick()
+                        Assert.Equal("BUDI SANTOSO", CStr(Fx.Query("SELECT tr_name FROM MoPulPostpaid WHERE code='PLNPOSTPAID' AND hp='532110000001'").Rows(0)(0)))
+                        Forms.Postpaid_Result.Close()
                         .Close()
                     End With
                 End Using

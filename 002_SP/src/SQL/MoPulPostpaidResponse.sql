@@ -1,4 +1,5 @@
 CREATE TABLE MoPulPostpaidResponse (
     Code nvarchar(10) NULL,
-    Message nvarchar(200) NULL
+    Description nvarchar(200) NULL,
+    Status nvarchar(50) NULL
 )

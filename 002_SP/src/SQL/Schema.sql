@@ -641,6 +641,15 @@ INSERT INTO Settings (Kas, Piutang_Bulanan, Piutang_Musiman, Pendapatan_YMH_Dite
 GO
 INSERT INTO My_Setting (PB_Denda, PB_Perhitungan_Denda, Toleransi, TBS_Saldo_Minimum, TBS_Saldo_Minimum_Bunga, TBS_Splited, PB_Otorisasi, KRK_Otorisasi, TBS_Otorisasi, TBJ_Otorisasi, CALDATRO_Otorisasi, TBJ_Pajak_Min, Pembulatan, CALDATROPerhitunganBunga, CALDATROPembulatan, SMS, TBS_SMS_Min, TBS_Pajak, TBS_Pajak_Min, TBJ_Pajak, MoPulUser, MoPulKey, MoPulURL, PulsaUpselling, PLNUpselling, PostpaidUpselling, BPD_VA, BPD_HashKey, BPD_ByAntarRek, BPD_ByAntarBank, BPD_TransferLimit) VALUES (0, 'Angsuran', 0, 10000, 50000, 0, 10000000, 10000000, 10000000, 10000000, 10000000, 240000, 100, 'Bulanan', 1, 0, 0, 20, 1000, 20, '', '', '', 0, 0, 0, '0', '0', 0, 0, 0)
 GO
+-- The code tables DB_Upgrade loads from the files beside the program (paths from this folder)
+BULK INSERT Sandi FROM '..\Import Data\Sandi.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
+BULK INSERT Sandi_Neraca FROM '..\Import Data\Sandi_Neraca.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
+BULK INSERT MoPulPostpaidResponse FROM '..\MoPulResponse.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
+BULK INSERT MoPulPricelistPostpaid FROM '..\MoPulPricelistPostpaid.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
 INSERT INTO SMS_Format (Transaksi, Format) VALUES ('TBS_Trx', '')
 GO
 INSERT INTO SMS_Format (Transaksi, Format) VALUES ('TBS_Blast', '')
