@@ -423,6 +423,10 @@ Public Class LoanTests
         Dim ext = Fx.Query("SELECT JW,Administrasi,Tagihan,Cash,Piutang,Saldo FROM Piutang_B_Perpanjang WHERE No_Rek='94700010'").Rows(0)
         Assert.Equal({6D, 50000D, 650000D, 150000D, 500000D, 10500000D}, ext.ItemArray.Select(Function(v) CDec(v)).ToArray())
         Assert.Equal(10500000D, Money("SELECT Sisa FROM PIUTANG_B_Nasabah_Q WHERE No_Rek='94700010'"))
+        ' The loan's term and due date take the extension: 10 + 6 months from the realisation.
+        Dim q = Fx.Query("SELECT JW, JT FROM PIUTANG_B_Nasabah_Q WHERE No_Rek='94700010'").Rows(0)
+        Assert.Equal(16, CInt(q("JW")))
+        Assert.Equal(New Date(start.Year, start.Month, 1).AddMonths(16), CDate(q("JT")))
     End Sub
 
     ' P11: credit-quality classes (Tools > Setup Klasifikasi Kredit).

@@ -1,7 +1,7 @@
 CREATE VIEW PIUTANG_B_Nasabah_Q AS
 SELECT PIUTANG_B_Nasabah.No_Rek, PIUTANG_B_Nasabah.No_ID, TBLNasabah.Nama_Nasabah, TBLNasabah.Alamat, Piutang_B_Jenis.Jenis,
-    PIUTANG_B_Nasabah.Bunga, PIUTANG_B_Nasabah.Realisasi, PIUTANG_B_Nasabah.JW,
-    DATEADD(month, PIUTANG_B_Nasabah.JW, PIUTANG_B_Nasabah.Realisasi) AS JT,
+    PIUTANG_B_Nasabah.Bunga, PIUTANG_B_Nasabah.Realisasi, PIUTANG_B_Nasabah.JW + ISNULL(P.JW, 0) AS JW,
+    DATEADD(month, PIUTANG_B_Nasabah.JW + ISNULL(P.JW, 0), PIUTANG_B_Nasabah.Realisasi) AS JT,
     PIUTANG_B_Nasabah.Pinjaman,
     CASE WHEN PIUTANG_B_Nasabah.JW > 0 AND Piutang_B_Jenis.Jenis = 'Anuitas' AND PIUTANG_B_Nasabah.Bunga > 0
         THEN CEILING(PIUTANG_B_Nasabah.Pinjaman * PIUTANG_B_Nasabah.Bunga / 100.0 / (1 - POWER(1 + PIUTANG_B_Nasabah.Bunga / 100.0, -PIUTANG_B_Nasabah.JW)) / 1000) * 1000
@@ -18,3 +18,4 @@ FROM PIUTANG_B_Nasabah
 LEFT OUTER JOIN TBLNasabah ON PIUTANG_B_Nasabah.No_ID = TBLNasabah.No_ID
 LEFT OUTER JOIN Piutang_B_Jenis ON PIUTANG_B_Nasabah.Jenis = Piutang_B_Jenis.Kode
 LEFT OUTER JOIN (SELECT No_Rek, SUM(Pokok) AS Pokok FROM PIUTANG_B_Header GROUP BY No_Rek) H ON PIUTANG_B_Nasabah.No_Rek = H.No_Rek
+LEFT OUTER JOIN (SELECT No_Rek, SUM(JW) AS JW FROM PIUTANG_B_Perpanjang GROUP BY No_Rek) P ON PIUTANG_B_Nasabah.No_Rek = P.No_Rek

@@ -8,7 +8,7 @@ SELECT TBJ_Nasabah.No_Rek, TBLNasabah.Nama_Nasabah, TBLNasabah.Alamat, TBJ_Nasab
     CASE WHEN TBJ_Nasabah.Tahunan = 1 THEN (ISNULL(TBJ_Nasabah.Simpanan, 0) - ISNULL(T.Jumlah, 0)) * TBJ_Nasabah.Suku_Bunga / 100.0 / 12
         ELSE (ISNULL(TBJ_Nasabah.Simpanan, 0) - ISNULL(T.Jumlah, 0)) * TBJ_Nasabah.Suku_Bunga / 100.0 END AS Saldo_Bunga,
     TBJ_Nasabah.TBS_Rek, TBJ_Nasabah.Data_Lama, TBJ_Nasabah.Auto_Perpanjang, TBLNasabah.Telephone,
-    TBJ_Nasabah.Splited, TBJ_Nasabah.Tahunan
+    TBJ_Nasabah.Splited, TBJ_Nasabah.JW AS JW_Perpanjang
 FROM TBJ_Nasabah
 LEFT OUTER JOIN TBLNasabah ON TBJ_Nasabah.No_ID = TBLNasabah.No_ID
 LEFT OUTER JOIN (SELECT No_Rek, SUM(Jumlah) AS Jumlah FROM TBJ_Transaksi GROUP BY No_Rek) T ON TBJ_Nasabah.No_Rek = T.No_Rek
