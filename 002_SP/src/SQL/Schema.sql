@@ -12,7 +12,7 @@ CREATE TABLE [System] (
     Promo nvarchar(200) NULL,
     Port_SMS nvarchar(20) NULL,
     Web_ID nvarchar(50) NULL,
-    WA numeric(18,0) NULL
+    WA nvarchar(50) NULL
 )
 GO
 CREATE TABLE TBL_Pengurus (
@@ -512,12 +512,6 @@ GO
 CREATE TABLE Sandi_Neraca (
     Sandi int NOT NULL PRIMARY KEY,
     Keterangan nvarchar(200) NULL
-)
-GO
-CREATE TABLE SPLite (
-    IMEI nvarchar(100) NULL,
-    Company nvarchar(100) NULL,
-    Expired datetime NULL
 )
 GO
 -- First-start rows
