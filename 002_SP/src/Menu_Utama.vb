@@ -169,9 +169,12 @@ Public Class Menu_Utama
 
     Private Sub Main_Menu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Mode = "Basic"
-        ' The company header, linked accounts, settings, cash accounts and SMS templates the screens
-        ' read, as MDI_Parent loads them in Advance mode.
+        ' The company header, linked accounts, settings, cash accounts, SMS templates and database
+        ' version (the one Run Database Update starts from) the screens read, as MDI_Parent loads
+        ' them in Advance mode.
         MDI_Parent.GET_System()
+        DBVer = New SqlCommand("SELECT DB_Ver FROM Ver", CONN.Open).ExecuteScalar().ToString
+        CONN.Close()
         MDI_Parent.Read_Setting()
         MDI_Parent.Read_My_Setting()
         Fungsi.SELECT_Akun_Startup()

@@ -551,24 +551,43 @@ Public Class MasterTests
     End Sub
 
     ' ---- T8 database upgrade ----
+    ' Run Database Update from the Basic menu, on a copy of the new database: it starts from the
+    ' version the Basic start read and runs to its end; the tables and views the jobs read keep
+    ' their rows, and a save afterwards (the company profile, WA left empty) is in the activity log.
     <Fact>
-    Public Sub T8_database_upgrade_runs_its_scripts_and_records_the_version()
+    Public Sub T8_database_upgrade_from_basic_keeps_tables_views_and_the_activity_log()
+        Mdi()
+        F.Menu_Utama.Close()
+        SP._Module.DBVer = Nothing
+        Basic()
         Using d As New Dialogs
-            Mdi().mnuMaintenance.PerformClick()
             Dim db = UpgradeCopy()
-            SP._Module.DBVer = "20.10"
+            Fx.Db.Exec(db, "DELETE FROM _LOG")
+            Dim names = {"Users", "Akun_Daftar", "Aktiva_Jenis", "Sandi_Neraca", "SMS_Format", "MoPulPricelistPostpaid", "L_K",
+                         "PIUTANG_B_Nasabah_Q", "TBS_Nasabah_Q", "TBJ_Nasabah_Q", "KRK_Nasabah_Q", "Piutang_B_Lunas", "Aktiva_Daftar_Q"}
+            Dim rows = Function() names.Select(Function(n) Fx.Db.Query(db, "SELECT * FROM " & n).Rows.Count).ToArray()
+            Dim before = rows()
             Try
+                F.Menu_Utama.btnTools.PerformClick()
+                F.Menu_Tools.btnDatabaseMaintenance.PerformClick()
                 F.DB_Maintenance.btnUpdate_Database.PerformClick()
                 Dim u = F.DB_Upgrade
                 u.StartButton.PerformClick()
-                Assert.Contains("Upgrade Database 20.10 -> 20.18", u.RT2.Text)
+                Assert.Contains("Upgrade Database 20.18 -> 20.18", u.RT2.Text)
                 Assert.Contains("Selesai. Error: 0", u.RT2.Text)
                 Assert.Equal("20.18", CStr(Fx.Db.Query(db, "SELECT DB_Ver FROM Ver").Rows(0)(0)))
-                ' A view rebuilt from its script.
-                Assert.Equal(1, Fx.Db.Query(db, "SELECT * FROM Users WHERE User_ID='admin'").Rows.Count)
-                Fx.Db.Query(db, "SELECT * FROM Aktiva_Daftar_Q")
+                Assert.Equal(before, rows())
                 u.OKButton.PerformClick()
                 F.DB_Maintenance.Close()
+                F.Menu_Tools.btnBack.PerformClick()
+                ' An activated copy opens this from Master Data > Perusahaan (the trial blocks it, M5).
+                F.Vendors.Show()
+                F.Vendors.txtWA.Text = ""
+                F.Vendors.btnSimpan.PerformClick()
+                Assert.Equal({"Data Tersimpan"}, d.Texts.ToArray())
+                Assert.Equal("", CStr(Fx.Db.Query(db, "SELECT WA FROM System").Rows(0)(0)))
+                Assert.Equal(1, Fx.Db.Query(db, "SELECT * FROM _LOG WHERE Modul='Perusahaan'").Rows.Count)
+                F.Vendors.Close()
             Finally
                 SP.My.MySettings.Default.DBName = "SPKSP"
             End Try

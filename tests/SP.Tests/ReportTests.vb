@@ -239,6 +239,27 @@ Public Class ReportTests
             Assert.Empty(dl.Texts)
         End Using
     End Sub
+
+    ' Laporan Kegiatan (Laporan Keuangan > Internal) selects the chosen day's rows of L_K.
+    <Fact>
+    Public Sub R12_activity_report_selects_the_days_rows_of_L_K()
+        Using dl As New Dialogs
+            Forms.MDI_Parent.InternalToolStripMenuItem.PerformClick()
+            With Forms.Report_Accounting
+                .cboLaporan.Text = "Laporan Kegiatan"
+                .dtSampai.Value = #6/30/2026#
+                .btnPrint.PerformClick()
+                .Close()
+            End With
+            Dim t = Viewer()
+            Assert.Contains("Laporan_Kegiatan.rpt", t)
+            Assert.Contains("{L_K.Tanggal}=#" & D(#6/30/2026#) & "#", t)
+            Assert.Empty(dl.Texts)
+        End Using
+        ' The table and column the report's selection reads are in the database.
+        Fx.Query("SELECT Tanggal FROM L_K WHERE Tanggal=@p0", #6/30/2026#)
+    End Sub
+
     Private Shared Sub Key(target As Object, handler As String, k As Keys)
         target.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, {target, New KeyEventArgs(k)})
     End Sub

@@ -1,0 +1,3 @@
+CREATE TABLE CALDATRO_Ilustrasi (
+    No_Rek nvarchar(50) NULL
+)

@@ -1,0 +1,3 @@
+CREATE TABLE L_K (
+    Tanggal smalldatetime NULL
+)
