@@ -12,7 +12,7 @@ CREATE TABLE [System] (
     Promo nvarchar(200) NULL,
     Port_SMS nvarchar(20) NULL,
     Web_ID nvarchar(50) NULL,
-    WA numeric(18,0) NULL
+    WA nvarchar(50) NULL
 )
 GO
 CREATE TABLE TBL_Pengurus (
@@ -514,12 +514,6 @@ CREATE TABLE Sandi_Neraca (
     Keterangan nvarchar(200) NULL
 )
 GO
-CREATE TABLE SPLite (
-    IMEI nvarchar(100) NULL,
-    Company nvarchar(100) NULL,
-    Expired datetime NULL
-)
-GO
 -- First-start rows
 INSERT INTO [System] (NamaPerusahaan, Unit, Deskripsi, Alamat, Tlp, Promo, Port_SMS, Web_ID, WA) VALUES ('Koperasi Simpan Pinjam', 'Kantor Pusat', 'Koperasi Simpan Pinjam', 'Jl. Contoh No. 1', '0361-000000', '-', 'COM1', '-', 0)
 GO
@@ -640,6 +634,15 @@ GO
 INSERT INTO Settings (Kas, Piutang_Bulanan, Piutang_Musiman, Pendapatan_YMH_Diterima, Pendapatan_Bunga, Pendapatan_Denda, Pendapatan_Adm, Tab_Wajib, Simpanan_Sukarela, By_Bunga_SS, Deposito, By_Bunga_Deposito, By_Stok, Laba_Ditahan, SP, SW, SS, CALDATRO, Bunga_CALDATRO, PRK, Bunga_PRK, Denda_PRK, Bunga_Giro, Materai, Notaris, Asuransi, BS, BS_Debet, Pajak_Bunga, TBS_Splited, TBJ_Splited, PPOB, PPPOB, BPDBali) VALUES ('1111011001', '1111031002', '1111031003', '2211041004', '4411011001', '4411011002', '4411021001', '2211011004', '2211011001', '5511011001', '2211021001', '5511011002', '5511021002', '3111021001', '3111011001', '3111011002', '3111011003', '2211011002', '5511011001', '1111031001', '4411011001', '4411011002', '5511011001', '4411021004', '2211041001', '2211041002', '2211011003', '1111011001', '2211041003', '5511011001', '5511011002', '4411021005', '5511021002', '1111011002')
 GO
 INSERT INTO My_Setting (PB_Denda, PB_Perhitungan_Denda, Toleransi, TBS_Saldo_Minimum, TBS_Saldo_Minimum_Bunga, TBS_Splited, PB_Otorisasi, KRK_Otorisasi, TBS_Otorisasi, TBJ_Otorisasi, CALDATRO_Otorisasi, TBJ_Pajak_Min, Pembulatan, CALDATROPerhitunganBunga, CALDATROPembulatan, SMS, TBS_SMS_Min, TBS_Pajak, TBS_Pajak_Min, TBJ_Pajak, MoPulUser, MoPulKey, MoPulURL, PulsaUpselling, PLNUpselling, PostpaidUpselling, BPD_VA, BPD_HashKey, BPD_ByAntarRek, BPD_ByAntarBank, BPD_TransferLimit) VALUES (0, 'Angsuran', 0, 10000, 50000, 0, 10000000, 10000000, 10000000, 10000000, 10000000, 240000, 100, 'Bulanan', 1, 0, 0, 20, 1000, 20, '', '', '', 0, 0, 0, '0', '0', 0, 0, 0)
+GO
+-- The code tables DB_Upgrade loads from the files beside the program (paths from this folder)
+BULK INSERT Sandi FROM '..\Import Data\Sandi.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
+BULK INSERT Sandi_Neraca FROM '..\Import Data\Sandi_Neraca.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
+BULK INSERT MoPulPostpaidResponse FROM '..\MoPulResponse.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
+GO
+BULK INSERT MoPulPricelistPostpaid FROM '..\MoPulPricelistPostpaid.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)
 GO
 INSERT INTO SMS_Format (Transaksi, Format) VALUES ('TBS_Trx', '')
 GO
