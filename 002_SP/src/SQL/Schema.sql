@@ -696,6 +696,20 @@ INSERT INTO KRK_Jenis_Trx VALUES ('4001', 'Bunga RC', 'Debet')
 GO
 INSERT INTO KRK_Jenis_Trx VALUES ('4002', 'Administrasi RC', 'Debet')
 GO
+INSERT INTO KRK_Jenis_Trx VALUES ('4003', 'Adm Perpanjangan', 'Debet')
+GO
+INSERT INTO KRK_Jenis_Trx VALUES ('5001', 'Bunga Giro', 'Kredit')
+GO
+INSERT INTO KRK_Jenis_Trx VALUES ('5002', 'Pajak Bunga Giro', 'Debet')
+GO
+INSERT INTO Klasifikasi (Klasifikasi_ID, Klasifikasi, [Min], [Max], JTMax) VALUES ('1', 'Lancar', 0, 3, 3)
+GO
+INSERT INTO Klasifikasi (Klasifikasi_ID, Klasifikasi, [Min], [Max], JTMax) VALUES ('2', 'Kurang Lancar', 4, 6, 6)
+GO
+INSERT INTO Klasifikasi (Klasifikasi_ID, Klasifikasi, [Min], [Max], JTMax) VALUES ('3', 'Diragukan', 7, 12, 12)
+GO
+INSERT INTO Klasifikasi (Klasifikasi_ID, Klasifikasi, [Min], [Max], JTMax) VALUES ('4', 'Macet', 13, 9999, 9999)
+GO
 INSERT INTO CALDATRO_Jenis_Trx VALUES ('1000', 'Pembukaan', 'Kredit')
 GO
 INSERT INTO CALDATRO_Jenis_Trx VALUES ('1001', 'Setoran', 'Kredit')
