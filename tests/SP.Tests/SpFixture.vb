@@ -15,15 +15,9 @@ Public Class SpFixture
         Environment.SetEnvironmentVariable("BACKEND_OUTPUT", Output)
         Db = New StandIn("SPKSP=" & StandIn.SpkspScript())
         Dialogs.Guard(10)
-        With SP.My.MySettings.Default
-            .Server = Db.Server
-            .TCP = False
-            .Conn_Online = ""
-            .Authentication = "SQL Server Authentication"
-            .UserID = "sa"
-            .Password = StandIn.Password
-            .DBName = "SPKSP"
-        End With
+        ' Only the server differs from the shipped settings (the Server window's job), as for a new
+        ' user: the rest stay at their defaults, which the settings file must keep.
+        SP.My.MySettings.Default.Server = Db.Server
     End Sub
 
     Public Sub Exec(sql As String, ParamArray values As Object())

@@ -135,7 +135,7 @@ Public Class BotTests
     End Sub
 
     <Fact>
-    Public Sub SettingsWindow_SavesTokenAndLicenceRegistrationFails()
+    Public Sub SettingsWindow_SavesTokenForTheNextStartAndLicenceRegistrationFails()
         Using d As New Dialogs
             Dim w As New SPTelegram.Settings_Telegram
             w.Show()
@@ -148,6 +148,12 @@ Public Class BotTests
             Assert.True(SPTelegram.Public_Var.Expired)
             w.Close()
         End Using
+        ' The next start reads the saved file: the token is there, and so is what was left as shipped
+        ' (the licence server's connection).
+        Dim s = SPTelegram.My.MySettings.Default
+        s.Reload()
+        Assert.Equal("7654321:new-token", s.TelegramToken)
+        Assert.Equal(s.Properties("Web_Conn").DefaultValue, s.Web_Conn)
     End Sub
 
     <Fact>

@@ -23,6 +23,14 @@ Namespace My
 #End If
 #End Region
 
+        'Mono writes a setting still at its default as an empty value, and the next start reads that
+        'instead of the default: each setting gets its own value before a save, so that it is written.
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each p As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(p.Name) = Me(p.Name)
+            Next
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
 
