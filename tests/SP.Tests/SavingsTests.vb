@@ -187,6 +187,20 @@ Public Class SavingsTests
         End Using
     End Sub
 
+    ' A day's teller transactions, with the shipped branch and computer codes, each take the next
+    ' number of the day and are all stored.
+    <Fact>
+    Public Sub S3_five_deposits_in_a_day_are_stored_under_five_numbers()
+        OpenSavings("77000012", "77 Umum", 0)
+        Using d As New Dialogs
+            For i = 1 To 5
+                Teller("77000012", "Setoran", 10000 * i, d)
+            Next
+        End Using
+        Dim r = Fx.Query("SELECT COUNT(*), COUNT(DISTINCT No_Trx), SUM(Kredit) FROM TBS_Transaksi WHERE No_Rek='77000012' AND Kredit > 0").Rows(0)
+        Assert.Equal({5, 5, 150000}, {CInt(r(0)), CInt(r(1)), CInt(r(2))})
+    End Sub
+
     ' Edit changes the account; Delete removes an account with only its opening row, and refuses one
     ' with transactions.
     <Fact>

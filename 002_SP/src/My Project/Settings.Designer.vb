@@ -266,7 +266,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("01")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")> _
         Public Property KodeCabang() As String
             Get
                 Return CType(Me("KodeCabang"), String)
@@ -278,7 +278,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("01")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")> _
         Public Property IDKomputer() As String
             Get
                 Return CType(Me("IDKomputer"), String)
