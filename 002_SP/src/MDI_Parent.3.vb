@@ -710,6 +710,9 @@ Partial Public Class MDI_Parent
                 My.Settings.BPD_ByAntarRek = dr.Item("BPD_ByAntarRek")
                 My.Settings.BPD_ByAntarBank = dr.Item("BPD_ByAntarBank")
                 My.Settings.BPD_TransferLimit = dr.Item("BPD_TransferLimit")
+                My.Settings.TBS_Otorisasi = dr.Item("TBS_Otorisasi")
+                My.Settings.TBJ_Otorisasi = dr.Item("TBJ_Otorisasi")
+                My.Settings.TBJ_Pajak_Min = dr.Item("TBJ_Pajak_Min")
                 Pajak_Bunga_Deposito = dr.Item("TBJ_Pajak")
             Next
             My.Settings.Save()

@@ -201,6 +201,21 @@ Public Class SavingsTests
         Assert.Equal({5, 5, 150000}, {CInt(r(0)), CInt(r(1)), CInt(r(2))})
     End Sub
 
+    ' The withdrawal limit of Settings (TBS_Otorisasi, 10,000,000 as shipped), read when the menu
+    ' loads: a withdrawal above it goes to Authorize and is not saved until a supervisor accepts it;
+    ' one under it is saved at once.
+    <Fact>
+    Public Sub S3_a_withdrawal_over_the_limit_in_settings_asks_for_authorisation()
+        OpenSavings("77000013", "77 Umum", 20000000)
+        Using d As New Dialogs
+            Teller("77000013", "Penarikan", 15000000, d)
+            Assert.Equal({"TBS", "15000000"}, {SP.My.MyProject.Forms.Authorize.Source, CStr(SP.My.MyProject.Forms.Authorize.Nominal)})
+            SP.My.MyProject.Forms.TBS_Transaksi.btnBatal.PerformClick()
+            Teller("77000013", "Penarikan", 5000000, d)
+        End Using
+        Assert.Equal({5000000D}, Fx.Query("SELECT Debet FROM TBS_Transaksi WHERE No_Rek='77000013' AND Debet > 0").Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0))))
+    End Sub
+
     ' Edit changes the account; Delete removes an account with only its opening row, and refuses one
     ' with transactions.
     <Fact>
@@ -482,7 +497,6 @@ Public Class SavingsTests
         OpenDeposit("77D00003", 10000000, 1, "77000030")
         OpenDeposit("77D00004", 30000000, 1, "77000030")
         SP.My.MySettings.Default.Pusat = True
-        SP.My.MySettings.Default.TBJ_Pajak_Min = 240000
         Basic()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             SP.My.MyProject.Forms.Menu_Utama.btnTransaksi.PerformClick()
