@@ -23,6 +23,14 @@ Namespace My
 #End If
 #End Region
 
+        'Mono writes a setting still at its default as an empty value, and the next start reads that
+        'instead of the default: each setting gets its own value before a save, so that it is written.
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each p As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(p.Name) = Me(p.Name)
+            Next
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
 
@@ -258,7 +266,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("01")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")> _
         Public Property KodeCabang() As String
             Get
                 Return CType(Me("KodeCabang"), String)
@@ -270,7 +278,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("01")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")> _
         Public Property IDKomputer() As String
             Get
                 Return CType(Me("IDKomputer"), String)
