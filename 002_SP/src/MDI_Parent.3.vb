@@ -713,6 +713,8 @@ Partial Public Class MDI_Parent
                 My.Settings.TBS_Otorisasi = dr.Item("TBS_Otorisasi")
                 My.Settings.TBJ_Otorisasi = dr.Item("TBJ_Otorisasi")
                 My.Settings.TBJ_Pajak_Min = dr.Item("TBJ_Pajak_Min")
+                My.Settings.PB_Otorisasi = dr.Item("PB_Otorisasi")
+                My.Settings.KRK_Otorisasi = dr.Item("KRK_Otorisasi")
                 Pajak_Bunga_Deposito = dr.Item("TBJ_Pajak")
             Next
             My.Settings.Save()

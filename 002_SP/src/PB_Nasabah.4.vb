@@ -256,7 +256,7 @@ Partial Public Class PB_Nasabah
                     .Transaksi = "Realisasi Kredit"
                     .Nasabah = txtNama.Text
                     .Nominal = txtPinjaman.Text
-                    .MdiParent = MDI_Parent
+                    If Mode <> "Basic" Then .MdiParent = MDI_Parent
                     ' While the approval form is open, Autorizhed stays False and nothing is saved
                     ' from this call.
                     .Show()

@@ -546,7 +546,7 @@ Public Class TBJ_Transaksi
                     .Transaksi = "Penarikan Deposito"
                     .Nasabah = txtNama.Text
                     .Nominal = txtNominal.Text
-                    .MdiParent = MDI_Parent
+                    If Mode <> "Basic" Then .MdiParent = MDI_Parent
                     .Show()
                     .Focus()
                 End With

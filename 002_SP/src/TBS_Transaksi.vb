@@ -888,7 +888,7 @@ Public Class TBS_Transaksi
                         .Transaksi = "Penarikan Tabungan"
                         .Nasabah = txtNama.Text
                         .Nominal = txtNominal.Text
-                        .MdiParent = MDI_Parent
+                        If Mode <> "Basic" Then .MdiParent = MDI_Parent
                         .Show()
                         .Focus()
                     End With

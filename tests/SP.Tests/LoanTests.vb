@@ -103,7 +103,10 @@ Public Class LoanTests
     <Fact>
     Public Sub P3_a_loan_above_the_limit_is_saved_after_authorization_with_its_fees_and_schedule()
         Member("947001", "Budi Kredit")
-        SP.My.MySettings.Default.PB_Otorisasi = 5000000
+        ' The limit as Settings saves it, read as the start reads it (the table gets its shipped value back).
+        Fx.Exec("UPDATE My_Setting SET PB_Otorisasi=5000000")
+        Forms.MDI_Parent.Read_My_Setting()
+        Fx.Exec("UPDATE My_Setting SET PB_Otorisasi=10000000")
         Dim start = Today.AddMonths(-1)
         Using d As New Dialogs
             OpenLoan("94700001", "947001", "Menurun", "2", "10", "10000000", New Date(start.Year, start.Month, 1), d)

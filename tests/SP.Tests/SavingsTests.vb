@@ -203,13 +203,15 @@ Public Class SavingsTests
 
     ' The withdrawal limit of Settings (TBS_Otorisasi, 10,000,000 as shipped), read when the menu
     ' loads: a withdrawal above it goes to Authorize and is not saved until a supervisor accepts it;
-    ' one under it is saved at once.
+    ' one under it is saved at once. In Basic mode the Authorize window opens in front, not in
+    ' the hidden MDI_Parent.
     <Fact>
     Public Sub S3_a_withdrawal_over_the_limit_in_settings_asks_for_authorisation()
         OpenSavings("77000013", "77 Umum", 20000000)
         Using d As New Dialogs
             Teller("77000013", "Penarikan", 15000000, d)
             Assert.Equal({"TBS", "15000000"}, {SP.My.MyProject.Forms.Authorize.Source, CStr(SP.My.MyProject.Forms.Authorize.Nominal)})
+            Assert.False(SP.My.MyProject.Forms.Authorize.IsMdiChild)
             SP.My.MyProject.Forms.TBS_Transaksi.btnBatal.PerformClick()
             Teller("77000013", "Penarikan", 5000000, d)
         End Using
