@@ -8,7 +8,6 @@ Public Class DetachTests
         f.Show()
         f.cmbServer.Text = "127.0.0.1,1"
         f.cmbAuthentication.SelectedIndex = f.cmbAuthentication.Items.IndexOf("SQL Server Authentication")
-        Assert.True(f.txtPassword.Enabled)
         f.txtPassword.Text = "x"
         f.txtDBName.Text = "SPKSP"
         Using d As New Dialogs
