@@ -514,6 +514,15 @@ Public Class SavingsTests
         Assert.Equal(60000D, CDec(b4("Pajak")))
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TBS_Transaksi WHERE No_Rek='77000030' AND Kode_Trx='3001'")))
         Assert.Equal(340000D, CDec(Scalar("SELECT Saldo FROM TBS_Nasabah_Q WHERE No_Rek='77000030'")))
+        ' A second press in the same month finds no interest due and pays nothing again.
+        Using d As New Dialogs With {.Answer = DialogResult.Yes}
+            SP.My.MyProject.Forms.Menu_Utama.btnTransaksi.PerformClick()
+            SP.My.MyProject.Forms.Menu_Transaksi.mnuBungaDeposito.PerformClick()
+            Assert.Equal("No Data", d.Last)
+        End Using
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TBJ_Bunga_Auto WHERE No_Rek IN ('77D00003','77D00004')")))
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TBS_Transaksi WHERE No_Rek='77000030' AND Kode_Trx='3001'")))
+        Assert.Equal(340000D, CDec(Scalar("SELECT Saldo FROM TBS_Nasabah_Q WHERE No_Rek='77000030'")))
         Using d As New Dialogs
             SP.My.MyProject.Forms.Menu_Utama.btnTransaksi.PerformClick()
             SP.My.MyProject.Forms.Menu_Transaksi.mnuDaftarBungaDeposito.PerformClick()
