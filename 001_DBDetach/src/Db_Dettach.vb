@@ -53,13 +53,18 @@ Public Class Db_Dettach
         Dim kdb As New SqlConnection
         Dim cmd As New SqlCommand
         Dim sql As String
+        Dim csb As New SqlConnectionStringBuilder
+        csb.DataSource = cmbServer.Text
+        csb.InitialCatalog = "master"
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             ' Connect to master, not the target database, so that this connection does not keep
             ' the database in use while it is being detached.
-            kdb.ConnectionString = "Data Source=" & cmbServer.Text & ";Initial Catalog=master;User ID=sa;Password=" & txtPassword.Text & ";"
+            csb.UserID = "sa"
+            csb.Password = txtPassword.Text
         Else
-            kdb.ConnectionString = "Data Source=" & cmbServer.Text & ";Initial Catalog=master;Integrated Security=True;"
+            csb.IntegratedSecurity = True
         End If
+        kdb.ConnectionString = csb.ConnectionString
         Try
             kdb.Open()
             sql = "sp_detach_db"
@@ -128,7 +133,9 @@ Public Class Db_Dettach
     End Sub
 
     Private Sub cmbServer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbServer.TextChanged
+        Dim pos As Integer = cmbServer.SelectionStart
         cmbServer.Text = cmbServer.Text.ToLower
+        cmbServer.SelectionStart = pos
     End Sub
 
     Private Sub cmbServer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbServer.Validated
