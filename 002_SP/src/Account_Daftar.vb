@@ -2,6 +2,7 @@ Imports System.Data.SqlClient
 Public Class Account_Daftar
     Public Status As String
     Dim cmdDaftar As SqlCommand
+    Dim Berhasil As Boolean
     Public ID As Integer
     Public GID As Integer
     Public HID As Integer
@@ -31,6 +32,7 @@ Public Class Account_Daftar
         cmdDaftar = New SqlCommand
         With cmdDaftar
             .Connection = CONN.Open
+            Try
             .Parameters.Clear()
             .Parameters.AddWithValue("@ID", txtID.Text)
             .Parameters.AddWithValue("@GID", txtGID.Text)
@@ -38,8 +40,8 @@ Public Class Account_Daftar
             .Parameters.AddWithValue("@KodeAkun", txtKodeAkun.Text)
             .Parameters.AddWithValue("@Name", txtNamaAkun.Text)
             .Parameters.AddWithValue("@Post", cboPosisi.Text)
-            ' This conversion runs before the Try, so empty or non-numeric text raises from this
-            ' method instead of reaching the message box.
+            ' This conversion runs inside the Try, so empty or non-numeric text reaches the
+            ' message box.
             .Parameters.AddWithValue("@Awal", Convert.ToDecimal(txtAwal.Text))
             ' CheckState is passed as its enum value, which is 0 for unchecked and 1 for checked.
             .Parameters.AddWithValue("@CF", CF.CheckState)
@@ -53,17 +55,19 @@ Public Class Account_Daftar
             If btnSave.Text = "Save" Then
                 .CommandText = "Insert Into Akun_Daftar (CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM,Sandi)VALUES(@ID,@GID,@HID,@KodeAkun,@Name,@Post,@Awal,@CF,@MT,@NR,@LR,@PM,@Sandi)"
             Else
-                ' Rows are matched by the code currently in the box, so the account code acts as
-                ' the row key.
-                .CommandText = "UPDATE Akun_Daftar SET CID=@ID,GID=@GID,HID=@HID,KodeAkun=@KodeAkun,NamaAkun=@Name,Normal_Post=@Post,Saldo_Awal=@Awal,CF=@CF,MT=@MT,NR=@NR,LR=@LR,PM=@PM,Sandi=@Sandi Where KodeAkun=@KodeAkun"
+                ' Rows are matched by the code the account was loaded with.
+                .Parameters.AddWithValue("@OldKodeAkun", KodeAkun)
+                .CommandText = "UPDATE Akun_Daftar SET CID=@ID,GID=@GID,HID=@HID,KodeAkun=@KodeAkun,NamaAkun=@Name,Normal_Post=@Post,Saldo_Awal=@Awal,CF=@CF,MT=@MT,NR=@NR,LR=@LR,PM=@PM,Sandi=@Sandi Where KodeAkun=@OldKodeAkun"
             End If
-            Try
                 .ExecuteNonQuery()
                 ' The change is logged only after the statement succeeds.
                 LOG("Edit/Insert", "Account Daftar", txtKodeAkun.Text, 0, txtNamaAkun.Text)
+                Berhasil = True
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                Berhasil = False
+                Exit Sub
             End Try
         End With
         MsgBox("Data Tersimpan.", MsgBoxStyle.Information)
@@ -138,9 +142,12 @@ Public Class Account_Daftar
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
+                Berhasil = True
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                Berhasil = False
+                Exit Sub
             End Try
         End With
         MsgBox("Data Terhapus.", MsgBoxStyle.Information)
@@ -204,6 +211,7 @@ Public Class Account_Daftar
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         INS_Daftar()
+        If Not Berhasil Then Exit Sub
         ' The account list is refreshed before the fields are cleared and the form closes.
         Account.EXPAND_Selection()
         CLEAR_TEXT()
@@ -213,6 +221,7 @@ Public Class Account_Daftar
         Msg = MsgBox("Yakin Akan Menghapus Daftar " & txtHID.Text & "  " & txtNamaAkun.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If Msg = MsgBoxResult.Yes Then
             DELETE_Daftar()
+            If Not Berhasil Then Exit Sub
             Account.EXPAND_Selection()
             CLEAR_TEXT()
             Me.Close()
