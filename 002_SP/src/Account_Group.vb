@@ -4,6 +4,7 @@ Public Class Account_Group
 
     Public Status As String
     Dim cmdGroup As SqlCommand
+    Dim Berhasil As Boolean
     Public ID, GID As Integer
 
     Sub GET_ID()
@@ -50,9 +51,12 @@ Public Class Account_Group
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                Berhasil = False
+                Exit Sub
             End Try
         End With
         MsgBox("Data Tersimpan.", MsgBoxStyle.Information)
+        Berhasil = True
     End Sub
 
     Sub CLEAR_TEXT()
@@ -102,9 +106,12 @@ Public Class Account_Group
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                Berhasil = False
+                Exit Sub
             End Try
         End With
         MsgBox("Data Terhapus.", MsgBoxStyle.Information)
+        Berhasil = True
     End Sub
 
     Private Sub Account_Group_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -160,6 +167,7 @@ Public Class Account_Group
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Call INS_Group()
+        If Not Berhasil Then Exit Sub
         Account.EXPAND_Selection()
         Call CLEAR_TEXT()
         Me.Close()
@@ -169,6 +177,7 @@ Public Class Account_Group
         Msg = MsgBox("Yakin Akan Menghapus Group " & txtGID.Text & "  " & txtGroupName.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             Call DELETE_Group()
+            If Not Berhasil Then Exit Sub
             Account.EXPAND_Selection()
             Call CLEAR_TEXT()
             Me.Close()
