@@ -11,6 +11,7 @@ Public Class Account_Header
     ''' </summary>
     Public ID, GID, HID As Integer
     Dim cmdHeader As SqlCommand
+    Private DbFailed As Boolean
 
 
     ''' <summary>
@@ -55,15 +56,19 @@ NewRecord:
             If btnSave.Text = "Save" Then
                 .CommandText = "Insert Into Akun_Header (CID,GID,HID,Header_Name) VALUES(@ID,@GID,@HID,@Name)"
             Else
-                ' Matches the row by the HID currently in the text box.
-                .CommandText = "UPDATE Akun_Header SET CID=@ID,GID=@GID,HID=@HID,Header_Name=@Name Where HID=@HID"
+                ' Matches the row by the HID it was loaded with.
+                .Parameters.AddWithValue("@OldHID", HID)
+                .CommandText = "UPDATE Akun_Header SET CID=@ID,GID=@GID,HID=@HID,Header_Name=@Name Where HID=@OldHID"
             End If
+            DbFailed = False
             Try
                 .ExecuteNonQuery()
                 LOG("Edit/Insert", "Account Header", txtHID.Text, 0, txtHeaderName.Text)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                DbFailed = True
+                Exit Sub
             End Try
         End With
         MsgBox("Data Tersimpan.", vbInformation)
@@ -111,12 +116,15 @@ NewRecord:
             .Parameters.Clear()
             .Parameters.AddWithValue("@HID", txtHID.Text)
             .CommandText = "Delete FROM Akun_Header Where HID=@HID"
+            DbFailed = False
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                DbFailed = True
+                Exit Sub
             End Try
         End With
         MsgBox("Data Terhapus.", vbInformation)
@@ -179,6 +187,7 @@ NewRecord:
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         INS_Header()
+        If DbFailed Then Exit Sub
         Account.EXPAND_Selection()
         CLEAR_TEXT()
         Me.Close()
@@ -189,6 +198,7 @@ NewRecord:
         ' The header is deleted only after the user answers Yes.
         If Msg = vbYes Then
             DELETE_Header()
+            If DbFailed Then Exit Sub
             Account.EXPAND_Selection()
             CLEAR_TEXT()
             Me.Close()
