@@ -102,7 +102,7 @@ Public Class Aktiva
                 .Parameters.AddWithValue("@Jenis", cboJenis.Text)
                 .Parameters.AddWithValue("@Nama", txtNama.Text)
                 .Parameters.AddWithValue("@HargaPerolehan", Convert.ToDecimal(txtHargaPerolehan.Text))
-                .Parameters.AddWithValue("@TanggalPerolehan", dtTanggalPerolehan.Text)
+                .Parameters.AddWithValue("@TanggalPerolehan", dtTanggalPerolehan.Value.Date)
                 .Parameters.AddWithValue("@UmurEkonomis", Convert.ToDecimal(txtUmurEkonomis.Text))
                 .Parameters.AddWithValue("@Penyusutan", Convert.ToDecimal(txtPenyusutan.Text))
                 .Parameters.AddWithValue("@Active", chkActive.Checked)
