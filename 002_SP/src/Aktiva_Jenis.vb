@@ -72,11 +72,13 @@ Public Class Aktiva_Jenis
     End Sub
 
     Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSimpan.Click
+        If txtJenis.Text = "" Then Exit Sub
         UPDATE_Jenis()
         Call Populate_Aktiva_Jenis()
         txtJenis.Text = ""
         txtAkunHargaPerolehan.Text = ""
         txtAkunPenyusutan.Text = ""
+        txtAkunBiaya.Text = ""
 
     End Sub
     Public Sub UPDATE_Jenis()
