@@ -193,7 +193,11 @@ Public Class Aktiva_List
     End Sub
     Private Sub btnProses_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProses.Click
         Dim sdr As New DataTable
-        DTCreate("SELECT * FROM Aktiva_Penyusutan WHERE Tanggal BETWEEN '" & GetFirstDayOfMonth(Date.Today.Date) & "' AND '" & GetLastDayOfMonth(Date.Today.Date) & "'", sdr)
+        Dim da As New SqlDataAdapter("SELECT * FROM Aktiva_Penyusutan WHERE Tanggal BETWEEN @Dari AND @Sampai", CONN.Open)
+        da.SelectCommand.Parameters.AddWithValue("@Dari", GetFirstDayOfMonth(Date.Today.Date))
+        da.SelectCommand.Parameters.AddWithValue("@Sampai", GetLastDayOfMonth(Date.Today.Date))
+        da.Fill(sdr)
+        CONN.Close()
         ' Any entry dated in the current month counts as already posted. On Yes, all of this
         ' month's entries are deleted first, so re-running replaces them instead of duplicating
         ' them.
@@ -205,7 +209,9 @@ Public Class Aktiva_List
                 Dim sqlcmd As New SqlCommand
                 With sqlcmd
                     .Connection = CONN.Open
-                    .CommandText = "DELETE  FROM Aktiva_Penyusutan WHERE Tanggal BETWEEN '" & GetFirstDayOfMonth(Date.Today.Date) & "' AND '" & GetLastDayOfMonth(Date.Today.Date) & "'"
+                    .CommandText = "DELETE  FROM Aktiva_Penyusutan WHERE Tanggal BETWEEN @Dari AND @Sampai"
+                    .Parameters.AddWithValue("@Dari", GetFirstDayOfMonth(Date.Today.Date))
+                    .Parameters.AddWithValue("@Sampai", GetLastDayOfMonth(Date.Today.Date))
                     .ExecuteNonQuery()
                 End With
             End If
@@ -230,7 +236,7 @@ Public Class Aktiva_List
 
         Cursor = Cursors.WaitCursor
 
-        Dim cnt As Integer = 1
+        Dim cnt As Integer = 0
         For Each r As DataRow In sdr.Rows
             Application.DoEvents()
             cnt += 1
@@ -258,7 +264,7 @@ Public Class Aktiva_List
                 .Parameters.AddWithValue("@NoTrx", NoTrx)
                 ' The entry is stamped with today's date, which places it inside the month range
                 ' checked before posting.
-                .Parameters.AddWithValue("@Tanggal", CStr(Date.Today.Date))
+                .Parameters.AddWithValue("@Tanggal", Date.Today.Date)
                 .Parameters.AddWithValue("@Jenis", Jenis)
                 .Parameters.AddWithValue("@Kode_Aktiva", KodeAktiva)
                 .Parameters.AddWithValue("@Nama", NamaAktiva)
