@@ -146,6 +146,7 @@ Public Class Authorize
     Private Sub TimerIncoming_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIncoming.Tick
         If Incoming <> "" Then
             If Incoming = "Y" Then
+                TimerIncoming.Stop()
                 Dim cmd As SqlCommand = New SqlCommand
                 With cmd
                     .Connection = CONN.Open
