@@ -181,7 +181,7 @@ ErrHand:
         Try
             cmd.ExecuteNonQuery()
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -197,7 +197,7 @@ ErrHand:
         Try
             cmd.ExecuteNonQuery()
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -288,7 +288,7 @@ ErrHand:
             strSQLBS_Nasabah = "SELECT * FROM BS_Nasabah_Q WHERE Nama_Nasabah Like '%' + @Nama + '%' AND Aktif=1 Order By No_Rek"
             strSQLSUM = "SELECT SUM(Saldo),COUNT(No_Rek) FROM BS_Nasabah_Q WHERE Aktif=1"
         Else
-            strSQLBS_Nasabah = "SELECT * FROM BS_Nasabah_Q Nama_Nasabah Like '%' + @Nama + '%' Order By No_Rek"
+            strSQLBS_Nasabah = "SELECT * FROM BS_Nasabah_Q WHERE Nama_Nasabah Like '%' + @Nama + '%' Order By No_Rek"
             strSQLSUM = "SELECT SUM(Saldo),COUNT(No_Rek) FROM BS_Nasabah_Q"
         End If
         ' Focus starts in the search box so staff can type a name straight away.
@@ -345,7 +345,7 @@ ErrHand:
         If e.KeyCode = Keys.Enter Then
             DG_Click()
         End If
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DG.CurrentRow IsNot Nothing Then
             CEK_TRX()
             CEK_BUNGA()
             ' True converts to -1 in Visual Basic, so the sum is 0 only when both flags are False.
