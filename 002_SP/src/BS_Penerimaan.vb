@@ -9,6 +9,7 @@ Public Class BS_Penerimaan
     Dim Normal_Post As String
     Dim Idx As Integer
     Dim TelegramID As String = ""
+    Dim Tersimpan As Boolean
 
 #Region "PROCEDURE"
     Sub FIRST_LOAD()
@@ -132,8 +133,22 @@ Public Class BS_Penerimaan
         End Try
     End Sub
 
+    Private Sub CLEAR_Nasabah()
+        txtNo_Identitas.Text = ""
+        txtNama.Text = ""
+        txtAlamat.Text = ""
+        txtPekerjaan.Text = ""
+        txtPhone.Text = ""
+        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
+        txtAgama.Text = ""
+        txtSex.Text = ""
+        TelegramID = ""
+    End Sub
+
     Sub CEK_Nasabah()
         Dim CMD As New SqlCommand ' Create a new SqlCommand object.
+        CLEAR_Nasabah()
         With CMD
             .Connection = CONN.Open
             .CommandText = "SELECT * " & _
@@ -142,18 +157,18 @@ Public Class BS_Penerimaan
             .Parameters.AddWithValue("@No_ID", txtNo_ID.Text)
             Try
                 Reader = CMD.ExecuteReader()
-                ' Fields are filled in order and the outer Catch is empty. A failure on any field
-                ' stops filling at that point, and no message is shown.
+                ' Fields are cleared first and then filled in order; a null field gives empty
+                ' text. Any other failure stops filling at that point, and a message is shown.
                 If Reader.Read = True Then
-                    txtNo_Identitas.Text = Reader.Item("No_Identitas")
-                    txtNama.Text = Reader.Item("Nama_Nasabah")
-                    txtAlamat.Text = Reader.Item("Alamat")
-                    txtPekerjaan.Text = Reader.Item("Pekerjaan")
-                    txtPhone.Text = Reader.Item("Telephone")
-                    txtTempat_L.Text = Reader.Item("TempatLahir")
-                    txtTanggal_L.Text = Reader.Item("TanggalLahir")
-                    txtAgama.Text = Reader.Item("Agama")
-                    txtSex.Text = Reader.Item("Sex")
+                    txtNo_Identitas.Text = Reader.Item("No_Identitas") & ""
+                    txtNama.Text = Reader.Item("Nama_Nasabah") & ""
+                    txtAlamat.Text = Reader.Item("Alamat") & ""
+                    txtPekerjaan.Text = Reader.Item("Pekerjaan") & ""
+                    txtPhone.Text = Reader.Item("Telephone") & ""
+                    txtTempat_L.Text = Reader.Item("TempatLahir") & ""
+                    txtTanggal_L.Text = Reader.Item("TanggalLahir") & ""
+                    txtAgama.Text = Reader.Item("Agama") & ""
+                    txtSex.Text = Reader.Item("Sex") & ""
                     Try
                         ' A DBNull or a missing TelegramID column falls back to an empty ID
                         ' instead of aborting the lookup.
@@ -164,13 +179,15 @@ Public Class BS_Penerimaan
                     End Try
 
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
 
     Sub CEK_Rekening()
         Dim CMD As New SqlCommand ' Create a new SqlCommand object.
+        txtNo_ID.Text = ""
         With CMD
             .Connection = CONN.Open
             .CommandText = "Select * From BS_Nasabah_Q Where No_Rek=@No_Rek"
@@ -263,6 +280,7 @@ Public Class BS_Penerimaan
 
     Sub UPDATE_Transaksi()
         Dim CMD As New SqlCommand ' Create a new SqlCommand object.
+        Tersimpan = False
         With CMD
             .Connection = CONN.Open()
             .Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
@@ -295,6 +313,7 @@ Public Class BS_Penerimaan
             CMD.ExecuteNonQuery()
             ' Posted is cleared only after a successful update.
             Posted = False
+            Tersimpan = True
         Catch ex As Exception
             MsgBox("ERROR Update Transaksi " & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -318,15 +337,7 @@ Public Class BS_Penerimaan
         txtSaldo.Text = 0
         txtKeterangan.Text = "Setoran Sampah"
         txtNo_ID.Text = ""
-        txtNo_Identitas.Text = ""
-        txtNama.Text = ""
-        txtAlamat.Text = ""
-        txtPekerjaan.Text = ""
-        txtPhone.Text = ""
-        txtTempat_L.Text = ""
-        txtTempat_L.Text = ""
-        txtAgama.Text = ""
-        txtSex.Text = ""
+        CLEAR_Nasabah()
 
     End Sub
 
@@ -792,13 +803,15 @@ Public Class BS_Penerimaan
 
     ''' <summary>
     ''' Any change to the amount, typed or copied from txtSubtotal, recomputes the balance.
-    ''' HITUNG_Saldo therefore runs on every keystroke, and runs again whenever it rewrites
+    ''' HITUNG_Saldo therefore runs on every keystroke that leaves a number or an empty box, and runs again whenever it rewrites
     ''' txtNominal itself.
     ''' </summary>
     Private Sub txtNominal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNominal.TextChanged
         ' The buttons are only enabled here, never disabled. Save, print and cancel turn them off
         ' again.
-        If Convert.ToDecimal(txtNominal.Text) > 0 Then
+        Dim nNominal As Decimal
+        If txtNominal.Text <> "" AndAlso Not Decimal.TryParse(txtNominal.Text, nNominal) Then Exit Sub
+        If nNominal > 0 Then
             btnSimpan.Enabled = True
             btnBatal.Enabled = True
             btnPrint.Enabled = True
@@ -824,6 +837,7 @@ Public Class BS_Penerimaan
             Exit Sub
         End If
         SIMPAN()
+        If Not Tersimpan Then Exit Sub
 
         ' The message is built from the form before CLEAR_Text wipes it. Chr(13) separates the
         ' lines.
@@ -878,6 +892,7 @@ Public Class BS_Penerimaan
         ' "Terbilang".
         Bilangan = Terbilang(Convert.ToDecimal(Convert.ToDecimal(txtNominal.Text))) & " Rupiah"
         SIMPAN()
+        If Not Tersimpan Then Exit Sub
 
         cmdNUM = txtPhone.Text
         cmdSMS = "m-Transaksi BERHASIL" & Chr(13) & Now & Chr(13) & "No.Rek " & txtNo_Rek.Text & Chr(13) & "An. " & txtNama.Text & Chr(13) & "Rp. " & Format(CDec(txtNominal.Text), "###,##0") & Chr(13) & "Ref. " & txtNo_Trx.Text & Chr(13) & cboJenis.Text & Chr(13) & "Saldo Rp. " & Format(CDec(txtSaldo.Text), "###,##0") & Chr(13) & "Teller: " & User_ID & " "
@@ -898,6 +913,7 @@ Public Class BS_Penerimaan
         btnBatal.Enabled = False
         dtTanggal.Select()
         Status = "New"
+        If btnSimpan.Text = "Update" Then FIRST_LOAD()
     End Sub
 
     Private Sub btnPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintReport.Click
