@@ -16,6 +16,7 @@ Public Class BS_Transaksi
     ''' </summary>
     Dim Normal_Post As String
     Dim TelegramID As String
+    Dim Tersimpan As Boolean
 
     Sub FIRST_LOAD()
         If Status = "New" Then
@@ -120,8 +121,24 @@ Public Class BS_Transaksi
         End Try
     End Sub
 
+    Private Sub CLEAR_Nasabah()
+        txtNo_Identitas.Text = ""
+        txtNama.Text = ""
+        txtAlamat.Text = ""
+        txtKota.Text = ""
+        txtProv.Text = ""
+        txtPekerjaan.Text = ""
+        txtPhone.Text = ""
+        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
+        txtAgama.Text = ""
+        txtSex.Text = ""
+        TelegramID = ""
+    End Sub
     Sub CEK_Nasabah()
         Dim cmdCariNasabah As SqlCommand = New SqlCommand
+        ' An unknown or inactive account leaves txtNo_ID empty, so no previous customer stays.
+        CLEAR_Nasabah()
         With cmdCariNasabah
 
             .Connection = CONN.Open
@@ -130,17 +147,17 @@ Public Class BS_Transaksi
             Try
                 Reader = cmdCariNasabah.ExecuteReader
                 If Reader.Read Then
-                    txtNo_Identitas.Text = Reader("No_Identitas")
-                    txtNama.Text = Reader("Nama_Nasabah")
-                    txtAlamat.Text = Reader("Alamat")
-                    txtKota.Text = Reader("Kota")
-                    txtProv.Text = Reader("Provinsi")
-                    txtPekerjaan.Text = Reader("Pekerjaan")
-                    txtPhone.Text = Reader("Telephone")
-                    txtTempat_L.Text = Reader("TempatLahir")
-                    txtTanggal_L.Text = Reader("TanggalLahir")
-                    txtAgama.Text = Reader("Agama")
-                    txtSex.Text = Reader("Sex")
+                    txtNo_Identitas.Text = Reader("No_Identitas") & ""
+                    txtNama.Text = Reader("Nama_Nasabah") & ""
+                    txtAlamat.Text = Reader("Alamat") & ""
+                    txtKota.Text = Reader("Kota") & ""
+                    txtProv.Text = Reader("Provinsi") & ""
+                    txtPekerjaan.Text = Reader("Pekerjaan") & ""
+                    txtPhone.Text = Reader("Telephone") & ""
+                    txtTempat_L.Text = Reader("TempatLahir") & ""
+                    txtTanggal_L.Text = Reader("TanggalLahir") & ""
+                    txtAgama.Text = Reader("Agama") & ""
+                    txtSex.Text = Reader("Sex") & ""
                     ' This has its own Try so that a missing or NULL TelegramID becomes an empty
                     ' string without skipping the fields above.
                     Try
@@ -164,6 +181,7 @@ Public Class BS_Transaksi
             .CommandText = "Select * From BS_Nasabah_Q Where No_Rek=@No_Rek"
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
             Try
+                txtNo_ID.Text = ""
                 Reader = cmdCariREK.ExecuteReader
                 If Reader.Read Then
                     ' Columns are read by position from BS_Nasabah_Q: 8 is the active flag, 1 the
@@ -219,7 +237,7 @@ Public Class BS_Transaksi
                 txtNominal.Text = 0
             End If
         End If
-        Nominal = txtNominal.Text
+        Double.TryParse(txtNominal.Text, Nominal)
         If Normal_Post = "Debet" Then
             txtNominal.ForeColor = Color.Red
             Saldo = Saldo_Lalu - Nominal
@@ -274,7 +292,9 @@ Public Class BS_Transaksi
             ' Posted is reset after a successful update, and btnSimpan and btnPrint refuse to save
             ' while it is True.
             Posted = False
+            Tersimpan = True
         Catch kesalahan As Exception
+            Tersimpan = False
             MsgBox("ERROR Update Transaksi " & kesalahan.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -298,17 +318,7 @@ Public Class BS_Transaksi
         txtKeterangan.Text = ""
         'data nasabah
         txtNo_ID.Text = ""
-        txtNo_Identitas.Text = ""
-        txtNama.Text = ""
-        txtAlamat.Text = ""
-        txtKota.Text = ""
-        txtProv.Text = ""
-        txtPekerjaan.Text = ""
-        txtPhone.Text = ""
-        txtTempat_L.Text = ""
-        txtTanggal_L.Text = ""
-        txtAgama.Text = ""
-        txtSex.Text = ""
+        CLEAR_Nasabah()
     End Sub
     Sub DELETE_Transaksi()
         Dim cmdDeleteTrx As SqlCommand = New SqlCommand
@@ -540,8 +550,8 @@ Public Class BS_Transaksi
     End Sub
 
     Private Sub txtNominal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNominal.KeyPress
-        ' Only digits, the point, the minus sign and backspace (code 8) are let through.
-        If InStr("0123456789.-", e.KeyChar) = 0 And Asc(e.KeyChar) <> 8 Then
+        ' Only digits, the point and backspace (code 8) are let through.
+        If InStr("0123456789.", e.KeyChar) = 0 And Asc(e.KeyChar) <> 8 Then
             e.KeyChar = ""
         End If
     End Sub
@@ -571,6 +581,7 @@ Public Class BS_Transaksi
             MsgBox("Transaksi Sudah Ditutup. Perubahan tidak dapat dilakukan.", MsgBoxStyle.Information)
         Else
             SIMPAN()
+            If Not Tersimpan Then Exit Sub
             'sms
             cmdNUM = txtPhone.Text
             cmdSMS = "m-Transaksi BERHASIL" & vbCr & Now & vbCr & _
@@ -631,6 +642,7 @@ Public Class BS_Transaksi
             ' Terbilang parameter.
             Bilangan = Terbilang(ToInt64(ToDecimal(ToDecimal(txtNominal.Text)))) & " Rupiah"
             SIMPAN()
+            If Not Tersimpan Then Exit Sub
             'sms
             cmdNUM = txtPhone.Text
             cmdSMS = "m-Transaksi BERHASIL" & vbCr & Now & vbCr & _

@@ -353,6 +353,10 @@ Public Class ReportTests
                 .txtNominal.Text = "0"
                 Key(Forms.BS_Transaksi, "txtNominal_KeyDown", Keys.Enter)
                 Assert.Equal("Input Nominal", dl.Last)
+                ' A minus sign is not taken: a negative withdrawal would raise the balance.
+                Dim minus As New KeyPressEventArgs("-"c)
+                .GetType().GetMethod("txtNominal_KeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forms.BS_Transaksi, {Forms.BS_Transaksi.txtNominal, minus})
+                Assert.NotEqual("-"c, minus.KeyChar)
                 .txtNominal.Text = "5000"
                 Key(Forms.BS_Transaksi, "txtNominal_KeyDown", Keys.Enter)
                 Key(Forms.BS_Transaksi, "txtKeterangan_KeyDown", Keys.Enter)
