@@ -18,7 +18,7 @@ Public Class BS_Transaksi_Per_Nasabah
                     MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
                 End If
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -41,15 +41,17 @@ Public Class BS_Transaksi_Per_Nasabah
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
                 Try
                     Reader = tmp.ExecuteReader()
-                    ' With no account row, or on a read error, the run starts from a zero opening
+                    ' With no account row, or a null Saldo_Awal, the run starts from a zero opening
                     ' balance.
-                    If Reader.Read Then
+                    If Reader.Read AndAlso Not IsDBNull(Reader.GetValue(0)) Then
                         awal = Reader.GetValue(0)
                     Else
                         awal = 0
                     End If
                 Catch ex As Exception
-                    awal = 0
+                    MsgBox("ERROR READING Saldo_Awal " & ex.Message, MsgBoxStyle.Critical)
+                    CONN.Close()
+                    Exit Sub
                 End Try
             End With
 
@@ -106,11 +108,14 @@ Public Class BS_Transaksi_Per_Nasabah
                             .ExecuteNonQuery()
                         Catch ex As Exception
                             MsgBox("ERROR ON UPDATING Transaksi " & ex.Message, MsgBoxStyle.Critical)
+                            Cursor = Cursors.Default
+                            CONN.Close()
                             Exit Sub
                         End Try
                     End With
                     PB.Value += 1
                 Next
+                CONN.Close()
                 Cursor = Cursors.Default
                 MsgBox("Kalkulasi Ulang Rekening Tabungan No. " & txtNo_Rek.Text & " Sukses.", MsgBoxStyle.Information)
             End If
@@ -326,15 +331,13 @@ Public Class BS_Transaksi_Per_Nasabah
             End With
         Next
 
-        BarisAkhir = DG.RowCount
-        If Convert.ToInt16(txtJumlahBaris.Text) <= DG.RowCount Then
-            BarisAkhir = txtJumlahBaris.Text
-        Else
-            BarisAkhir = DG.RowCount
-        End If
         CounterDG = 0
         Try
-            For BarisAwal = txtBarisMulai.Text To txtJumlahBaris.Text
+            ' The last line is JumlahBaris, or earlier when the grid runs out of rows from the
+            ' current one.
+            BarisAkhir = DG.RowCount - DG.CurrentRow.Index + Convert.ToInt16(txtBarisMulai.Text) - 1
+            If Convert.ToInt16(txtJumlahBaris.Text) < BarisAkhir Then BarisAkhir = txtJumlahBaris.Text
+            For BarisAwal = txtBarisMulai.Text To BarisAkhir
                 Dim cmdx As New SqlCommand
                 With cmdx
                     .Parameters.Clear()
@@ -359,6 +362,9 @@ Public Class BS_Transaksi_Per_Nasabah
             Next
 
         Catch ex As Exception
+            MsgBox("ERROR ON INSERTING BS_Print " & ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
+            Exit Sub
         End Try
         cryRpt.Close()
         cryRpt.Load(Application.StartupPath & "\Report\Passbook\BS.rpt")
