@@ -1,6 +1,7 @@
 Public Class Buku_Besar
 
     Dim strSQLDetail As String
+    Private LoadFailed As Boolean
 
     Private Normal_Pos As String
     ''' <summary>
@@ -13,10 +14,11 @@ Public Class Buku_Besar
         cmdJurnal = New SqlClient.SqlCommand
         With cmdJurnal
             Try
+                LoadFailed = False
                 .Connection = CONN.Open
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Dari", dtDari.Text)
-                .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+                .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+                .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
                 .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
                 .CommandText = strSQLDetail
                 daJurnal = New SqlClient.SqlDataAdapter(cmdJurnal)
@@ -25,10 +27,11 @@ Public Class Buku_Besar
                 daJurnal.Fill(dsJurnal, "MDT_Jurnal")
                 dtJurnal = dsJurnal.Tables("MDT_Jurnal")
             Catch ex As Exception
-
+                LoadFailed = True
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
             End Try
             ' The connection is closed after the Try, so it is closed even when the fill fails and
-            ' the error is swallowed.
+            ' the error is reported.
             CONN.Close()
         End With
 
@@ -100,7 +103,7 @@ Public Class Buku_Besar
             ' A strict "<" keeps entries dated on the start day out of the opening balance,
             ' because the period sums use BETWEEN, which includes both ends.
             .CommandText = "Select Sum(Debet) From Jurnal_Detail Where Tanggal< @Dari AND KodeAkun=@KodeAkun"
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
             .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
         End With
         Try
@@ -123,7 +126,7 @@ Public Class Buku_Besar
         With cmdSumJurnal
             .Connection = CONN.Open
             .CommandText = "Select Sum(Kredit) From Jurnal_Detail Where Tanggal< @Dari And KodeAkun=@KodeAkun"
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
             .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
         End With
         txtSumKredit.Clear()
@@ -166,8 +169,8 @@ Public Class Buku_Besar
             .Connection = CONN.Open
             .CommandText = "Select Sum(Debet) From Jurnal_Detail Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai"
             .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
         txtSumDebet.Clear()
         Try
@@ -189,8 +192,8 @@ Public Class Buku_Besar
             .Connection = CONN.Open
             .CommandText = "Select Sum(Kredit) From Jurnal_Detail Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai"
             .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
         txtSumKredit.Clear()
         Try
@@ -242,7 +245,8 @@ Public Class Buku_Besar
                 txtNokun.Select()
             End If
         Catch ex As Exception
-
+            txtNakun.Text = ""
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
         End Try
         CONN.Close()
     End Sub
@@ -252,9 +256,16 @@ Public Class Buku_Besar
         strSQLDetail = "Select * From QJurnal_Detail Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai Order By No_Trx"
         ' CEK_Akun clears the name when the code is not found, so an empty name opens the search
         ' form instead of loading.
+        If txtNokun.Text <> "" Then CEK_Akun()
         If txtNakun.Text <> "" Then
             Progress.Value = 0
             SELECT_Jurnal_Detail()
+            If LoadFailed Then
+                Progress.Value = 0
+                btnPrint.Enabled = False
+                btnPrint2.Enabled = False
+                Exit Sub
+            End If
             DG()
 
             'Sum Before
