@@ -36,8 +36,8 @@ Public Class CALDATRO_AutoDebet
             cmdCALDATRO_AutoDebet.CommandText = strSQLTBB_AutoDebet
             ' The name is wrapped in wildcards, so an empty box matches every non-null name.
             cmdCALDATRO_AutoDebet.Parameters.AddWithValue("@Nama", "%" & txtCariNama.Text & "%")
-            cmdCALDATRO_AutoDebet.Parameters.AddWithValue("@Dari", dtDari.Text)
-            cmdCALDATRO_AutoDebet.Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            cmdCALDATRO_AutoDebet.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            cmdCALDATRO_AutoDebet.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
 
             daCALDATRO_AutoDebet = New SqlDataAdapter(cmdCALDATRO_AutoDebet)
             ' Clear empties the DataSet before Fill, so rows from earlier refreshes do not pile
@@ -82,8 +82,8 @@ Public Class CALDATRO_AutoDebet
             cmdCALDATRO_AutoDebet_Sukses.CommandType = CommandType.Text
             cmdCALDATRO_AutoDebet_Sukses.CommandText = strSQLTBB_AutoDebet_Sukses
             cmdCALDATRO_AutoDebet_Sukses.Parameters.AddWithValue("@Nama", "%" & txtCariNama.Text & "%")
-            cmdCALDATRO_AutoDebet_Sukses.Parameters.AddWithValue("@Dari", dtDari.Text)
-            cmdCALDATRO_AutoDebet_Sukses.Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            cmdCALDATRO_AutoDebet_Sukses.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            cmdCALDATRO_AutoDebet_Sukses.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
 
             daCALDATRO_AutoDebet_Sukses = New SqlDataAdapter(cmdCALDATRO_AutoDebet_Sukses)
             dsCALDATRO_AutoDebet_Sukses.Clear()
@@ -210,13 +210,13 @@ Public Class CALDATRO_AutoDebet
             Try
                 Reader = cmd.ExecuteReader
                 If Reader.Read = True Then
-                    ' Column 14 of CALDATRO_Nasabah_Q is taken as the balance. A missing account or a
-                    ' read error gives 0.
+                    ' Column 14 of CALDATRO_Nasabah_Q is taken as the balance. A missing account
+                    ' gives 0, and a read error stops processing in PROSES_Transaksi.
                     CALDATROSaldo_Lalu = Reader.GetValue(14)
                 Else : CALDATROSaldo_Lalu = 0
                 End If
             Catch ex As Exception
-                MessageBox.Show(ex.Message) : CALDATROSaldo_Lalu = 0
+                CONN.Close() : Throw
             End Try
         End With
         CONN.Close()
@@ -230,13 +230,13 @@ Public Class CALDATRO_AutoDebet
             Try
                 Reader = cmd.ExecuteReader
                 If Reader.Read = True Then
-                    ' Column 7 of TBS_Nasabah_Q is taken as the balance. A missing account or a
-                    ' read error gives 0.
+                    ' Column 7 of TBS_Nasabah_Q is taken as the balance. A missing account gives 0,
+                    ' and a read error stops processing in PROSES_Transaksi.
                     TBSSaldo_Lalu = Reader.GetValue(7)
                 Else : TBSSaldo_Lalu = 0
                 End If
             Catch ex As Exception
-                MessageBox.Show(ex.Message) : TBSSaldo_Lalu = 0
+                CONN.Close() : Throw
             End Try
         End With
         CONN.Close()
@@ -325,6 +325,8 @@ Public Class CALDATRO_AutoDebet
         Else
             Dim rsRow As DataRow
             PB.Maximum = dtCALDATRO_AutoDebet.Rows.Count
+            btnProses.Enabled = False : btnRefresh.Enabled = False : txtCariNama.Enabled = False
+            Try
             For Each rsRow In dtCALDATRO_AutoDebet.Rows
                 ' Lets the form repaint and the progress bar advance during the loop.
                 Application.DoEvents()
@@ -338,14 +340,14 @@ Public Class CALDATRO_AutoDebet
                 ' A balance equal to the premium still passes and leaves zero. For example,
                 ' 100,000 against a premium of 100,000 posts and leaves 0.
                 If TBSSaldo_Lalu >= Jumlah Then
+                    ' This has to be read before INSERT_CALDATRO_Transaksi, which stores previous
+                    ' balance plus premium. For example, 500,000 + 100,000 gives 600,000.
+                    GET_CALDATRO_Saldo_Lalu()
                     GET_NUM_CALDATRO()
                     GET_NUM_TBS()
                     ' The bare row must exist before UPDATE_TBS_Transaksi runs, because that
                     ' update finds it by No_Trx. Without it, nothing would be written to TBS.
                     INS_NUM_TBS()
-                    ' This has to be read before INSERT_CALDATRO_Transaksi, which stores previous
-                    ' balance plus premium. For example, 500,000 + 100,000 gives 600,000.
-                    GET_CALDATRO_Saldo_Lalu()
                     INSERT_CALDATRO_Transaksi()
                     UPDATE_TBS_Transaksi()
                     UPDATE_CALDATRO_AutoDebet()
@@ -356,6 +358,13 @@ Public Class CALDATRO_AutoDebet
                 End If
                 PB.Value += 1
             Next
+            Catch ex As Exception
+                ' An error, such as a balance that cannot be read, stops the run at that row. The
+                ' grids are still reloaded below, so rows already posted are not offered again.
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Finally
+                btnProses.Enabled = True : btnRefresh.Enabled = True : txtCariNama.Enabled = True
+            End Try
             LOG("Insert", "Auto Debet TBJ", "Multi", 0, "")
             ' Reloads both grids so posted rows move to the processed tab.
             btnRefresh.PerformClick()
