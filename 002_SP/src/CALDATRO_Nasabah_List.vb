@@ -251,7 +251,7 @@ Public Class CALDATRO_Nasabah_List
         Try
             cmd.ExecuteNonQuery()
             CONN.Close()
-        Catch dbEx As DataException
+        Catch dbEx As Exception
             MessageBox.Show(dbEx.Message)
             CONN.Close()
         End Try
@@ -268,7 +268,7 @@ Public Class CALDATRO_Nasabah_List
         Try
             cmd.ExecuteNonQuery()
             CONN.Close()
-        Catch dbEx As DataException
+        Catch dbEx As Exception
             MessageBox.Show(dbEx.Message)
             CONN.Close()
         End Try
@@ -387,7 +387,7 @@ Public Class CALDATRO_Nasabah_List
         If e.KeyCode = Keys.Enter Then
             DG_Click()
         End If
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DG.CurrentRow IsNot Nothing Then
             CEK_TRX()
             CEK_BUNGA()
             ' True converts to -1 in Visual Basic, so this sum is 0 only when both CEK_TRX and
