@@ -20,6 +20,7 @@ Public Class CALDATRO_Pemindahan_Saldo
     ''' </summary>
     Dim Tanggal As Date = Fungsi.GetFirstDayOfMonth(Date.Today.Date)
     Dim Saldo As Double
+    Dim Gagal As Boolean
 
     Sub DELETE_Pemindahan()
         Dim sqlCMD As New SqlCommand
@@ -31,9 +32,11 @@ Public Class CALDATRO_Pemindahan_Saldo
             .Parameters.AddWithValue("@Tgl_Awal", Fungsi.GetFirstDayOfMonth(Date.Today.Date))
             .Parameters.AddWithValue("@Tgl_Akhir", Fungsi.GetLastDayOfMonth(Date.Today.Date))
         End With
+        Gagal = False
         Try
             sqlCMD.ExecuteNonQuery()
         Catch ex As Exception
+            Gagal = True
             MsgBox("ERROR ON DELETE " & ex.Message, vbCritical)
         End Try
     End Sub
@@ -60,6 +63,8 @@ Public Class CALDATRO_Pemindahan_Saldo
             End If
             lblStatus.Text = "Mohon Tunggu....."
             OK_Button.Visible = False
+            btnStart.Enabled = False
+            btnCancel.Enabled = False
             Dim jumlah As Integer = dtCALDATRO_Nasabah_.Rows.Count
             PB.Maximum = jumlah
             For Each r In dtCALDATRO_Nasabah_.Rows
@@ -88,7 +93,11 @@ Public Class CALDATRO_Pemindahan_Saldo
             OK_Button.Visible = True
             btnStart.Visible = False
         Catch ex As Exception
+            Gagal = True
             MsgBox(GetCurrentMethod().Name & " " & ex.Message, vbCritical)
+        Finally
+            btnStart.Enabled = True
+            btnCancel.Enabled = True
         End Try
     End Sub
 
@@ -102,7 +111,12 @@ Public Class CALDATRO_Pemindahan_Saldo
             ' Without this reset, a rerun would raise the value past Maximum and throw.
             PB.Value = 0
             DELETE_Pemindahan()
+            If Gagal Then Exit Sub
             PROCESS_Pemindahan()
+            If Gagal Then
+                DELETE_Pemindahan()
+                Exit Sub
+            End If
             Fungsi.LOG("Insert", "Pemindahan Saldo CALDATRO", "Multi", 0, "")
         End If
     End Sub
@@ -110,6 +124,7 @@ Public Class CALDATRO_Pemindahan_Saldo
         Msg = MsgBox("Anda Yakin?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             DELETE_Pemindahan()
+            If Gagal Then Exit Sub
             Fungsi.LOG("Delete", "Pemindahan Saldo CALDATRO", "Multi", 0, "Pembatalan pemindahan saldo")
             MsgBox("Sukses", MsgBoxStyle.Information)
         End If
