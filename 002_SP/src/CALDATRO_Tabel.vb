@@ -150,11 +150,13 @@ Public Class CALDATRO_Tabel
     ''' </summary>
     Dim Jenis As String
     Dim Premi As Double, Int As Double, JW As Integer, Diterima As Double, Tahun As String
+    Private ProsesGagal As Boolean
 
     Sub Proses_CALDATRO_Premi()
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim dr As DataRow
+        ProsesGagal = False
         Try
             Dim cmd As New SqlCommand
             cmd.Connection = CONN.Open
@@ -188,6 +190,7 @@ Public Class CALDATRO_Tabel
                 Next
             Next
         Catch ex As Exception
+            ProsesGagal = True
             MsgBox("ERROR PROSES CALDATRO_Premi " & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         End Try
@@ -261,8 +264,7 @@ Public Class CALDATRO_Tabel
                 .ExecuteNonQuery()
             End With
         Catch ex As Exception
-            MsgBox("ERROR UPDATE CALDATRO_Tabel " & ex.Message, MsgBoxStyle.Critical)
-            Exit Sub
+            Throw New Exception("ERROR UPDATE CALDATRO_Tabel " & ex.Message, ex)
         End Try
     End Sub
 
@@ -319,6 +321,7 @@ Public Class CALDATRO_Tabel
             If txtPremi.Text = "" Then Exit Sub
             ' Displays the value with group separators. Convert.ToDecimal in btnAdd parses it back
             ' under the current culture.
+            If Not IsNumeric(txtPremi.Text) Then Exit Sub
             txtPremi.Text = Format(CDec(txtPremi.Text), "###,##0")
             txtBunga.Select()
         End If
@@ -327,6 +330,7 @@ Public Class CALDATRO_Tabel
     Private Sub txtBunga_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBunga.KeyDown
         If e.KeyCode = Keys.Enter Then
             If txtBunga.Text = "" Then Exit Sub
+            If Not IsNumeric(txtBunga.Text) Then Exit Sub
             txtBunga.Text = Format(CDec(txtBunga.Text), "###,##0.#0")
             btnAdd.Focus()
         End If
@@ -336,7 +340,7 @@ Public Class CALDATRO_Tabel
         Proses_CALDATRO_Premi()
         Fill_DG()
         FORMAT_DG()
-        MsgBox("Sukses", MsgBoxStyle.Information)
+        If Not ProsesGagal Then MsgBox("Sukses", MsgBoxStyle.Information)
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
