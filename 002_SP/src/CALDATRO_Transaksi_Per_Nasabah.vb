@@ -23,7 +23,7 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
                 MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
             End If
             CONN.Close()
-        Catch myerror As DataException
+        Catch myerror As Exception
             MessageBox.Show(myerror.Message)
             CONN.Close()
         End Try
@@ -32,7 +32,7 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
     ''' <summary>
     ''' Rebuilds the stored running balance for every transaction of the account, whatever the date
     ''' range and including Kode_Trx '1002', which the grid hides. The starting balance is
-    ''' Saldo_Awal, or 0 if the account row is missing or the read fails.
+    ''' Saldo_Awal, or 0 if the account row is missing or Saldo_Awal is null; a read error stops it.
     ''' </summary>
     Sub RECALCULATE()
         Dim ds As New DataSet
@@ -52,13 +52,15 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
                 Try
                     Reader = cms.ExecuteReader
-                    If Reader.Read Then
+                    If Reader.Read AndAlso Not IsDBNull(Reader.GetValue(0)) Then
                         SaldoDB = Reader.GetValue(0)
                     Else
                         SaldoDB = 0
                     End If
                 Catch ex As Exception
-                    SaldoDB = 0
+                    MsgBox("ERROR READING Saldo_Awal " & ex.Message, MsgBoxStyle.Critical)
+                    CONN.Close()
+                    Exit Sub
                 End Try
             End With
 
@@ -115,13 +117,15 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
                                 .ExecuteNonQuery()
                             Catch ex As Exception
                                 MsgBox("ERROR ON UPDATING Transaksi " & ex.Message, MsgBoxStyle.Critical)
-                                ' Rows updated before the failing one keep their new Saldo, and
-                                ' the method ends before the cursor is reset.
+                                ' Rows updated before the failing one keep their new Saldo.
+                                Me.Cursor = Cursors.Default
+                                CONN.Close()
                                 Exit Sub
                             End Try
                         End With
                         PB.Value += 1
                     Next miRow
+                    CONN.Close()
                     Me.Cursor = Cursors.Default
                     MsgBox("Kalkulasi Ulang Rekening T.Berjangka No. " & txtNo_Rek.Text & " Sukses.", MsgBoxStyle.Information)
                 Else
@@ -216,7 +220,7 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
         ' Sets the range to run from the first day of the current month up to today.
         Tahun = Format(Date.Today, "yyyy")
         Bulan = Format(Date.Today, "MM")
-        dtDari.Value = Bulan & "/1/" & Tahun & ""
+        dtDari.Value = New Date(Date.Today.Year, Date.Today.Month, 1)
         dtSampai.Value = Date.Today
 
         ' The first passbook line defaults to 1, and the line count comes from the CALDATRO_Baris
@@ -348,19 +352,15 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
                 End With
             Next
 
-            z = DG.RowCount
-            If Convert.ToInt16(txtJumlahBaris.Text) > DG.RowCount Then
-                z = DG.RowCount
-            Else
-                z = txtJumlahBaris.Text
-            End If
-
             a = 0
 
             Try
-                ' Passbook lines run from BarisMulai to JumlahBaris, taking grid rows from the
-                ' current row onward. For example, 3 to 10 prints 8 transactions.
-                For i = txtBarisMulai.Text To txtJumlahBaris.Text
+                ' Passbook lines run from BarisMulai to JumlahBaris, or fewer when the grid runs
+                ' out, taking grid rows from the current row onward. For example, 3 to 10 prints 8
+                ' transactions.
+                z = DG.RowCount - DG.CurrentRow.Index + Convert.ToInt16(txtBarisMulai.Text) - 1
+                If Convert.ToInt16(txtJumlahBaris.Text) < z Then z = txtJumlahBaris.Text
+                For i = txtBarisMulai.Text To z
                     Dim InsertData As New SqlCommand
                     With InsertData
                         .Parameters.Clear()
@@ -382,7 +382,9 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
                     a = a + 1
                 Next
             Catch Ex As Exception
-
+                MsgBox("ERROR ON INSERTING CALDATRO_Print " & Ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
+                Exit Sub
             End Try
 
             Call DP_CALDATRO.Print_To_Printer()
@@ -398,7 +400,7 @@ Public Class CALDATRO_Transaksi_Per_Nasabah
             Try
                 Call cryRpt.SetDatabaseLogon(My.Settings.UserID, My.Settings.Password)
             Catch ex As Exception
-                MsgBox("Set Manualy User ID = " & My.Settings.UserID & ", Password = " & My.Settings.Password & " ERROR LOGIN ODBC " & ex.Message, MsgBoxStyle.Exclamation)
+                MsgBox("Set Manualy User ID = " & My.Settings.UserID & " ERROR LOGIN ODBC " & ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
         ' Limits the report to this account's CALDATRO_Print rows.
