@@ -14,6 +14,7 @@ Partial Public Class Cross_Cek
     ''' the balance update is shown in a message box and ends the run.
     ''' </summary>
     Public Sub PBH()
+        Dim TRX As SqlTransaction = Nothing
         Try
             Dim ds As New DataSet
             Dim dt As New DataTable
@@ -52,6 +53,7 @@ Partial Public Class Cross_Cek
                     ' DoEvents keeps the form repainting during the long loop. btnClose is
                     ' disabled beforehand so the form cannot be closed mid-run.
                     Application.DoEvents()
+                    PB.Value += 1
                     ' Columns are read by position, so the column order of CEK_PBH must stay
                     ' fixed. A DBNull in any of these columns throws and ends the run.
                     No_Trx = dRow.Item(0)
@@ -67,13 +69,15 @@ Partial Public Class Cross_Cek
 
                     'Hapus Jurnal
                     Dim Xcmd As New SqlCommand
-                    ' These statements share no transaction, so each one commits as it runs. If
-                    ' one fails, this row's journal is left part-deleted or part-rebuilt, and the
-                    ' outer Catch ends the whole run. Because the old entries are deleted before
+                    ' These statements share one transaction per row. If one fails, this row's
+                    ' journal and savings row are rolled back as they were, and the outer Catch
+                    ' ends the whole run. Because the old entries are deleted before
                     ' the new ones are inserted, a second run replaces them rather than
                     ' duplicating them.
                     With Xcmd
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         .Parameters.Clear()
                         ' No_Bayar, not No_Trx, is the journal key. No_Trx is used only in the
                         ' descriptions.
@@ -141,7 +145,7 @@ Partial Public Class Cross_Cek
                             .Parameters.AddWithValue("@Debet", BiayaAdm)
                             .Parameters.AddWithValue("@Keterangan", "Auto Debet Kredit Rek " & No_Trx)
                             .Parameters.AddWithValue("@User_ID", User_ID & "")
-                            .CommandText = "INSERT INTO TBS_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID,Kas_ID) " & _
+                            .CommandText = "INSERT INTO TBS_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID,Kas_ID) VALUES " & _
                                            "(@No_Trx," & _
                                            "@No_Rek," & _
                                            "@Tgl_Trx," & _
@@ -151,7 +155,8 @@ Partial Public Class Cross_Cek
                                            "'0'," & _
                                            "@Keterangan," & _
                                            "'Auto_Debet'," & _
-                                           "@User_ID)"
+                                           "@User_ID," & _
+                                           "NULL)"
                             .ExecuteNonQuery()
 
                         End If
@@ -201,7 +206,7 @@ Partial Public Class Cross_Cek
                             "(No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)VALUES " &
                             "(@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
                         .ExecuteNonQuery()
-
+                        TRX.Commit() : TRX = Nothing
                     End With
 
                     Dim ds2 As New DataSet
@@ -288,7 +293,11 @@ Partial Public Class Cross_Cek
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
             MsgBox("ERROR PBH " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            Me.Cursor = Cursors.Default
+            btnClose.Enabled = True
         End Try
 
     End Sub
@@ -298,9 +307,9 @@ Partial Public Class Cross_Cek
         ' Convert.ToDecimal throws on empty or non-numeric text, and this handler has no Catch, so
         ' RR3, RB3 and RG3 must hold numbers. A zero in RR3 means the balances already agree and
         ' nothing is re-posted.
-        If Convert.ToDecimal(RR3.Text) = 0 Then
+        If Convert.ToDecimal(RR3.Text) = 0 And Convert.ToDecimal(RB3.Text) = 0 And Convert.ToDecimal(RG3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
-        ElseIf Convert.ToDecimal(RR3.Text) = 0 And (Convert.ToDecimal(RB3.Text) + Convert.ToDecimal(RG3.Text) <> 0) Then
+        ElseIf Convert.ToDecimal(RR3.Text) = 0 And (Convert.ToDecimal(RB3.Text) <> 0 Or Convert.ToDecimal(RG3.Text) <> 0) Then
             MsgBox("Silahakan Lakukan Penjurnalan Ulang Di Transaksi-->Kredit Rekening Koran-->Proses Bunga RC, Bunga Giro dan Administrasi.", MsgBoxStyle.Information)
         Else
             Msg = MsgBox("Anda Yakin?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
@@ -312,10 +321,12 @@ Partial Public Class Cross_Cek
             PB2.Value = 0
             PB2.Maximum = 2
 
+            TabControl1.Enabled = False : btnCheck.Enabled = False
             KRK()
             PB2.Value += 1
             KRK_Trx()
             PB2.Value += 1
+            TabControl1.Enabled = True : btnCheck.Enabled = True
             ' The check is re-run so the displayed figures reflect the re-posted journals.
             btnCheck.PerformClick()
         End If
@@ -327,6 +338,7 @@ Partial Public Class Cross_Cek
     ''' here.
     ''' </summary>
     Public Sub KRK()
+        Dim TRX As SqlTransaction = Nothing
         Try
             Dim ds As New DataSet
             Dim dt As New DataTable
@@ -380,6 +392,8 @@ Partial Public Class Cross_Cek
                     Dim Xcmd As New SqlCommand
                     With Xcmd
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@No_Trx", No_Bayar)
                         .CommandText = "Delete From Jurnal_Detail Where No_Trx=@No_Trx"
@@ -467,9 +481,9 @@ Partial Public Class Cross_Cek
                             "(No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)VALUES " &
                             "(@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
                         .ExecuteNonQuery()
-
+                        TRX.Commit() : TRX = Nothing
                     End With
-
+                    PB.Value += 1
 
                 Next
 
@@ -477,7 +491,11 @@ Partial Public Class Cross_Cek
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
             MsgBox("ERROR KRK " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            Me.Cursor = Cursors.Default
+            btnClose.Enabled = True
         End Try
     End Sub
 

@@ -684,6 +684,14 @@ Public Class AccountingTests
             Assert.Equal(Drawing.Color.Red, c.TT3.BackColor)
             c.btnRejurnalTBS.PerformClick()
             Assert.Equal({225000D, 225000D, 0D}, {CDec(c.TT1.Text), CDec(c.TT2.Text), CDec(c.TT3.Text)})
+            ' A repayment of 560,000 debited from savings ACC-R1 whose journal never reached the
+            ' ledger: the loan re-journal rebuilds it and puts the savings debit back as it was.
+            Fx.Exec("INSERT INTO PIUTANG_B_Nasabah (No_Rek, No_ID, TBS_Rek) VALUES ('ACC-L1', 'ACC-ID1', 'ACC-R1')")
+            Fx.Exec("INSERT INTO TBS_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_Trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID) VALUES ('ACC-T4','ACC-R1',@p0,'2003',560000,0,0,'Auto Debet','Auto_Debet','admin')", #4/6/2019#)
+            Fx.Exec("INSERT INTO PIUTANG_B_Header (No_Trx,No_Rek,Tgl_Bayar,Pokok,Bunga,Denda,Jumlah,Jurnal_ID,TBS_ID) VALUES ('ACC-P1','ACC-L1',@p0,500000,50000,10000,560000,'1904061001','ACC-T4')", #4/6/2019#)
+            c.PBH()
+            Assert.Equal("ACC-R1 560000", String.Join(" ", Fx.Query("SELECT No_Rek, Debet FROM TBS_Transaksi WHERE No_Trx='ACC-T4'").Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is String, v, CDec(v).ToString("0")))))
+            Assert.Equal(560000D, CDec(Fx.Query("SELECT SUM(Debet) FROM Jurnal_Detail WHERE No_Trx=1904061001").Rows(0)(0)))
             c.Close()
         End Using
         ' The cash mapping as it was, for the tests after this one.
