@@ -23,12 +23,15 @@ Partial Public Class Cross_Cek
         Dim Ds As New DataSet
         Dim Dt As New DataTable
         Dim Dr As DataRow
+        Dim TRX As SqlTransaction = Nothing
         Try
             Dim DA As SqlDataAdapter
             Dim CMD As New SqlCommand
             CMD.Connection = CONN.Open
             CMD.CommandType = CommandType.Text
-            CMD.CommandText = "Select * From CEK_KRK_Trx Where (Kredit<>Debet Or Debet<>Jumlah Or Kredit<>Jumlah) AND Jurnal_ID<>'Auto' AND Tgl_Trx Between '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & "' Order By No_Rek"
+            CMD.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            CMD.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+            CMD.CommandText = "Select * From CEK_KRK_Trx Where (Kredit<>Debet Or Debet<>Jumlah Or Kredit<>Jumlah) AND Jurnal_ID<>'Auto' AND Tgl_Trx Between @Dari AND @Sampai Order By No_Rek"
             DA = New SqlDataAdapter(CMD)
             Ds.Clear()
             DA.Fill(Ds, "MDT_KRK_Trx")
@@ -55,6 +58,8 @@ Partial Public Class Cross_Cek
                     Dim Cmd2 As New SqlCommand
                     With Cmd2
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         ' The old detail lines are removed before their head, and both before the
                         ' new head is written. A rebuilt transaction therefore keeps only the
                         ' lines written below.
@@ -127,14 +132,19 @@ Partial Public Class Cross_Cek
                             .ExecuteNonQuery()
 
                         End If
+                        TRX.Commit() : TRX = Nothing
                     End With
+                    PB.Value += 1
                 Next
-                ' These are reached only when the loop finishes. The Catch block does not reset
-                ' the cursor or the Close button.
+                ' These are reached when the loop finishes. The Catch block also resets
+                ' the cursor and the Close button.
                 Cursor = Cursors.Default
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
+            Cursor = Cursors.Default
+            btnClose.Enabled = True
             MsgBox("ERROR KRK_Trx " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -145,7 +155,7 @@ Partial Public Class Cross_Cek
     ''' Convert.ToDecimal throws if the text is not a number.
     ''' </summary>
     Private Sub btnRejurnalTBS_Click(sender As System.Object, e As System.EventArgs) Handles btnRejurnalTBS.Click
-        If Convert.ToDecimal(TT3.Text) = 0 Then
+        If Convert.ToDecimal(TT3.Text) = 0 And Convert.ToDecimal(TB3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
             Exit Sub
         ElseIf Convert.ToDecimal(TT3.Text) = 0 And Convert.ToDecimal(TB3.Text) <> 0 Then
@@ -158,12 +168,14 @@ Partial Public Class Cross_Cek
         End If
         PB2.Value = 0
         PB2.Maximum = 3
+        TabControl1.Enabled = False : btnCheck.Enabled = False
         Proses_Duplikat()
         PB2.Value += 1
         Update_NUM_Jurnal()
         PB2.Value += 1
         TBS()
         PB2.Value += 1
+        TabControl1.Enabled = True : btnCheck.Enabled = True
         ' Re-runs the check so the totals show the result of the rejournal.
         btnCheck.PerformClick()
     End Sub
@@ -189,9 +201,11 @@ Partial Public Class Cross_Cek
             Dim dat2 As SqlDataAdapter
             cmdT.Connection = CONN.Open
             cmdT.CommandType = CommandType.Text
+            cmdT.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            cmdT.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             ' The marker values '00', 'Auto_Debet', 'Auto' and '0' are left out, so references
             ' already reset to '0' are not picked up again.
-            cmdT.CommandText = "Select * From CEK_TBS_Duplicate WHERE (Jurnal_ID <> '00') AND (Jurnal_ID <> 'Auto_Debet') AND (Jurnal_ID <> 'Auto')  AND (Jurnal_ID <> N'0') AND Tgl_Trx Between '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & "'"
+            cmdT.CommandText = "Select * From CEK_TBS_Duplicate WHERE (Jurnal_ID <> '00') AND (Jurnal_ID <> 'Auto_Debet') AND (Jurnal_ID <> 'Auto')  AND (Jurnal_ID <> N'0') AND Tgl_Trx Between @Dari AND @Sampai"
             dat2 = New SqlDataAdapter(cmdT)
             ds2.Clear()
             dat2.Fill(ds2, "MDT_TBS_Duplicate")
@@ -213,8 +227,10 @@ Partial Public Class Cross_Cek
                         .ExecuteNonQuery()
                     End With
                 Next
+                btnClose.Enabled = True
             End If
         Catch ex As Exception
+            btnClose.Enabled = True
             MsgBox("ERROR READ Duplicate " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -273,7 +289,9 @@ Partial Public Class Cross_Cek
             Dim Daf As SqlDataAdapter
             Cmd.Connection = CONN.Open
             Cmd.CommandType = CommandType.Text
-            Cmd.CommandText = "Select * From TBS_Transaksi WHERE Jurnal_ID='0' AND Tgl_Trx Between '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & "' Order By No_Trx ASC"
+            Cmd.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            Cmd.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+            Cmd.CommandText = "Select * From TBS_Transaksi WHERE Jurnal_ID='0' AND Tgl_Trx Between @Dari AND @Sampai Order By No_Trx ASC"
             Daf = New SqlDataAdapter(Cmd)
             Ddf.Clear()
             Daf.Fill(Ddf, "MDT_TBS_JID")
@@ -322,13 +340,16 @@ Partial Public Class Cross_Cek
         Dim Ds As New DataSet
         Dim Dt As New DataTable
         Dim Dr As DataRow
+        Dim TRX As SqlTransaction = Nothing
         Try
             Dim DA As SqlDataAdapter
             Dim CMD As New SqlCommand
             CMD.Connection = CONN.Open
             CMD.CommandType = CommandType.Text
+            CMD.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            CMD.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             ' Unlike the duplicate step, this filter does not exclude 'Auto_Debet' or '0'.
-            CMD.CommandText = "Select * From CEK_TBS Where (Kredit<>Debet Or Debet<>Jumlah Or Kredit<>Jumlah) AND (Jurnal_ID <> '00') AND (Jurnal_ID <> 'Auto') AND Tgl_Trx Between '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & "' Order By No_Rek"
+            CMD.CommandText = "Select * From CEK_TBS Where (Kredit<>Debet Or Debet<>Jumlah Or Kredit<>Jumlah) AND (Jurnal_ID <> '00') AND (Jurnal_ID <> 'Auto') AND Tgl_Trx Between @Dari AND @Sampai Order By No_Rek"
             DA = New SqlDataAdapter(CMD)
             Ds.Clear()
             DA.Fill(Ds, "MDT_TBS")
@@ -355,6 +376,8 @@ Partial Public Class Cross_Cek
                     Dim Cmd2 As New SqlCommand
                     With Cmd2
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         .CommandText = "Delete From Jurnal_Detail Where No_Trx=" & No_Trx & ""
                         .ExecuteNonQuery()
                         .CommandText = "Delete From Jurnal_Head Where No_Trx=" & No_Trx & ""
@@ -421,13 +444,17 @@ Partial Public Class Cross_Cek
                             .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
                             .ExecuteNonQuery()
                         End If
-
+                        TRX.Commit() : TRX = Nothing
                     End With
+                    PB.Value += 1
                 Next
                 Cursor = Cursors.Default
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
+            Cursor = Cursors.Default
+            btnClose.Enabled = True
             MsgBox("ERROR TBS " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -437,7 +464,7 @@ Partial Public Class Cross_Cek
     ''' a maximum of 1.
     ''' </summary>
     Private Sub btnRejurnalCALDATRO_Click(sender As System.Object, e As System.EventArgs) Handles btnRejurnalCALDATRO.Click
-        If Convert.ToDecimal(BT3.Text) = 0 Then
+        If Convert.ToDecimal(BT3.Text) = 0 And Convert.ToDecimal(BB3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
             Exit Sub
         ElseIf Convert.ToDecimal(BT3.Text) = 0 And Convert.ToDecimal(BB3.Text) <> 0 Then
@@ -450,8 +477,10 @@ Partial Public Class Cross_Cek
         End If
         PB2.Value = 0
         PB2.Maximum = 1
+        TabControl1.Enabled = False : btnCheck.Enabled = False
         CALDATRO_Re()
         PB2.Value += 1
+        TabControl1.Enabled = True : btnCheck.Enabled = True
         btnCheck.PerformClick()
     End Sub
 
