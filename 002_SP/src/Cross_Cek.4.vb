@@ -25,6 +25,7 @@ Partial Public Class Cross_Cek
         Dim DS As New DataSet
         Dim Dtb As New DataTable
         Dim jmlCALDATRO As Integer
+        Dim TRX As SqlTransaction = Nothing
 
         Try
             SQLCmd = New SqlCommand()
@@ -70,12 +71,14 @@ Partial Public Class Cross_Cek
                     BP = DtRow.Item(8)
                     With New SqlCommand()
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         ' Details are deleted before the head, both by No_Trx, so any journal
                         ' already written for this transaction is replaced rather than added to.
-                        ' NoTrx is a Long, so the concatenated value can only be digits. Each
-                        ' statement commits on its own. If a later one fails, the Catch ends the
-                        ' whole run, leaving this transaction partly rebuilt and the remaining
-                        ' rows untouched.
+                        ' NoTrx is a Long, so the concatenated value can only be digits. The
+                        ' statements share one transaction. If a later one fails, it is rolled
+                        ' back, and the Catch ends the whole run, leaving the remaining rows
+                        ' untouched.
                         .CommandText = "Delete From Jurnal_Detail Where No_Trx=" & NoTrx & ""
                         .ExecuteNonQuery()
                         .CommandText = "Delete From Jurnal_Head Where No_Trx=" & NoTrx & ""
@@ -161,12 +164,17 @@ Partial Public Class Cross_Cek
                                            "@Debet, @Kredit, @Keterangan)"
                             .ExecuteNonQuery()
                         End If
+                        TRX.Commit() : TRX = Nothing
                     End With
+                    PB.Value += 1
                 Next
                 Me.Cursor = Cursors.Default
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
+            Me.Cursor = Cursors.Default
+            btnClose.Enabled = True
             MsgBox("ERROR CALDATRO " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -176,8 +184,8 @@ Partial Public Class Cross_Cek
 #Region "Reset Deposito"
     Private Sub btnReJurnalTBJ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJurnalTBJ.Click
         ' Convert.ToDecimal throws on empty or non-numeric text, and this handler has no Try. A
-        ' zero difference in DD3 means nothing needs re-journaling.
-        If Convert.ToDecimal(DD3.Text) = 0 Then
+        ' zero difference in both DD3 and DB3 means nothing needs re-journaling.
+        If Convert.ToDecimal(DD3.Text) = 0 And Convert.ToDecimal(DB3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
             Exit Sub
         ElseIf Convert.ToDecimal(DD3.Text) = 0 And Convert.ToDecimal(DB3.Text) <> 0 Then
@@ -192,12 +200,14 @@ Partial Public Class Cross_Cek
         PB2.Value = 0
         ' One step per pass: placements first, then withdrawals.
         PB2.Maximum = 2
+        TabControl1.Enabled = False : btnCheck.Enabled = False
         TBJ()
         PB2.Value += 1
         ' TBJ runs before TBJ_Trx. A No_Trx returned by both views ends up with the withdrawal
         ' journal, because the second pass deletes and rewrites it.
         TBJ_Trx()
         PB2.Value += 1
+        TabControl1.Enabled = True : btnCheck.Enabled = True
         ' Runs the check again over the same range once both passes are done.
         btnCheck.PerformClick()
     End Sub
@@ -219,6 +229,7 @@ Partial Public Class Cross_Cek
         Dim DS As New DataSet
         Dim Dtb As New DataTable
         Dim jmlCALDATRO As Integer
+        Dim TRX As SqlTransaction = Nothing
 
         Try
             SQLCmd = New SqlCommand()
@@ -252,6 +263,8 @@ Partial Public Class Cross_Cek
                     Jumlah = DtRow.Item(6)
                     With New SqlCommand()
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         .CommandText = "Delete From Jurnal_Detail Where No_Trx=" & NoTrx & ""
                         .ExecuteNonQuery()
                         .CommandText = "Delete From Jurnal_Head Where No_Trx=" & NoTrx & ""
@@ -293,12 +306,17 @@ Partial Public Class Cross_Cek
                                        "(@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun," & _
                                        "@Debet, @Kredit, @Keterangan)"
                         .ExecuteNonQuery()
+                        TRX.Commit() : TRX = Nothing
                     End With
+                    PB.Value += 1
                 Next
                 Me.Cursor = Cursors.Default
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
+            Me.Cursor = Cursors.Default
+            btnClose.Enabled = True
             MsgBox("ERROR TBJ " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -319,6 +337,7 @@ Partial Public Class Cross_Cek
         Dim DS As New DataSet
         Dim Dtb As New DataTable
         Dim jmlCALDATRO As Integer
+        Dim TRX As SqlTransaction = Nothing
 
         Try
             SQLCmd = New SqlCommand()
@@ -352,6 +371,8 @@ Partial Public Class Cross_Cek
                     Jumlah = DtRow.Item(6)
                     With New SqlCommand()
                         .Connection = CONN.Open
+                        TRX = .Connection.BeginTransaction()
+                        .Transaction = TRX
                         .CommandText = "Delete From Jurnal_Detail Where No_Trx=" & NoTrx & ""
                         .ExecuteNonQuery()
                         .CommandText = "Delete From Jurnal_Head Where No_Trx=" & NoTrx & ""
@@ -393,12 +414,17 @@ Partial Public Class Cross_Cek
                                        "(@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun," & _
                                        "@Debet, @Kredit, @Keterangan)"
                         .ExecuteNonQuery()
+                        TRX.Commit() : TRX = Nothing
                     End With
+                    PB.Value += 1
                 Next
                 Me.Cursor = Cursors.Default
                 btnClose.Enabled = True
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
+            Me.Cursor = Cursors.Default
+            btnClose.Enabled = True
             MsgBox("ERROR TBJ_Trx " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
