@@ -51,12 +51,14 @@ Partial Public Class Cross_Cek
                 Else
                     ' When the account is missing, the ledger side counts as zero, so the
                     ' difference equals the whole Adm total and is marked red. If an exception is
-                    ' raised instead, AA2 keeps its earlier text and that text is used below.
+                    ' raised instead, the boxes are cleared and the difference is marked red.
                     AA2.Text = 0
                     MsgBox("Account Pendapatan Administrasi " & AA.Text & " Tidak Ditemukan", MsgBoxStyle.Critical)
                 End If
             Catch ex As Exception
                 MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                AA2.Text = "" : AA3.Text = "" : AA3.BackColor = Color.Red
+                Exit Sub
             End Try
         End With
         ' The difference is worked out from the rounded display text, not from the raw totals. Adm
@@ -94,6 +96,8 @@ Partial Public Class Cross_Cek
                 End If
             Catch ex As Exception
                 MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                AM2.Text = "" : AM3.Text = "" : AM3.BackColor = Color.Red
+                Exit Sub
             End Try
         End With
         AM3.Text = Format(Convert.ToDecimal(AM1.Text) - Convert.ToDecimal(AM2.Text), "###,##0")
@@ -137,9 +141,8 @@ Partial Public Class Cross_Cek
     End Sub
 
     Private Sub btnRejurnalKredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRejurnalKredit.Click
-        ' The four loan differences are summed, so differences of opposite sign cancel out. For
-        ' example, +500 in one box and -500 in another give 0 and count as balanced.
-        If Convert.ToDecimal(KK3.Text) + Convert.ToDecimal(KB3.Text) + Convert.ToDecimal(KD3.Text) + Convert.ToDecimal(KW3.Text) = 0 Then
+        ' The ledgers count as balanced only when each of the four loan differences is zero.
+        If Convert.ToDecimal(KK3.Text) = 0 AndAlso Convert.ToDecimal(KB3.Text) = 0 AndAlso Convert.ToDecimal(KD3.Text) = 0 AndAlso Convert.ToDecimal(KW3.Text) = 0 Then
             MsgBox("Saldo dan Saldo Neraca Sudah Balance. Penjurnalan Ulang Tidak Diperlukan.", MsgBoxStyle.Information)
         Else
 
@@ -150,8 +153,12 @@ Partial Public Class Cross_Cek
 
             ' The maximum of 2 matches the two rebuild steps below.
             PB2.Value = 0 : PB2.Maximum = 2
+            ' Check and the re-journal buttons stay locked while the steps run, because their loops
+            ' call DoEvents and a click would start a nested run on the shared connection.
+            TabControl1.Enabled = False : btnCheck.Enabled = False
             PBR() : PB2.Value += 1
             PBH() : PB2.Value += 1
+            TabControl1.Enabled = True : btnCheck.Enabled = True
 
             ' Re-running the check refreshes every difference box so the result of the rebuild can
             ' be seen. It also sets PB.Maximum back to 13 after PBR changed it.
@@ -178,9 +185,9 @@ Partial Public Class Cross_Cek
         Dim DT As New DataTable
         Dim DR As DataRow
         Dim DA As SqlDataAdapter
-        ' An exception ends the loop at once, and no transaction wraps the work. Loans already
-        ' handled keep their rebuilt journals, and the loan that failed can be left with only some
-        ' of its lines.
+        Dim TRX As SqlTransaction = Nothing
+        ' An exception ends the loop at once. Loans already handled keep their rebuilt journals,
+        ' and the loan that failed is rolled back to its old journal by its transaction.
         Try
             Dim L_CMD As New SqlCommand
             With L_CMD
@@ -224,6 +231,8 @@ Partial Public Class Cross_Cek
                         Dim L_CMD1 As New SqlCommand
                         With L_CMD1
                             .Connection = CONN.Open
+                            TRX = .Connection.BeginTransaction()
+                            .Transaction = TRX
                             .Parameters.AddWithValue("@No_Trx", No_Trx)
                             ' Each loan's journal is replaced whole under the same No_Trx. Detail
                             ' rows are deleted first, then the head, and then both are inserted
@@ -347,13 +356,18 @@ Partial Public Class Cross_Cek
                             .CommandText = "Insert Into Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
                         "VALUES (@No_Trx,@Tanggal,@Idx, @KodeAkun, @NamaAkun,@Debet, @Kredit, @Keterangan)"
                             .ExecuteNonQuery()
+                            TRX.Commit() : TRX = Nothing
                         End With
+                        PB.Value += 1
                     Next
                     Cursor = Cursors.Default : btnClose.Enabled = True
                 End If
             End With
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
             MsgBox("ERROR PBR " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            Cursor = Cursors.Default : btnClose.Enabled = True
         End Try
     End Sub
 
