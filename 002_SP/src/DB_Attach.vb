@@ -14,6 +14,7 @@ Public Class DB_Attach
         My.Settings.Password = txtPassword.Text
         My.Settings.FTP = chkFTP.CheckState
         My.Settings.Authentication = cmbAuthentication.Text
+        My.Settings.DBName = txtDBName.Text
         My.Settings.Save()
     End Sub
 
@@ -22,9 +23,9 @@ Public Class DB_Attach
         If chkFTP.Checked = True Then
         Else
             If chkOnline.Checked = True Then
-                ' This branch reads the saved Authentication setting, not the combo, so it follows
-                ' the choice last saved.
-                If My.Settings.Authentication = "SQL Server Authentication" Then
+                ' This branch reads the authentication chosen in the combo, so it follows the
+                ' current selection.
+                If cmbAuthentication.Text = "SQL Server Authentication" Then
                     ' The online path appends the port after a comma and forces TCP/IP (DBMSSOCN);
                     ' server SRV with port 1433 gives Data Source=SRV,1433.
                     STRING_KONEKSI = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & txtDBName.Text & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
@@ -195,8 +196,10 @@ Public Class DB_Attach
 
     Private Sub cmbAuthentication_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged
         If cmbAuthentication.Text = "SQL Server Authentication" Then
+            txtUserID.Enabled = True
             txtPassword.Enabled = True
         Else
+            txtUserID.Enabled = False
             txtPassword.Enabled = False
         End If
     End Sub
