@@ -44,8 +44,14 @@ Public Class DB_Maintenance
             ' are doubled to stay inside the T-SQL literal.
             Query("USE Master Alter Database " & My.Settings.DBName & " SET SINGLE_USER With ROLLBACK IMMEDIATE RESTORE Database " & My.Settings.DBName & " FROM disk='" & Replace(OpenFileDialog.FileName, "'", "''") & "' WITH REPLACE")
             ' Query catches its own errors, so this always runs and returns the database to
-            ' multi-user even after a failed restore.
-            Query("USE Master Alter Database " & My.Settings.DBName & " SET MULTI_USER")
+            ' multi-user even after a failed restore. It reports only its own errors.
+            Try
+                cmd = New SqlCommand("USE Master Alter Database " & My.Settings.DBName & " SET MULTI_USER", CONN.Open)
+                cmd.CommandTimeout = 900
+                cmd.ExecuteNonQuery()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            End Try
         End If
     End Sub
 
