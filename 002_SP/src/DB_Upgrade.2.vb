@@ -9,13 +9,14 @@ Partial Public Class DB_Upgrade
     ''' matters wherever a later step reads, alters or fills a table that an earlier script creates.
     ''' </summary>
     Public Sub CREATE_TABLE()
-        ' This outer Try catches whatever the per-step handlers let through and records nothing.
+        ' This outer Try catches whatever the per-step handlers let through and logs its message.
         ' That covers an exception from the two helper calls, a failing log write, or a failing
         ' DBVer read. The method then ends there, and every later step is skipped.
         Try
             ' One SqlCommand is reused for nearly every step; only CommandText changes between
-            ' steps. No Transaction is set on it, so each statement commits on its own. A later
-            ' failure never rolls back an earlier step.
+            ' steps. Only the clear-and-load steps and the Aktiva seed set a Transaction on it;
+            ' every other statement commits on its own. A later failure never rolls back an
+            ' earlier step.
             Dim CMD As New SqlCommand
             With CMD
                 Try
@@ -477,9 +478,10 @@ Partial Public Class DB_Upgrade
                 End Try
                 Try
                     .Connection = CONN.Open
-                    ' The delete and the bulk load share one Try. If the delete succeeds and the
-                    ' load fails, for example because the CSV is missing, Sandi is left empty.
-                    ' Only the error message is logged.
+                    ' The delete and the bulk load share one Try and one transaction. If the
+                    ' load fails, for example because the CSV is missing, the delete is rolled
+                    ' back and Sandi keeps its rows. Only the error message is logged.
+                    .Transaction = .Connection.BeginTransaction()
                     .CommandText = "DELETE FROM Sandi"
                     .ExecuteNonQuery()
                     ' BULK INSERT runs on the SQL Server, so the server process opens this path,
@@ -491,7 +493,9 @@ Partial Public Class DB_Upgrade
                     ' of the column default.
                     .CommandText = "BULK INSERT Sandi FROM '" & Application.StartupPath.Replace("'", "''") & "\Import Data\Sandi.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As Exception
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
                     If ex.Message.ToString.Contains("already") Then
                     Else
                         System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
@@ -500,13 +504,16 @@ Partial Public Class DB_Upgrade
 
                 Try
                     .Connection = CONN.Open
-                    ' This works like the Sandi load: a failed bulk load after the delete leaves
-                    ' Sandi_Neraca empty.
+                    ' This works like the Sandi load: a failed bulk load rolls the delete back, so
+                    ' Sandi_Neraca keeps its rows.
+                    .Transaction = .Connection.BeginTransaction()
                     .CommandText = "DELETE FROM Sandi_Neraca"
                     .ExecuteNonQuery()
                     .CommandText = "BULK INSERT Sandi_Neraca FROM '" & Application.StartupPath.Replace("'", "''") & "\Import Data\Sandi_Neraca.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As Exception
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
                     If ex.Message.ToString.Contains("already") Then
                     Else
                         System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
@@ -743,7 +750,7 @@ Partial Public Class DB_Upgrade
                     End If
                 End Try
                 ' This call sits outside any per-step Try. If it throws, the outer Catch receives
-                ' the exception and drops it, so every remaining step is skipped with no log line,
+                ' the exception and logs it, but every remaining step is skipped,
                 ' including the _LOG and Aktiva scripts. It comes after
                 ' Kesehatan_Manajemen_Default.sql so that the objects that script creates exist
                 ' first.
@@ -1025,7 +1032,7 @@ Partial Public Class DB_Upgrade
                     End If
                 End Try
 
-                ' This behaves like CEK_Manajemen_Default above: an exception here silently ends
+                ' This behaves like CEK_Manajemen_Default above: an exception here is logged and ends
                 ' the rest of the upgrade. It is placed after SMS_Format.sql so that table exists
                 ' before this call.
                 IMPORT_SMS_Default()
@@ -1292,55 +1299,37 @@ Partial Public Class DB_Upgrade
 
                 End Try
 
-                ' These four blocks use their own SqlCommand and an empty Catch. Every error is
-                ' dropped without a log line, whether or not its text contains "already".
+                ' These two blocks work like the Sandi load: the delete and the load share one
+                ' transaction, so a failed load rolls the delete back and the table keeps its rows.
+                ' Any error is logged, whether or not its text contains "already". This CSV is read
+                ' from the application folder itself, not from Import Data, and the SQL Server
+                ' process opens it.
                 Try
-                    Dim sqls As New SqlCommand
-                    With sqls
-                        .Connection = CONN.Open
-                        .CommandText = "DELETE FROM MoPulPostpaidResponse"
-                        .ExecuteNonQuery()
-                    End With
+                    .Connection = CONN.Open
+                    .Transaction = .Connection.BeginTransaction()
+                    .CommandText = "DELETE FROM MoPulPostpaidResponse"
+                    .ExecuteNonQuery()
+                    .CommandText = "BULK INSERT MoPulPostpaidResponse FROM '" & Application.StartupPath.Replace("'", "''") & "\MoPulResponse.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
+                    .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As Exception
-
-                End Try
-                ' The delete and the load are in separate Try blocks. A failed load after a
-                ' successful delete leaves MoPulPostpaidResponse empty with nothing logged. This
-                ' CSV is read from the application folder itself, not from Import Data, and the
-                ' SQL Server process opens it.
-                Try
-                    Dim sqls As New SqlCommand
-                    With sqls
-                        .Connection = CONN.Open
-                        .CommandText = "BULK INSERT MoPulPostpaidResponse FROM '" & Application.StartupPath.Replace("'", "''") & "\MoPulResponse.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
-                        .ExecuteNonQuery()
-                    End With
-                Catch ex As Exception
-
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
+                    System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
                 End Try
 
-                Try
-                    Dim sqls As New SqlCommand
-                    With sqls
-                        .Connection = CONN.Open
-                        .CommandText = "DELETE FROM MoPulPricelistPostpaid"
-                        .ExecuteNonQuery()
-                    End With
-                Catch ex As Exception
-
-                End Try
                 ' This works like MoPulPostpaidResponse. The CSV sits directly in the application
-                ' folder, and a failed load leaves the table empty with no log entry. These loads
-                ' come after the scripts that create the two tables.
+                ' folder. These loads come after the scripts that create the two tables.
                 Try
-                    Dim sqls As New SqlCommand
-                    With sqls
-                        .Connection = CONN.Open
-                        .CommandText = "BULK INSERT MoPulPricelistPostpaid FROM '" & Application.StartupPath.Replace("'", "''") & "\MoPulPricelistPostpaid.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
-                        .ExecuteNonQuery()
-                    End With
+                    .Connection = CONN.Open
+                    .Transaction = .Connection.BeginTransaction()
+                    .CommandText = "DELETE FROM MoPulPricelistPostpaid"
+                    .ExecuteNonQuery()
+                    .CommandText = "BULK INSERT MoPulPricelistPostpaid FROM '" & Application.StartupPath.Replace("'", "''") & "\MoPulPricelistPostpaid.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
+                    .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As Exception
-
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
+                    System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
                 End Try
 
 
@@ -1383,15 +1372,18 @@ Partial Public Class DB_Upgrade
                     End If
                 End Try
                 ' This follows the same clear-and-load pattern as Sandi. KodeBank.sql above must
-                ' have created the table first, and a failed load after the delete leaves KodeBank
-                ' empty.
+                ' have created the table first, and a failed load rolls the delete back, so
+                ' KodeBank keeps its rows.
                 Try
                     .Connection = CONN.Open
+                    .Transaction = .Connection.BeginTransaction()
                     .CommandText = "DELETE FROM KodeBank"
                     .ExecuteNonQuery()
                     .CommandText = "BULK INSERT KodeBank FROM '" & Application.StartupPath.Replace("'", "''") & "\Import Data\KodeBank.csv' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As Exception
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
                     If ex.Message.ToString.Contains("already") Then
                     Else
                         System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
@@ -1420,19 +1412,19 @@ Partial Public Class DB_Upgrade
                 If V <= 20.17 Then
                     Try
                         .Connection = CONN.Open
-                        ' All three drops share one Try with an empty Catch. If the first drop
-                        ' fails, the other two never run and nothing is logged. The create scripts
-                        ' below then meet an existing table, that error is swallowed as "already",
-                        ' and the old structure stays.
-                        .CommandText = "DROP TABLE [dbo].[Aktiva_Daftar]"
+                        ' All three drops share one Try. Each drop skips a table that does not
+                        ' exist. If a drop still fails, the rest never run and the error is logged.
+                        ' The create scripts below then meet an existing table, that error is
+                        ' swallowed as "already", and the old structure stays.
+                        .CommandText = "IF OBJECT_ID('dbo.Aktiva_Daftar', 'U') IS NOT NULL DROP TABLE [dbo].[Aktiva_Daftar]"
                         .ExecuteNonQuery()
-                        .CommandText = "DROP TABLE [dbo].[Aktiva_Jenis]"
+                        .CommandText = "IF OBJECT_ID('dbo.Aktiva_Jenis', 'U') IS NOT NULL DROP TABLE [dbo].[Aktiva_Jenis]"
                         .ExecuteNonQuery()
-                        .CommandText = "DROP TABLE [dbo].[Aktiva_Penyusutan]"
+                        .CommandText = "IF OBJECT_ID('dbo.Aktiva_Penyusutan', 'U') IS NOT NULL DROP TABLE [dbo].[Aktiva_Penyusutan]"
                         .ExecuteNonQuery()
 
                     Catch ex As Exception
-
+                        System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
                     End Try
                 End If
 
@@ -1479,6 +1471,7 @@ Partial Public Class DB_Upgrade
                         ' rows are added next to whatever Aktiva_Jenis already holds. VALUES is
                         ' positional, so Aktiva_Jenis.sql must keep its column order: name first,
                         ' then the two account codes.
+                        .Transaction = .Connection.BeginTransaction()
                         .CommandText = "INSERT INTO Aktiva_Jenis VALUES('Tanah','1121011001','1121031001')"
                         .ExecuteNonQuery()
                         .CommandText = "INSERT INTO Aktiva_Jenis VALUES('Bangunan','1121011001','1121031001')"
@@ -1489,15 +1482,20 @@ Partial Public Class DB_Upgrade
                         .ExecuteNonQuery()
                         .CommandText = "INSERT INTO Aktiva_Jenis VALUES('Lainnya','1121011001','1121031001')"
                         .ExecuteNonQuery()
+                        .Transaction.Commit()
 
                     Catch ex As Exception
-
+                        If .Transaction IsNot Nothing Then .Transaction.Rollback()
+                        System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
                     End Try
                 End If
             End With
 
         Catch ex As Exception
-
+            Try
+                System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
+            Catch
+            End Try
         End Try
 
     End Sub
