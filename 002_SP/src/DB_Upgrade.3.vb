@@ -1834,9 +1834,9 @@ Sub UPDATE_TABLE()
             .Connection = CONN.Open
             ' The default is built from the client's Date.Today, so existing rows receive the date
             ' of the first run. That same fixed date then becomes the default for later inserts.
-            ' The literal is the client's string form of the date and must parse as smalldatetime
-            ' on the server. If it does not, the ADD fails and the empty Catch logs nothing.
-            .CommandText = "IF COL_LENGTH('Administrasi_Kredit', 'Realisasi') IS NULL ALTER TABLE Administrasi_Kredit ADD [Realisasi] smalldatetime  NOT NULL Default('" & Date.Today.Date & "')"
+            ' The literal is written as yyyyMMdd, which the server reads the same way whatever its
+            ' date format setting. If the ADD fails, the empty Catch logs nothing.
+            .CommandText = "IF COL_LENGTH('Administrasi_Kredit', 'Realisasi') IS NULL ALTER TABLE Administrasi_Kredit ADD [Realisasi] smalldatetime  NOT NULL Default('" & Date.Today.Date.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "')"
             .ExecuteNonQuery()
         End With
     Catch ex As Exception
