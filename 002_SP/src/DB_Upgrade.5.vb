@@ -2087,47 +2087,65 @@ Partial Public Class DB_Upgrade
 
 #Region "Create View LOJ"
 
-            ' All eight LOJ drops share this one Try, so the first DROP that fails jumps straight
-            ' to the empty Catch. The drops after it are then skipped with no log entry. For
-            ' example, if LOJ_KRK_Perpanjang does not exist, none of the other seven LOJ views is
-            ' dropped on this run.
+            ' Each LOJ drop has its own Try with an empty Catch, so a DROP that fails, for
+            ' example because the view does not exist, is skipped with no log entry and the
+            ' drops after it still run.
             Try
                 'Delete Duplicate View Name
                 .Connection = CONN.Open
                 .CommandText = "DROP VIEW [dbo].[LOJ_KRK_Perpanjang]"
-                ' Every DROP reuses the connection assigned once at the top of this Try. No
-                ' further assignment happens until the create block.
+                ' Every DROP reuses the connection assigned here. No further assignment happens
+                ' until the create block.
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_KRK_Transaksi]"
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_PIUTANG_B_Header]"
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_TB_Header]"
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_CALDATRO_Transaksi]"
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_TBJ_Bunga_Auto]"
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_TBJ_Transaksi]"
                 .ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
+            Try
                 .CommandText = "DROP VIEW [dbo].[LOJ_TBS_Transaksi]"
                 .ExecuteNonQuery()
             Catch ex As Exception
-
             End Try
 
             ' All eight LOJ creates also share one Try, and they stop at the first failure. A
             ' failure caused by an LOJ view that was never dropped above says "already", so it is
             ' not logged, and every LOJ script after it is silently skipped. To have each LOJ view
-            ' handled on its own, give each DROP and each CREATE its own Try, as the other regions
-            ' do.
+            ' handled on its own, give each CREATE its own Try, as the other regions do.
             Try
                 'Make View LOJ
                 .Connection = CONN.Open
