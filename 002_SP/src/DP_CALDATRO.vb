@@ -68,6 +68,7 @@ Public Class DP_CALDATRO
 
         Catch ex As Exception
             MsgBox("ERROR READING Transaksi " & ex.Message, MsgBoxStyle.Critical)
+            dtDP_CALDATRO = Nothing
 
         End Try
 
@@ -156,14 +157,24 @@ Public Class DP_CALDATRO
     Public Sub Print_To_Printer()
         SELECT_ESC()
         SELECT_Transaksi()
+        If dtDP_CALDATRO Is Nothing Then Exit Sub
+
+        Dim barisMulai As Short
+        If Not Short.TryParse(CALDATRO_Transaksi_Per_Nasabah.txtBarisMulai.Text, barisMulai) Then
+            MsgBox("Baris Mulai is not valid", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintBreak()
+            Try
+                PrintBreak()
 
-            PrintBody()
+                PrintBody()
 
-            EndPrint()
+            Finally
+                EndPrint()
+            End Try
         Else
             MsgBox("Printer is Closed", MsgBoxStyle.Critical)
         End If
