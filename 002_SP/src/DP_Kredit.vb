@@ -80,8 +80,9 @@ Public Class DP_Kredit
             dtDP_Kredit = dsDP_Kredit.Tables("MDT_DP_Kredit")
 
         Catch ex As Exception
-            ' Errors are only shown here; Print_To_Printer still goes on and prints whatever the
-            ' table holds.
+            ' Errors are only shown here, and the table is emptied; Print_To_Printer still goes
+            ' on but prints no rows, never those of an earlier run.
+            dsDP_Kredit.Clear()
             MsgBox("ERROR READING Transaksi " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -210,9 +211,12 @@ Public Class DP_Kredit
         StartPrint()
         ' Nothing is sent unless OpenPrint left the printer open.
         If prn.PrinterIsOpen = True Then
-            PrintBreak()
-            PrintBody()
-            EndPrint()
+            Try
+                PrintBreak()
+                PrintBody()
+            Finally
+                EndPrint()
+            End Try
         Else
             MsgBox("Printer is Closed", MsgBoxStyle.Critical)
         End If
