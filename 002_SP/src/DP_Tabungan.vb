@@ -80,8 +80,9 @@ Public Class DP_Tabungan
             dtDP_Tabungan = dsDP_Tabungan.Tables("MDT_DP_Tabungan")
 
         Catch ex As Exception
-            ' Errors are only shown here; printing still goes on with whatever the table holds.
+            ' Errors are shown here and the table is dropped, so nothing is printed.
             MsgBox("ERROR READING Transaksi " & ex.Message, MsgBoxStyle.Critical)
+            dtDP_Tabungan = Nothing
         End Try
     End Sub
 
@@ -139,7 +140,7 @@ Public Class DP_Tabungan
             If Len(var_User_Id) <= 5 Then 'user id tbs terlihat tidak rapi
                 var_User_Id = Space(5 - Len(var_User_Id)) & var_User_Id
             Else
-                var_User_Id = var_User_Id.Remove(4)
+                var_User_Id = var_User_Id.Remove(5)
             End If
 
             ' For example, 500,000 is 7 characters and gets 13 spaces to fill 20. Longer values
@@ -193,12 +194,16 @@ Public Class DP_Tabungan
     Sub Print_To_Printer()
         SELECT_ESC()
         SELECT_Transaksi()
+        If dtDP_Tabungan Is Nothing Then Exit Sub
         StartPrint()
         ' Nothing is sent unless OpenPrint left the printer open.
         If prn.PrinterIsOpen = True Then
-            PrintBreak()
-            PrintBody()
-            EndPrint()
+            Try
+                PrintBreak()
+                PrintBody()
+            Finally
+                EndPrint()
+            End Try
         Else
             MsgBox("Printer is Closed", MsgBoxStyle.Critical)
         End If
