@@ -24,6 +24,7 @@ Public Class DP_Tabungan_IBM
     Dim dsDP_Tabungan As New DataSet
     Dim dtDP_Tabungan As New DataTable
     Dim dvDP_Tabungan As DataView
+    Dim bTransaksiOK As Boolean
 
     Sub SELECT_ESC()
         eClear = Chr(27) & Chr(64)
@@ -44,6 +45,7 @@ Public Class DP_Tabungan_IBM
     End Sub
 
     Private Sub SELECT_Transaksi()
+        bTransaksiOK = False
         Try
             cmdDP_Tabungan = New System.Data.SqlClient.SqlCommand
             cmdDP_Tabungan.Connection = CONN.Open
@@ -57,6 +59,7 @@ Public Class DP_Tabungan_IBM
             daDP_Tabungan.Fill(dsDP_Tabungan, "MDT_DP_Tabungan")
 
             dtDP_Tabungan = dsDP_Tabungan.Tables("MDT_DP_Tabungan")
+            bTransaksiOK = True
 
         Catch ex As Exception
             MsgBox("ERROR READING Transaksi " & ex.Message, MsgBoxStyle.Critical)
@@ -140,14 +143,17 @@ Public Class DP_Tabungan_IBM
     Public Sub Print_To_Printer()
         SELECT_ESC()
         SELECT_Transaksi()
+        If Not bTransaksiOK Then Exit Sub
 
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintBreak()
+            Try
+                PrintBreak()
 
-            PrintBody()
-
-            EndPrint()
+                PrintBody()
+            Finally
+                EndPrint()
+            End Try
         Else
             MsgBox("Printer is Closed", MsgBoxStyle.Critical)
         End If
