@@ -66,7 +66,7 @@ Public Class F_SMS
             If _Module.Reader.Read Then                         'Jika Data Ditemukan 
                 txtFormat.Text = _Module.Reader("Format")       'Mengambil Data Dari Database
             Else
-                _Module.F_TBS_Trx = ""
+                txtFormat.Text = ""
             End If
 
             _Module.Reader.Close()                                'Menutup Pembaca Data 
