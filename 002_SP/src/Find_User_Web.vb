@@ -79,7 +79,10 @@ Public Class Find_User_Web
     End Sub
 
     Sub DG_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG.CellDoubleClick
-        GET_KODE()
+        ' An empty grid has no current row to read.
+        If DG.RowCount > 0 Then
+            GET_KODE()
+        End If
     End Sub
 
     Private Sub txtCariNama_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCariNama.KeyDown
