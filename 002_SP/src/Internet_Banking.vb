@@ -16,6 +16,12 @@ Public Class Internet_Banking
         txtPhone.Text = ""
         txtPassword.Text = ""
         txtPassword2.Text = ""
+        txtPIN.Text = ""
+        txtPIN2.Text = ""
+        txtPassword.Enabled = True
+        txtPassword2.Enabled = True
+        txtPIN.Enabled = True
+        txtPIN2.Enabled = True
     End Sub
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         With Nasabah_List
@@ -203,6 +209,10 @@ Public Class Internet_Banking
         End If
         If txtPIN.TextLength <> 6 Then
             MsgBox("PIN Transaksi Harus 6 Digit Angka", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If txtPIN2.Text <> txtPIN.Text Then
+            MsgBox("PIN dan PIN Konfirmasi Tidak Sama", MsgBoxStyle.Information)
             Exit Sub
         End If
         If txtPassword.TextLength < 8 Then
