@@ -9,8 +9,8 @@ Public Class Jurnal_Umum
          Try
             .Connection = CONN.Open
             .Parameters.Clear()
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", CDate(dtDari.Text))
+            .Parameters.AddWithValue("@Sampai", CDate(dtSampai.Text))
             ' The % on both sides makes LIKE match the keyword anywhere in a field. The plain
             ' journal query ignores this parameter.
             .Parameters.AddWithValue("@Keyword", "%" & txtKeyword.Text & "%")
@@ -21,6 +21,7 @@ Public Class Jurnal_Umum
             daJurnal.Fill(dsJurnal, "MDT_Jurnal")
             dtJurnal = dsJurnal.Tables("MDT_Jurnal")
          Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
          End Try
          ' This sits outside the Try, so the connection is closed even when the fill fails.
          CONN.Close()
@@ -85,10 +86,15 @@ Public Class Jurnal_Umum
       With cmdSumJurnal
          .Connection = CONN.Open
          .CommandText = "Select Sum(Debet) From Jurnal_Detail Where Tanggal BETWEEN @Dari AND @Sampai"
-         .Parameters.AddWithValue("@Dari", dtDari.Text)
-         .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+         .Parameters.AddWithValue("@Dari", CDate(dtDari.Text))
+         .Parameters.AddWithValue("@Sampai", CDate(dtSampai.Text))
       End With
-      Reader = cmdSumJurnal.ExecuteReader
+      Try
+         Reader = cmdSumJurnal.ExecuteReader
+      Catch
+         CONN.Close()
+         Throw
+      End Try
       txtSumDebet.Clear()
       Try
          While Reader.Read
@@ -107,10 +113,15 @@ Public Class Jurnal_Umum
       With cmdSumJurnal
          .Connection = CONN.Open
          .CommandText = "Select Sum(Kredit) From Jurnal_Detail Where Tanggal BETWEEN @Dari AND @Sampai"
-         .Parameters.AddWithValue("@Dari", dtDari.Text)
-         .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+         .Parameters.AddWithValue("@Dari", CDate(dtDari.Text))
+         .Parameters.AddWithValue("@Sampai", CDate(dtSampai.Text))
       End With
-      Reader = cmdSumJurnal.ExecuteReader
+      Try
+         Reader = cmdSumJurnal.ExecuteReader
+      Catch
+         CONN.Close()
+         Throw
+      End Try
       txtSumKredit.Clear()
       Try
          While Reader.Read
