@@ -6,7 +6,7 @@ Public Class Jurnal_Umum_Rekap
     Private strSQLDetail As String
 
     ''' <summary>
-    ''' Both dates are sent as the pickers' displayed text, not as DateTime values.
+    ''' Both dates are sent as the pickers' selected dates, as DateTime values.
     ''' </summary>
     Public Sub SELECT_Jurnal_Detail()
         cmdJurnal_Rekap = New SqlClient.SqlCommand
@@ -14,8 +14,8 @@ Public Class Jurnal_Umum_Rekap
             Try
                 .Connection = CONN.Open
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Dari", dtDari.Text)
-                .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+                .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+                .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
 
                 .CommandText = strSQLDetail
 
@@ -85,10 +85,15 @@ Public Class Jurnal_Umum_Rekap
         With cmdSumJurnal
             .Connection = CONN.Open
             .CommandText = "Select Sum(Debet) From Jurnal_Detail Where Tanggal BETWEEN @Dari AND @Sampai"
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
-        Reader = cmdSumJurnal.ExecuteReader
+        Try
+            Reader = cmdSumJurnal.ExecuteReader
+        Catch
+            CONN.Close()
+            Throw
+        End Try
         txtSumDebet.Clear()
         Try
             ' An aggregate without GROUP BY returns exactly one row, so this loop body runs once.
@@ -106,10 +111,15 @@ Public Class Jurnal_Umum_Rekap
         With cmdSumJurnal
             .Connection = CONN.Open
             .CommandText = "Select Sum(Kredit) From Jurnal_Detail Where Tanggal BETWEEN @Dari AND @Sampai"
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
-        Reader = cmdSumJurnal.ExecuteReader
+        Try
+            Reader = cmdSumJurnal.ExecuteReader
+        Catch
+            CONN.Close()
+            Throw
+        End Try
         txtSumKredit.Clear()
         Try
             Do While Reader.Read
@@ -162,8 +172,8 @@ Public Class Jurnal_Umum_Rekap
                            "SELECT No_Trx,Tanggal,Idx, KodeAkun,Debet, Kredit " & _
                            "FROM Jurnal_Detail " & _
                            "WHERE Posted=0 And Tanggal BETWEEN @Dari AND @Sampai"
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
@@ -183,7 +193,7 @@ Public Class Jurnal_Umum_Rekap
                            "SELECT No_Trx,Tanggal,Idx, KodeAkun,Debet, Kredit " & _
                            "FROM Jurnal_Detail " & _
                            "WHERE Posted=0 And Tanggal> @Sampai"
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
