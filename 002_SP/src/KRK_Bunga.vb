@@ -95,6 +95,10 @@ Public Class KRK_Bunga
         Catch ex As Exception
             MsgBox("ERROR On Process_Nasabah" & vbNewLine & Err.Description)
             CONN.Close()
+            Me.Cursor = Cursors.Default
+            MDI_Parent.ExitToolStripMenuItem.Enabled = True
+            MDI_Parent.btnLogout.Enabled = True
+            btnTutup.Enabled = True
         End Try
     End Sub
 
@@ -209,11 +213,11 @@ Public Class KRK_Bunga
                     GET_NUM_KRK()
                     INSERT_KRK_Transaksi_Giro()
                     'Lanjutkan Saldo Administrasi
-                    Saldo_After_Bunga = Saldo_Lalu + Jumlah_Giro
+                    Saldo_After_Bunga = Saldo_After_Bunga + Jumlah_Giro
                 End If
 
                 'Administrasi RC
-                If My.Settings.KRK_Adm > 0 Then
+                If My.Settings.KRK_Adm > 0 AndAlso Not ADM_Sudah_Ada() Then
                     GET_NUM_KRK()
                     INSERT_KRK_Transaksi_Adm()
                 End If
@@ -221,6 +225,7 @@ Public Class KRK_Bunga
         Catch ex As Exception
             MsgBox("ERROR On Process_Bunga" & vbNewLine & Err.Description)
             CONN.Close()
+            Throw
         End Try
     End Sub
 
@@ -292,6 +297,7 @@ Public Class KRK_Bunga
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR Insert Bunga " & ex.Message, MsgBoxStyle.Critical)
+            Throw
         End Try
 
     End Sub
@@ -309,7 +315,7 @@ Public Class KRK_Bunga
             .Parameters.AddWithValue("@Debet", 0)
             ' Jumlah_Giro is negative here, so negating it stores a positive credit.
             .Parameters.AddWithValue("@Kredit", -Jumlah_Giro)
-            .Parameters.AddWithValue("@Saldo", Saldo_Lalu + Jumlah_Giro)
+            .Parameters.AddWithValue("@Saldo", Saldo_After_Bunga + Jumlah_Giro)
             .Parameters.AddWithValue("@Keterangan", "Bunga Giro Bulan " & Format(GetLastDayOfMonth(Date.Today.Date), "MMM yy") & "")
             .Parameters.AddWithValue("@Jurnal_ID", "Auto")
             .Parameters.AddWithValue("@User_ID", User_ID)
@@ -322,6 +328,7 @@ Public Class KRK_Bunga
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR Insert Bunga Giro" & ex.Message, MsgBoxStyle.Critical)
+            Throw
         End Try
 
     End Sub
@@ -351,9 +358,20 @@ Public Class KRK_Bunga
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR Insert Administrasi " & ex.Message, MsgBoxStyle.Critical)
+            Throw
         End Try
 
     End Sub
+
+    Private Function ADM_Sudah_Ada() As Boolean
+        Dim cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM KRK_Transaksi WHERE No_Rek=@No_Rek AND Kode_Trx='4002' AND Tgl_Trx Between @Tgl_Awal AND @Tgl_Akhir", CONN.Open)
+        cmd.Parameters.AddWithValue("@No_Rek", strNoRek)
+        cmd.Parameters.AddWithValue("@Tgl_Awal", GetFirstDayOfMonth(Date.Today.Date))
+        cmd.Parameters.AddWithValue("@Tgl_Akhir", GetLastDayOfMonth(Date.Today.Date))
+        Dim n As Integer = CInt(cmd.ExecuteScalar)
+        CONN.Close()
+        Return n > 0
+    End Function
 
     Sub GET_PARAMETER()
 
