@@ -139,11 +139,11 @@ Public Class KRK_Nasabah
         txtJaminan.Text = ""
         txtPK.Text = ""
         txtSaldo_Awal.Text = CStr(0)
-        ' Notaris and Asuransi are cleared to empty text, not 0. Convert.ToDecimal of an empty
-        ' string throws, so saving or printing needs Enter pressed in both boxes first, which
-        ' turns a blank into 0.
-        txtNotaris.Text = ""
-        txtAsuransi.Text = ""
+        ' Notaris and Asuransi are cleared to 0, like the other amounts, so saving or printing
+        ' can convert them without Enter being pressed first.
+        txtNotaris.Text = CStr(0)
+        txtAsuransi.Text = CStr(0)
+        txtJurnal_ID.Text = ""
     End Sub
     Sub CEK_Rekening()
         Dim cmd As New SqlClient.SqlCommand
@@ -218,14 +218,14 @@ Public Class KRK_Nasabah
         ' another number.
         txtNo_Rek.Enabled = False
         btnBatal.Enabled = True
-        ' This runs after the record is loaded and replaces the stored Data_Lama with the
-        ' Data_Awal setting. A change of Chk_Lama fires Chk_Lama_CheckedChanged, so under "Locked"
-        ' a loaded account that had Data_Lama set shows an opening balance of 0.
+        ' This runs after the record is loaded. A new account takes Data_Lama from the
+        ' Data_Awal setting, while a loaded account keeps its stored flag. Under "Locked" the
+        ' box cannot be changed.
         If My.Settings.Data_Awal = "Locked" Then
-            Chk_Lama.Checked = False
+            If Status = "New" Then Chk_Lama.Checked = False
             Chk_Lama.Enabled = False
         Else
-            Chk_Lama.Checked = True
+            If Status = "New" Then Chk_Lama.Checked = True
             Chk_Lama.Enabled = True
         End If
     End Sub
@@ -250,6 +250,7 @@ Public Class KRK_Nasabah
             CONN.Close()
         Catch ex As Exception
             CONN.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
     Sub INS_Transaksi()
@@ -568,10 +569,6 @@ Public Class KRK_Nasabah
                 .CommandText = "INSERT INTO KRK_Nasabah " & _
                                "VALUES" & _
                                "(@No_Rek,@No_ID,@Nama,@Suku_Bunga,@Bunga_Giro,@Tgl_Buka,@JW,@JT,@Limit,@Adm,@Materai,@Saldo_Awal,@Jaminan,@No_PK,@Data_Lama,@Aktif,@Jurnal_ID,@Notaris,@Asuransi,@Kas_ID,@Sektor)"
-                ' The opening transaction is written on its own command before the account row
-                ' below. An error while saving the account row does not remove it, and errors
-                ' raised by this call are outside the Try below.
-                INS_Transaksi()
                 Tindakan = "Insert"
             ElseIf btnSimpan.Text = "Update" Then
                 .CommandText = "UPDATE KRK_Nasabah " & _
@@ -579,16 +576,19 @@ Public Class KRK_Nasabah
                                "Limit=@Limit,Adm=@Adm,Materai=@Materai," & _
                                "Saldo_Awal=@Saldo_Awal,Jaminan=@Jaminan,No_PK=@No_PK," & _
                                "Data_Lama=@Data_Lama,Aktif=@Aktif,Jurnal_ID=@Jurnal_ID,Notaris=@Notaris, Asuransi=@Asuransi,Sektor=@Sektor WHERE No_Rek=@No_Rek"
-                ' Deleting and then reinserting keeps exactly one opening transaction (Kode_Trx
-                ' 1000) per account, carrying the edited opening balance and date.
-                DEL_Transaksi()
-                INS_Transaksi()
                 Tindakan = "Edit"
             End If
             Try
                 .ExecuteNonQuery()
+                ' The opening transaction is written on its own command after the account row,
+                ' so an error while saving the account row leaves the ledger untouched.
+                ' Deleting and then reinserting keeps exactly one opening transaction (Kode_Trx
+                ' 1000) per account, carrying the edited opening balance and date.
+                If btnSimpan.Text = "Update" Then DEL_Transaksi()
+                INS_Transaksi()
                 LOG(Tindakan, "Nasabah Kredit RC", txtNo_Rek.Text, CDbl(txtLimit.Text), "Ubah atau tambah nasabah")
                 Status = "Edit"
+                btnSimpan.Text = "Update"
                 MsgBox("Data tersimpan", MsgBoxStyle.Information)
             Catch ex As Exception
                 MsgBox("Error On Saving " & ex.Message, MsgBoxStyle.Critical)
