@@ -223,9 +223,10 @@ Public Class KRK_Nasabah_List
                 End With
                 Try
                     Reader = cmdJurnal_Head.ExecuteReader
+                    Posted = False
                     Do While Reader.Read = True
-                        ' Posted is not reset before this loop. If no Jurnal_Head row matches, it
-                        ' keeps whatever value it last had.
+                        ' Posted is reset before this loop. If no Jurnal_Head row matches, it
+                        ' stays False.
                         Posted = Reader.GetBoolean(0)
                     Loop
                     CONN.Close()
@@ -256,7 +257,7 @@ Public Class KRK_Nasabah_List
         Try
             cmd.ExecuteNonQuery()
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -272,7 +273,7 @@ Public Class KRK_Nasabah_List
         Try
             cmd.ExecuteNonQuery()
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -384,8 +385,14 @@ Public Class KRK_Nasabah_List
     End Sub
 
     Private Sub txtCariNama_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCariNama.TextChanged
-        ' Only the list query is rebuilt here, and always with Aktif=1.
-        strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q Where Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' AND Aktif=1  Order By No_Rek"
+        ' Both queries are rebuilt here, following the active checkbox.
+        If chkAktif.CheckState = CheckState.Unchecked Then
+            strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q Where Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' AND Aktif=1  Order By No_Rek"
+            strSQLSUM = "SELECT SUM(Saldo),Count(No_Rek) FROM KRK_Nasabah_Q WHERE Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' AND Aktif=1"
+        Else
+            strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q Where Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' Order By No_Rek"
+            strSQLSUM = "SELECT SUM(Saldo),Count(No_Rek) FROM KRK_Nasabah_Q WHERE Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%'"
+        End If
     End Sub
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         With KRK_Nasabah
@@ -408,7 +415,7 @@ Public Class KRK_Nasabah_List
         If e.KeyCode = Keys.Enter Then
             DG_Click()
         End If
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DG.CurrentRow IsNot Nothing Then
             CEK_TRX()
             CEK_BUNGA()
             ' In VB a True comparison converts to -1, so this sum is 0 only when TRX and BUNGA are
@@ -453,11 +460,11 @@ Public Class KRK_Nasabah_List
 
     Private Sub chkLunas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAktif.CheckedChanged
         If chkAktif.CheckState = CheckState.Unchecked Then
-            strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q WHERE Aktif=1 Order By No_Rek"
-            strSQLSUM = "SELECT SUM(Saldo),Count(No_Rek) FROM KRK_Nasabah_Q WHERE Aktif=1"
+            strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q WHERE Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' AND Aktif=1 Order By No_Rek"
+            strSQLSUM = "SELECT SUM(Saldo),Count(No_Rek) FROM KRK_Nasabah_Q WHERE Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' AND Aktif=1"
         Else
-            strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q Order By No_Rek"
-            strSQLSUM = "SELECT SUM(Saldo),Count(No_Rek) FROM KRK_Nasabah_Q"
+            strSQLKRK_Nasabah = "SELECT * FROM KRK_Nasabah_Q WHERE Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%' Order By No_Rek"
+            strSQLSUM = "SELECT SUM(Saldo),Count(No_Rek) FROM KRK_Nasabah_Q WHERE Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%'"
         End If
     End Sub
 
