@@ -10,6 +10,7 @@ Public Class KRK_Pemindahan_Saldo
     Dim No_Rek As String
     Dim Tanggal As DateTime = Fungsi.GetFirstDayOfMonth(Date.Today.Date)
     Dim Saldo As Double
+    Dim Gagal As Boolean
 
     Sub DELETE_Pemindahan()
         Dim cmd = New SqlCommand
@@ -25,6 +26,7 @@ Public Class KRK_Pemindahan_Saldo
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR ON DELETE " & ex.Message, MsgBoxStyle.Critical)
+            Gagal = True
         End Try
     End Sub
 
@@ -87,6 +89,10 @@ Public Class KRK_Pemindahan_Saldo
             btnStart.Visible = False
         Catch ex As Exception
             MsgBox(Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+            Gagal = True
+            ' Removes the transfers this run already inserted, so no half set is left.
+            DELETE_Pemindahan()
+            OK_Button.Visible = True
         End Try
     End Sub
 
@@ -99,11 +105,13 @@ Public Class KRK_Pemindahan_Saldo
 
         If Msg = vbYes Then
             PB.Value = 0
+            Gagal = False
             ' Deleting first makes a rerun in the same month replace the earlier transfers instead
             ' of adding a second set.
             DELETE_Pemindahan()
+            If Gagal Then Exit Sub
             PROCESS_Pemindahan()
-            Fungsi.LOG("Pemindahan Saldo", "Kredit RC", "Multi", 0, "")
+            If Not Gagal Then Fungsi.LOG("Pemindahan Saldo", "Kredit RC", "Multi", 0, "")
         End If
     End Sub
 
@@ -112,7 +120,9 @@ Public Class KRK_Pemindahan_Saldo
         Msg = MsgBox("Anda Yakin?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
 
         If Msg = vbYes Then
+            Gagal = False
             DELETE_Pemindahan()
+            If Gagal Then Exit Sub
             Fungsi.LOG("Batal Pemindahan Saldo", "Kredit RC", "Multi", 0, "")
             MsgBox("Sukses", MsgBoxStyle.Information)
         End If
