@@ -10,6 +10,7 @@ Public Class KRK_Perpanjang
     Private Nominal As Double
     Private Saldo As Double
     Private KRK_NoTrx As String
+    Private Cetak_Ulang As Boolean
     ''' <summary>
     ''' GET_NUM must run before INS_NUM, because INS_NUM inserts whatever number is in txtNo_Trx at
     ''' that moment.
@@ -91,9 +92,9 @@ Public Class KRK_Perpanjang
             CmdCount = 1
             sNum = 1
         Else
-            ' Here 9 leading characters are dropped, one more than in GET_NUM, so the
-            ' KRK_Transaksi prefix must be exactly 9 characters before the counter.
-            CmdCount = tmr.Remove(0, 9)
+            ' As in GET_NUM, the 8-character prefix is dropped and the rest is read as the
+            ' running number.
+            CmdCount = tmr.Remove(0, 8)
             CmdCount = CmdCount + 1
             sNum = CmdCount.ToString()
         End If
@@ -122,17 +123,17 @@ Public Class KRK_Perpanjang
             Try
                 Reader = CMD.ExecuteReader
                 If Reader.Read Then
-                    txtNo_Identitas.Text = Reader("No_Identitas")
-                    txtNama.Text = Reader("Nama_Nasabah")
-                    txtAlamat.Text = Reader("Alamat")
-                    txtKota.Text = Reader("Kota")
-                    txtProv.Text = Reader("Provinsi")
-                    txtPekerjaan.Text = Reader("Pekerjaan")
-                    txtPhone.Text = Reader("Telephone")
-                    txtTempat_L.Text = Reader("TempatLahir")
-                    txtTanggal_L.Text = Reader("TanggalLahir")
-                    txtAgama.Text = Reader("Agama")
-                    txtSex.Text = Reader("Sex")
+                    txtNo_Identitas.Text = Reader("No_Identitas").ToString()
+                    txtNama.Text = Reader("Nama_Nasabah").ToString()
+                    txtAlamat.Text = Reader("Alamat").ToString()
+                    txtKota.Text = Reader("Kota").ToString()
+                    txtProv.Text = Reader("Provinsi").ToString()
+                    txtPekerjaan.Text = Reader("Pekerjaan").ToString()
+                    txtPhone.Text = Reader("Telephone").ToString()
+                    txtTempat_L.Text = Reader("TempatLahir").ToString()
+                    txtTanggal_L.Text = If(IsDBNull(Reader("TanggalLahir")), "", Reader("TanggalLahir"))
+                    txtAgama.Text = Reader("Agama").ToString()
+                    txtSex.Text = Reader("Sex").ToString()
                 End If
                 CONN.Close()
             Catch
@@ -170,6 +171,8 @@ Public Class KRK_Perpanjang
                 CONN.Close()
             Catch ex As Exception
                 MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+                If Reader IsNot Nothing Then Reader.Close()
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -253,6 +256,7 @@ Public Class KRK_Perpanjang
         Catch ex As Exception
             MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
             CONN.Close()
+            Throw
         End Try
     End Sub
     Public Sub INS_Transaksi()
@@ -278,8 +282,12 @@ Public Class KRK_Perpanjang
             ' The VALUES list is positional, so the column order of KRK_Transaksi must match these
             ' 12 parameters exactly.
             .CommandText = "INSERT INTO KRK_Transaksi VALUES(@No_Trx,@No_Rek,@Tgl_Trx,@Kode_Trx,@Debet,@Kredit,@Saldo,@Keterangan,@Jurnal_ID,@User_ID,@Jam,@Kas_ID)"
-            ' This call has no Try block, so a failed insert raises to the caller of SIMPAN.
-            .ExecuteNonQuery()
+            ' A failed insert still raises to the caller of SIMPAN.
+            Try
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
+            End Try
         End With
 
     End Sub
@@ -568,12 +576,13 @@ Public Class KRK_Perpanjang
             MsgBox("Perpanjang Sudah Ditutup. Perubahan tidak dapat dilakukan.", MsgBoxStyle.Information)
         Else
             SIMPAN()
+            LOG("Insert", "Perpanjang RC", txtNo_Rek.Text, 0, "")
+            Status = ""
             CLEAR_Text()
             btnSimpan.Enabled = False
             btnPrint.Enabled = False
             btnBatal.Enabled = False
             txtNo_Rek.Select()
-            LOG("Insert", "Perpanjang RC", txtNo_Rek.Text, 0, "")
             Status = "New"
             ' The next transaction number is reserved straight away, so the form is always holding
             ' one open reservation.
@@ -609,8 +618,10 @@ Public Class KRK_Perpanjang
             Print()
             Msg = MsgBox("Print Lagi?", MsgBoxStyle.YesNo)
             If Msg = 6 Then
+                Cetak_Ulang = True
                 Print()
             End If
+            Status = ""
             CLEAR_Text()
             btnSimpan.Enabled = False
             btnPrint.Enabled = False
@@ -624,8 +635,9 @@ Public Class KRK_Perpanjang
         ' Bilangan must be set before GET_PARAMETER, which passes it as "Terbilang".
         ' Convert.ToInt64 rounds a Decimal to the nearest whole number, with ties going to even.
         Bilangan = Terbilang(Convert.ToInt64(Convert.ToDecimal(txtAdm.Text))) & " Rupiah"
-        ' Printing also saves, so the report's No_Trx selection finds a filled row.
-        SIMPAN()
+        ' Printing also saves, except on a reprint, so the report's No_Trx selection finds a filled row.
+        If Not Cetak_Ulang Then SIMPAN()
+        Cetak_Ulang = False
         GET_System()
         cryRpt.Close()
         cryRpt.Load(System.Windows.Forms.Application.StartupPath & "\Report\KRK\rptKRK_Perpanjang.rpt")
@@ -633,7 +645,7 @@ Public Class KRK_Perpanjang
             Try
                 cryRpt.SetDatabaseLogon(My.Settings.UserID, My.Settings.Password)
             Catch ex As Exception
-                MsgBox("Set Manualy User ID = " & My.Settings.UserID & ", Password = " & My.Settings.Password & "", MsgBoxStyle.Exclamation)
+                MsgBox("Set Manualy User ID = " & My.Settings.UserID & "", MsgBoxStyle.Exclamation)
             End Try
 
         End If
