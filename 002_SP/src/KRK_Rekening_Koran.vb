@@ -23,7 +23,7 @@ Public Class KRK_Rekening_Koran
                     MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
                 End If
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -50,14 +50,14 @@ Public Class KRK_Rekening_Koran
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
                 Try
                     Reader = cmdSaldoAwal.ExecuteReader
-                    ' With no account row, or on a read error, the running balance starts from 0.
+                    ' With no account row, the running balance starts from 0.
                     If Reader.Read Then
                         SaldoAwal = Reader.GetValue(0)
                     Else
                         SaldoAwal = 0
                     End If
                 Catch ex As Exception
-                    SaldoAwal = 0
+                    Throw
                 End Try
             End With
 
@@ -110,11 +110,14 @@ Public Class KRK_Rekening_Koran
                                 MsgBox("ERROR ON UPDATING Transaksi " & ex.Message, MsgBoxStyle.Critical)
                                 ' On a failed update the loop stops; rows already written keep
                                 ' their new Saldo, later rows keep their old one.
+                                CONN.Close()
+                                Me.Cursor = Cursors.Default
                                 Exit Sub
                             End Try
                         End With
                         PB.Value += 1
                     Next
+                    CONN.Close()
                     Me.Cursor = Cursors.Default
                     MsgBox("Kalkulasi Ulang Rekening Koran No. " & txtNo_Rek.Text & " Sukses.", MsgBoxStyle.Information)
                 Else
@@ -162,9 +165,8 @@ Public Class KRK_Rekening_Koran
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
-        ' The string is month/1/year and converts with the current culture, so it gives the first
-        ' of the chosen month only where month is read first.
-        dtDari.Value = (cboBulan.Text & "/" & "1" & "/" & cboTahun.Text) & ""
+        ' The first of the chosen month and year, independent of the current culture.
+        dtDari.Value = New Date(CInt(cboTahun.Text), CInt(cboBulan.Text), 1)
         dtSampai.Value = GetLastDayOfMonth(dtDari.Value.Date)
 
         ' An empty account number opens the customer list instead of the report.
@@ -186,7 +188,7 @@ Public Class KRK_Rekening_Koran
                                 "WHERE No_Rek=@No_Rek " & _
                                 "AND Tgl_Trx Between @Dari" & _
                                 " AND @Sampai" & _
-                                " Order By Tgl_Trx DESC, Jam DESC"
+                                " Order By Tgl_Trx DESC, Jam DESC, No_Trx DESC"
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
                 .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
                 .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
@@ -199,6 +201,10 @@ Public Class KRK_Rekening_Koran
                     End If
                 Catch ex As Exception
                     MsgBox(MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
+                Finally
+                    If Reader IsNot Nothing Then Reader.Close()
+                    CONN.Close()
                 End Try
 
             End With
