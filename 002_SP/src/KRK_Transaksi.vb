@@ -219,17 +219,17 @@ Public Class KRK_Transaksi
             Try
                 Reader = cmd.ExecuteReader()
                 If Reader.Read = True Then
-                    txtNo_Identitas.Text = Reader.Item("No_Identitas")
-                    txtNama.Text = Reader.Item("Nama_Nasabah")
-                    txtAlamat.Text = Reader.Item("Alamat")
-                    txtKota.Text = Reader.Item("Kota")
-                    txtProv.Text = Reader.Item("Provinsi")
-                    txtPekerjaan.Text = Reader.Item("Pekerjaan")
-                    txtPhone.Text = Reader.Item("Telephone")
-                    txtTempat_L.Text = Reader.Item("TempatLahir")
-                    txtTanggal_L.Text = Reader.Item("TanggalLahir")
-                    txtAgama.Text = Reader.Item("Agama")
-                    txtSex.Text = Reader.Item("Sex")
+                    txtNo_Identitas.Text = Reader.Item("No_Identitas").ToString()
+                    txtNama.Text = Reader.Item("Nama_Nasabah").ToString()
+                    txtAlamat.Text = Reader.Item("Alamat").ToString()
+                    txtKota.Text = Reader.Item("Kota").ToString()
+                    txtProv.Text = Reader.Item("Provinsi").ToString()
+                    txtPekerjaan.Text = Reader.Item("Pekerjaan").ToString()
+                    txtPhone.Text = Reader.Item("Telephone").ToString()
+                    txtTempat_L.Text = Reader.Item("TempatLahir").ToString()
+                    txtTanggal_L.Text = If(IsDBNull(Reader.Item("TanggalLahir")), "", Reader.Item("TanggalLahir"))
+                    txtAgama.Text = Reader.Item("Agama").ToString()
+                    txtSex.Text = Reader.Item("Sex").ToString()
                     Try
                         ' TelegramID is left empty when the column is missing or cannot be read as
                         ' text.
@@ -240,7 +240,8 @@ Public Class KRK_Transaksi
 
                 End If
                 CONN.Close()
-            Catch
+            Catch ex As Exception
+                MsgBox("Error On CEK_Nasabah " & ex.Message, MsgBoxStyle.Critical)
                 CONN.Close()
             End Try
         End With
@@ -480,7 +481,7 @@ Public Class KRK_Transaksi
         txtPekerjaan.Text = ""
         txtPhone.Text = ""
         txtTempat_L.Text = ""
-        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
         txtAgama.Text = ""
         txtSex.Text = ""
         txtBungaRC.Text = ""
@@ -604,7 +605,9 @@ Public Class KRK_Transaksi
         Dim cmd As New SqlCommand
         With cmd
             .Connection = CONN.Open
-            .CommandText = "SELECT * FROM KRK_Transaksi WHERE Tgl_Trx Between '" & GetFirstDayOfMonth(Date.Today.Date) & "' AND '" & GetLastDayOfMonth(Date.Today.Date) & "' AND No_Rek=@No_Rek AND Kode_Trx='1001'"
+            .CommandText = "SELECT * FROM KRK_Transaksi WHERE Tgl_Trx Between @Dari AND @Sampai AND No_Rek=@No_Rek AND Kode_Trx='1001'"
+            .Parameters.AddWithValue("@Dari", GetFirstDayOfMonth(Date.Today.Date))
+            .Parameters.AddWithValue("@Sampai", GetLastDayOfMonth(Date.Today.Date))
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
             Try
                 Reader = .ExecuteReader
@@ -626,7 +629,9 @@ Public Class KRK_Transaksi
             .Connection = CONN.Open
             ' Looks for a balance transfer (1000 or 1002) in the month of the transaction date,
             ' not the current month.
-            .CommandText = "SELECT * FROM KRK_Transaksi WHERE Tgl_Trx Between '" & GetFirstDayOfMonth(dtTanggal.Value.Date) & "' AND '" & GetLastDayOfMonth(dtTanggal.Value.Date) & "' AND (No_Rek=@No_Rek) AND (Kode_Trx='1000' OR Kode_Trx='1002')"
+            .CommandText = "SELECT * FROM KRK_Transaksi WHERE Tgl_Trx Between @Awal AND @Akhir AND (No_Rek=@No_Rek) AND (Kode_Trx='1000' OR Kode_Trx='1002')"
+            .Parameters.AddWithValue("@Awal", GetFirstDayOfMonth(dtTanggal.Value.Date))
+            .Parameters.AddWithValue("@Akhir", GetLastDayOfMonth(dtTanggal.Value.Date))
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
             Try
                 Reader = .ExecuteReader
@@ -666,8 +671,10 @@ Public Class KRK_Transaksi
                 ' Interest starts from the last interest or balance-transfer posting (4001, 5001,
                 ' 1000) in the current month. Without such a posting it starts from the last day
                 ' of the previous month.
-                .CommandText = "SELECT MAX(Tgl_Trx) AS Max_Trx FROM KRK_Transaksi WHERE No_Rek=@No_Rek AND (Kode_Trx='4001' OR Kode_Trx='5001' OR Kode_Trx='1000') AND Tgl_Trx Between '" & GetFirstDayOfMonth(Date.Today.Date) & "' AND '" & GetLastDayOfMonth(Date.Today.Date) & "'"
+                .CommandText = "SELECT MAX(Tgl_Trx) AS Max_Trx FROM KRK_Transaksi WHERE No_Rek=@No_Rek AND (Kode_Trx='4001' OR Kode_Trx='5001' OR Kode_Trx='1000') AND Tgl_Trx Between @Awal AND @Akhir"
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
+                .Parameters.AddWithValue("@Awal", GetFirstDayOfMonth(Date.Today.Date))
+                .Parameters.AddWithValue("@Akhir", GetLastDayOfMonth(Date.Today.Date))
                 Reader = .ExecuteReader
                 If Reader.Read Then
                     If Not IsDBNull(Reader.Item("Max_Trx")) Then
@@ -692,8 +699,10 @@ Public Class KRK_Transaksi
             cmdKRK_Bunga.CommandType = CommandType.Text
             ' The range includes the row on Tgl_Akhir itself, whose Saldo is the opening balance
             ' for the period. With no rows at all, interest is zero.
-            cmdKRK_Bunga.CommandText = "Select * From KRK_Transaksi Where No_Rek=@No_Rek AND Tgl_Trx Between '" & Tgl_Akhir & "' AND '" & Date.Today.Date & "' Order By Tgl_Trx DESC, Jam DESC"
+            cmdKRK_Bunga.CommandText = "Select * From KRK_Transaksi Where No_Rek=@No_Rek AND Tgl_Trx Between @Dari AND @Sampai Order By Tgl_Trx DESC, Jam DESC"
             cmdKRK_Bunga.Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
+            cmdKRK_Bunga.Parameters.AddWithValue("@Dari", Tgl_Akhir)
+            cmdKRK_Bunga.Parameters.AddWithValue("@Sampai", Date.Today.Date)
             daKRK_Bunga = New SqlDataAdapter(cmdKRK_Bunga)
             dsKRK_Bunga.Clear()
             daKRK_Bunga.Fill(dsKRK_Bunga, "MDT_KRK_Bunga")
@@ -1065,8 +1074,9 @@ Public Class KRK_Transaksi
 
     Private Sub btnBatal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBatal.Click
         If Status = "New" Then
-            ' Only the main placeholder is deleted here.
+            ' Both reserved placeholders are deleted here, and fresh ones are reserved below.
             DELETE_Transaksi()
+            DELETE_Transaksi_Bunga()
         End If
         CLEAR_Text()
         btnSimpan.Enabled = False
@@ -1074,6 +1084,7 @@ Public Class KRK_Transaksi
         dtTanggal.Select()
         Status = "New"
         Posted = False
+        FIRST_LOAD()
     End Sub
 
     Private Sub btnCari_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCari.Click
@@ -1109,6 +1120,7 @@ Public Class KRK_Transaksi
         localpsi.WindowStyle = ProcessWindowStyle.Normal
         localPrc.StartInfo = localpsi
         localPrc.Start()
+        localPrc.Dispose()
     End Sub
 
     Private Sub cboJenisTrx_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cboJenisTrx.SelectionChangeCommitted
