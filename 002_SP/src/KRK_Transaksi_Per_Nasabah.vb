@@ -18,7 +18,7 @@ Public Class KRK_Transaksi_Per_Nasabah
                     MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
                 End If
                 CONN.Close()
-            Catch myerror As DataException
+            Catch myerror As Exception
                 MessageBox.Show(myerror.Message)
                 CONN.Close()
             End Try
@@ -45,14 +45,13 @@ Public Class KRK_Transaksi_Per_Nasabah
                 Try
                     Reader = cmdAmbilSaldoAwal.ExecuteReader
                     If Reader.Read Then
-                        ' Without a KRK_Nasabah row, or if the read fails, the running balance
-                        ' starts from zero.
+                        ' Without a KRK_Nasabah row, the running balance starts from zero.
                         Saldo_Awal = Reader.GetValue(0)
                     Else
                         Saldo_Awal = 0.00
                     End If
                 Catch ex As Exception
-                    Saldo_Awal = 0.00
+                    Throw
                 End Try
             End With
 
@@ -109,12 +108,15 @@ Public Class KRK_Transaksi_Per_Nasabah
                         MsgBox("ERROR ON UPDATING Transaksi " & myerror.Message, MsgBoxStyle.Critical)
                         ' Rows already updated keep their new Saldo, and later rows keep their old
                         ' one.
+                        CONN.Close()
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End Try
                 End With
                 PB.Value += 1
             Next
             Me.Cursor = Cursors.Default
+            CONN.Close()
             MsgBox("Kalkulasi Ulang Rekening Koran No. " & txtNo_Rek.Text & " Sukses.", MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox("Program Error" + vbCrLf + Err.Description)
@@ -149,9 +151,9 @@ Public Class KRK_Transaksi_Per_Nasabah
             Dim cmdLastSaldo As New SqlCommand
             With cmdLastSaldo
                 .Connection = CONN.Open
-                ' The latest transaction in the range, by date and then time, gives the closing
-                ' balance. If the range has no transactions, the balance is zero.
-                .CommandText = "SELECT TOP 1 Saldo FROM KRK_Transaksi WHERE No_Rek=@No_Rek AND Tgl_Trx Between @Dari AND @Sampai Order By Tgl_Trx DESC, Jam DESC"
+                ' The latest transaction in the range, by date, then time, then transaction number,
+                ' gives the closing balance. If the range has no transactions, the balance is zero.
+                .CommandText = "SELECT TOP 1 Saldo FROM KRK_Transaksi WHERE No_Rek=@No_Rek AND Tgl_Trx Between @Dari AND @Sampai Order By Tgl_Trx DESC, Jam DESC, No_Trx DESC"
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
                 ' Only the date part is passed, so the time shown in the pickers plays no part in
                 ' the range.
@@ -167,6 +169,10 @@ Public Class KRK_Transaksi_Per_Nasabah
                 End If
             Catch ex As Exception
                 MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
+            Finally
+                If Reader IsNot Nothing Then Reader.Close()
+                CONN.Close()
             End Try
 
 
