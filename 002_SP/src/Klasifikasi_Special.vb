@@ -78,6 +78,8 @@ Public Class Klasifikasi_Special
             If Reader.Read Then
                 cboKlasifikasi.SelectedValue = Reader("Klasifikasi")
             End If
+            Reader.Close()
+            CONN.Close()
         Catch ex As Exception
             MsgBox("ERROR Ceking Klasifikasi " & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -97,6 +99,8 @@ Public Class Klasifikasi_Special
             Me.Close()
         Catch ex As Exception
             MsgBox("ERROR Deleting Klasifikasi " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            CONN.Close()
         End Try
     End Sub
 
@@ -123,6 +127,8 @@ Public Class Klasifikasi_Special
             MsgBox("Berhasil.", MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox("ERROR Saving Klasifikasi " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            CONN.Close()
         End Try
     End Sub
 End Class
