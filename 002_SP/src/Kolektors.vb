@@ -60,6 +60,8 @@ Public Class Kolektors
             btnSave.Enabled = True
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
     End Sub
     Sub CEK_Nasabah_Kolektor()
@@ -78,6 +80,7 @@ Public Class Kolektors
     End Sub
 
     Private Sub DG_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG.CellDoubleClick
+        If DG.CurrentRow Is Nothing Then Exit Sub
         txtID_Kolektor.Text = DG.Item(0, DG.CurrentRow.Index).Value
         txtNama.Text = DG.Item(1, DG.CurrentRow.Index).Value
         txtAlamat.Text = DG.Item(2, DG.CurrentRow.Index).Value
@@ -119,7 +122,7 @@ Public Class Kolektors
         End Try
     End Sub
     Private Sub DG_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DG.CurrentRow IsNot Nothing Then
             Msg = MsgBox("Hapus?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             If Msg = vbYes Then
                 Dim SqlCommand As New SqlClient.SqlCommand
@@ -138,6 +141,7 @@ Public Class Kolektors
                     If Reader.Read Then
                         MsgBox("Kolektor Tidak Bisa Dihapus. Ada Nasabah Tabungan Dengan Kolektor " & DG.Item(0, DG.CurrentRow.Index).Value & "", MsgBoxStyle.Critical)
                     Else
+                        Reader.Close()
                         Dim SqlCommand2 As New SqlClient.SqlCommand
                         With SqlCommand2
                             .Connection = CONN.Open
@@ -150,6 +154,8 @@ Public Class Kolektors
                     End If
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                Finally
+                    If Reader IsNot Nothing Then Reader.Close()
                 End Try
             End If
         End If
