@@ -9,11 +9,11 @@ Partial Public Class MDI_Parent
             ' Promo is selected but not read.
             .CommandText = "SELECT (NamaPerusahaan),(Unit),(Alamat),(Tlp),(Promo) FROM System"
         End With
-        ' ExecuteReader sits outside the Try, so a failing query reaches the caller instead of the
-        ' "-" defaults. With no rows, the previous values are kept. With several rows, the last
+        ' ExecuteReader sits inside the Try, so a failing query gives the "-" defaults. With no
+        ' rows, the previous values are kept. With several rows, the last
         ' one wins.
-        Reader = cmdSystem.ExecuteReader
         Try
+            Reader = cmdSystem.ExecuteReader
             While Reader.Read
                 Dalsatro = Reader.GetValue(0)
                 BH = Reader.GetValue(1)
@@ -36,10 +36,10 @@ Partial Public Class MDI_Parent
             .Connection = CONN.Open
             .CommandText = "SELECT * FROM TBL_Pengurus"
         End With
-        ' Same rules as GET_System: a query failure is not caught, no rows keeps old values, and
-        ' the last row wins.
-        Reader = cmdSystem.ExecuteReader
+        ' Same rules as GET_System: a query failure gives the "-" defaults, no rows keeps old
+        ' values, and the last row wins.
         Try
+            Reader = cmdSystem.ExecuteReader
             While Reader.Read
                 Lokasi = Reader.Item("Lokasi")
                 Ketua = Reader.Item("Ketua")
@@ -256,7 +256,8 @@ Partial Public Class MDI_Parent
         With CKCMD
             .Connection = CONN.Open
             ' True when any current account was opened before the first day of this month.
-            .CommandText = "SELECT * FROM KRK_Nasabah WHERE Tgl_Buka<'" & GetFirstDayOfMonth(Date.Today.Date) & "'"
+            .CommandText = "SELECT * FROM KRK_Nasabah WHERE Tgl_Buka<@Dari"
+            .Parameters.AddWithValue("@Dari", GetFirstDayOfMonth(Date.Today.Date))
             Try
                 Reader = .ExecuteReader()
                 If Reader.Read Then
@@ -271,7 +272,8 @@ Partial Public Class MDI_Parent
             ' A "Pemindahan Saldo" row dated this month means the transfer was already done.
             ' Example: on 15 March, an account opened 20 February and no such row dated 1 to 31
             ' March brings the prompt.
-            .CommandText = "SELECT * FROM KRK_Transaksi WHERE Keterangan='Pemindahan Saldo' AND Tgl_Trx Between '" & GetFirstDayOfMonth(Date.Today.Date) & "' AND '" & GetLastDayOfMonth(Date.Today.Date) & "'"
+            .CommandText = "SELECT * FROM KRK_Transaksi WHERE Keterangan='Pemindahan Saldo' AND Tgl_Trx Between @Dari AND @Sampai"
+            .Parameters.AddWithValue("@Sampai", GetLastDayOfMonth(Date.Today.Date))
             Try
                 Reader = .ExecuteReader()
                 If Reader.Read Then
@@ -315,7 +317,9 @@ Partial Public Class MDI_Parent
         With CKCMD
             .Connection = CONN.Open
             ' Kode_Trx '1002' rows dated this month count as a transfer already made.
-            .CommandText = "SELECT * FROM TBS_Transaksi WHERE Kode_Trx='1002' AND Tgl_Trx Between '" & GetFirstDayOfMonth(Date.Today.Date) & "' AND '" & GetLastDayOfMonth(Date.Today.Date) & "'"
+            .CommandText = "SELECT * FROM TBS_Transaksi WHERE Kode_Trx='1002' AND Tgl_Trx Between @Dari AND @Sampai"
+            .Parameters.AddWithValue("@Dari", GetFirstDayOfMonth(Date.Today.Date))
+            .Parameters.AddWithValue("@Sampai", GetLastDayOfMonth(Date.Today.Date))
             Try
                 Reader = .ExecuteReader()
                 If Reader.Read Then
@@ -353,9 +357,8 @@ Partial Public Class MDI_Parent
             ' OkCancel (1) plus AbortRetryIgnore (2) is 3, the YesNoCancel value, so the answer is
             ' tested against vbYes, vbNo and vbCancel below.
             Msg = MsgBox("Backup Database ?", MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore)
-            ' The previous backup file is deleted before the answer is checked, whichever button
-            ' was chosen.
-            If My.Computer.FileSystem.FileExists(Kata) Then
+            ' The previous backup file is deleted only when Yes was chosen.
+            If Msg = vbYes AndAlso My.Computer.FileSystem.FileExists(Kata) Then
                 My.Computer.FileSystem.DeleteFile(Kata)
             End If
             If Msg = vbYes Then
