@@ -95,7 +95,8 @@ Partial Public Class MDI_Parent
         ' The account is the one saved in Settings (JID_Sender, JID_Password).
         jidSender = New agsXMPP.Jid(My.Settings.JID_Sender)
         JID_Password = My.Settings.JID_Password
-        ' Each call builds a new connection object and replaces the one held in xmpp.
+        ' Each call closes the connection held in xmpp and replaces it with a new one.
+        If xmpp IsNot Nothing Then xmpp.Close()
         xmpp = New XmppClientConnection(jidSender.Server)
         Try
             ' Open only starts the login. Its result is judged in TimerConnect_Tick after _Wait
@@ -140,10 +141,12 @@ Partial Public Class MDI_Parent
 
             Else
                 lblStatus.Text = "Connection Status  : " & xmpp.XmppConnectionState.ToString & ", Authenticated : " & xmpp.Authenticated.ToString
-                ' Sleep blocks the UI thread for 3 seconds. Every failed check then schedules
+                ' A one-shot timer waits 3 seconds without blocking the UI thread. Every failed check then schedules
                 ' another 10-tick wait, so retries go on for as long as the login keeps failing.
-                Threading.Thread.Sleep(3000)
-                XMPP_Connect()
+                Dim tmrRetry As New System.Windows.Forms.Timer
+                tmrRetry.Interval = 3000
+                AddHandler tmrRetry.Tick, AddressOf XMPP_Retry_Tick
+                tmrRetry.Start()
             End If
 
         End If
@@ -177,6 +180,13 @@ Partial Public Class MDI_Parent
         End Try
 
 
+    End Sub
+
+    Private Sub XMPP_Retry_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim t As System.Windows.Forms.Timer = DirectCast(sender, System.Windows.Forms.Timer)
+        t.Stop()
+        t.Dispose()
+        XMPP_Connect()
     End Sub
 
     Private Sub imgStatus_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgStatus.ButtonClick
@@ -222,10 +232,12 @@ Partial Public Class MDI_Parent
             ' text searched for and the check misses.
             .CommandText = "SELECT * FROM TBS_Transaksi WHERE Keterangan=@Keterangan"
             .Parameters.AddWithValue("@Keterangan", "Bunga Tabungan Bulan " & Format(Today.Date, "MMM yy"))
-            ' Any error is caught and ignored, so neither form opens and nothing is shown.
+            ' Any error is caught and shown in a message box, and neither form opens.
             Try
                 Reader = .ExecuteReader
-                If Reader.HasRows Then
+                Dim Ada As Boolean = Reader.HasRows
+                Reader.Close()
+                If Ada Then
                     MsgBox("Transaksi Bunga dan Administrasi Tabungan Bulan " & Format(Today.Date, "MMM yy") & " Sudah Ada.", MsgBoxStyle.Exclamation)
                     With TBS_Transaksi_List
                         .Status_Transaksi = "Bunga"
@@ -245,6 +257,7 @@ Partial Public Class MDI_Parent
                     End With
                 End If
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
 
         End With
@@ -594,6 +607,8 @@ Partial Public Class MDI_Parent
 
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            Progress_Bar.Close()
             MsgBox("Program Error" & vbNewLine & Err.Description)
             CONN.Close()
         End Try

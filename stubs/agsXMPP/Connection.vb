@@ -47,6 +47,15 @@ Namespace agsXMPP
             End SyncLock
         End Sub
 
+        ' Ends the session: the connection leaves the open list and sends nothing more.
+        Public Sub Close()
+            SyncLock _open
+                _open.Remove(Me)
+            End SyncLock
+            Authenticated = False
+            XmppConnectionState = XmppConnectionState.Disconnected
+        End Sub
+
         Public Sub Send(ByVal msg As Message)
             Record(msg.To.ToString, msg.Body)
         End Sub
