@@ -134,8 +134,8 @@ Partial Public Class MDI_Parent
 
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
         FooterDate.Text = Format(Date.Today.Date, "dddd dd-MM-yyyy")
-        ' "hh" is a 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09.
-        footerTime.Text = Format(Now, "dd-MM-yyyy hh:mm:ss")
+        ' "HH" is a 24-hour clock, so 14:05:09 shows as 14:05:09.
+        footerTime.Text = Format(Now, "dd-MM-yyyy HH:mm:ss")
     End Sub
 
     Private Sub Timer_Foot_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Foot.Tick
@@ -544,12 +544,14 @@ Partial Public Class MDI_Parent
             ' interest run per month.
             .Parameters.AddWithValue("@Keterangan", "Bunga T.Berjangka Bulan " & Format(Date.Today.Date, "MMM yy"))
             .CommandText = "SELECT * FROM CALDATRO_Transaksi WHERE Keterangan=@Keterangan"
-            ' Any error from the query opens neither form and shows no message.
+            ' Any error from the query opens neither form and shows a message.
             Try
                 Reader = .ExecuteReader
+                Dim Ada As Boolean = Reader.HasRows
+                Reader.Close()
                 ' When this month's interest rows already exist, the list opens filtered to
                 ' "Bunga" instead of the entry form, so no second run is started from here.
-                If Reader.HasRows Then
+                If Ada Then
                     MsgBox("Transaksi Bunga Tabungan Berjangka Bulan " & Format(Date.Today.Date, "MMM yy") & " Sudah Ada.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
                     With CALDATRO_Transaksi_List
                         .Status_Transaksi = "Bunga"
@@ -572,7 +574,7 @@ Partial Public Class MDI_Parent
                     End With
                 End If
             Catch ex As Exception
-
+                MsgBox(System.Reflection.MethodInfo.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
