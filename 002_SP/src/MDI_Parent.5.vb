@@ -37,7 +37,9 @@ Partial Public Class MDI_Parent
                 Reader = .ExecuteReader
                 ' HasRows is enough here, because any matching row means the month's interest run
                 ' has already been posted.
-                If Reader.HasRows Then
+                Dim Ada As Boolean = Reader.HasRows
+                Reader.Close()
+                If Ada Then
                     MsgBox("Transaksi Bunga dan Administrasi Rekening Koran Bulan " & Format(Date.Today.Date, "MMM yy") & " Sudah Ada.", vbExclamation)
                     With KRK_Transaksi_List
                         .Status_Transaksi = "Bunga"
@@ -58,7 +60,7 @@ Partial Public Class MDI_Parent
                         Msg = MsgBox("Hari ini Bukan Hari Terakhir Bulan Ini. Pastikan " & _
                                 DateDiff(DateInterval.Day, Date.Today.Date, GetLastDayOfMonth(Date.Today.Date)) & _
                                 " Hari Setelah Hari Ini Tidak Ada Transaksi" & _
-                                " Rekening Koran Lagi. Lanjutkan Transaksi?", vbCritical + vbYesNo + vbQuestion)
+                                " Rekening Koran Lagi. Lanjutkan Transaksi?", vbYesNo + vbQuestion)
                         ' Any answer other than Yes leaves the interest screen closed.
                         If Msg = vbYes Then
                             With KRK_Bunga
