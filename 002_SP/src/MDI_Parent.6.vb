@@ -296,17 +296,16 @@ Partial Public Class MDI_Parent
             Dim filepath As String = fbd.SelectedPath
 
             Cursor = Cursors.WaitCursor
-            Dim Tb1 As New DataTable
-            ' SQLFile is concatenated directly with the file name, so it must already end with a
-            ' path separator. This query runs outside the Try block, so a missing or failing SQL
-            ' file is not caught by the handler below.
-            DTCreate(File.ReadAllText(SQLFile & "Piutang_B_Tunggakan_Bayar.sql"), Tb1)
-
-            Dim DS As New DataSet
-            ' WriteXLSFile takes a DataSet, so the single result table is wrapped in one.
-            DS.Tables.Add(Tb1)
-
             Try
+                Dim Tb1 As New DataTable
+                ' SQLFile is concatenated directly with the file name, so it must already end with a
+                ' path separator. This query runs inside the Try block, so a missing or failing SQL
+                ' file is caught by the handler below.
+                DTCreate(File.ReadAllText(SQLFile & "Piutang_B_Tunggakan_Bayar.sql"), Tb1)
+
+                Dim DS As New DataSet
+                ' WriteXLSFile takes a DataSet, so the single result table is wrapped in one.
+                DS.Tables.Add(Tb1)
                 ' The forward slash still works as a separator on Windows. The file name is fixed,
                 ' so each export targets the same file in the chosen folder.
                 WriteXLSFile(filepath & "/Laporan Tagihan Dan Pembayaran.xls", DS, "Tagihan")
