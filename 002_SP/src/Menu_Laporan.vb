@@ -39,17 +39,17 @@ Public Class Menu_Laporan
     End Sub
 
     Private Sub btnKredit_Click(sender As Object, e As EventArgs) Handles btnKredit.Click
-        ' The point is relative to the button, so the menu opens offset from the button's corner
-        ' by this form's own location.
-        Context_Kredit.Show(btnKredit, Me.Location)
+        ' The point is relative to the button, so the menu opens just below the button's
+        ' bottom-left corner.
+        Context_Kredit.Show(btnKredit, New Point(0, btnKredit.Height))
     End Sub
 
     Private Sub btnTabungan_Click(sender As Object, e As EventArgs) Handles btnTabungan.Click
-        Context_Tabungan.Show(btnTabungan, Me.Location)
+        Context_Tabungan.Show(btnTabungan, New Point(0, btnTabungan.Height))
     End Sub
 
     Private Sub btnDeposito_Click(sender As Object, e As EventArgs) Handles btnDeposito.Click
-        Context_Deposito.Show(btnDeposito, Me.Location)
+        Context_Deposito.Show(btnDeposito, New Point(0, btnDeposito.Height))
     End Sub
 
     Private Sub DaftarNasabahToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaftarNasabahToolStripMenuItem.Click
@@ -272,7 +272,7 @@ Public Class Menu_Laporan
     End Sub
 
     Private Sub btnAnggota_Click(sender As Object, e As EventArgs) Handles btnAnggota.Click
-        Context_Anggota.Show(btnAnggota, Me.Location)
+        Context_Anggota.Show(btnAnggota, New Point(0, btnAnggota.Height))
     End Sub
 
     Private Sub PerKolektorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerKolektorToolStripMenuItem.Click
