@@ -48,7 +48,7 @@ Public Class Menu_MasterData
 
     Private Sub btnSimpanan_Click(sender As Object, e As EventArgs) Handles btnSimpanan.Click
         ' The point is relative to btnSimpanan, not the screen.
-        Me.Context_Simpanan.Show(Me.btnSimpanan, Me.Location)
+        Me.Context_Simpanan.Show(Me.btnSimpanan, New Point(0, Me.btnSimpanan.Height))
     End Sub
 
     Private Sub MnuTabungan_Click(sender As Object, e As EventArgs) Handles MnuTabungan.Click
