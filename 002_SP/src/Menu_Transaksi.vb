@@ -29,9 +29,9 @@ Public Class Menu_Transaksi
     End Sub
 
     Private Sub btnNasabah_Click(sender As Object, e As EventArgs) Handles btnTransaksiKredit.Click
-        ' The point is relative to the button, so the menu is offset from it by the form's screen
-        ' position.
-        Context_Kredit.Show(btnTransaksiKredit, Me.Location)
+        ' The point is relative to the button, so the menu opens just below the button's
+        ' bottom-left corner.
+        Context_Kredit.Show(btnTransaksiKredit, New Point(0, btnTransaksiKredit.Height))
     End Sub
 
     Private Sub btnKredit_Click(sender As Object, e As EventArgs)
@@ -42,7 +42,7 @@ Public Class Menu_Transaksi
     End Sub
 
     Private Sub btnSimpanan_Click(sender As Object, e As EventArgs) Handles btnTransaksiTabungan.Click
-        Context_Tabungan.Show(btnTransaksiTabungan, Me.Location)
+        Context_Tabungan.Show(btnTransaksiTabungan, New Point(0, btnTransaksiTabungan.Height))
     End Sub
 
     Private Sub MnuTabungan_Click(sender As Object, e As EventArgs) Handles mnuTransaksiTabungan.Click
@@ -69,7 +69,9 @@ Public Class Menu_Transaksi
             .Parameters.AddWithValue("@Keterangan", "Bunga Tabungan Bulan " & Format(Date.Today.Date, "MMM yy"))
             Try
                 Reader = .ExecuteReader
-                If Reader.HasRows Then
+                Dim Ada As Boolean = Reader.HasRows
+                Reader.Close()
+                If Ada Then
                     MsgBox("Transaksi Bunga Tabungan Bulan " & Format(Date.Today.Date, "MMM yy") & " Sudah Ada.", MsgBoxStyle.Exclamation)
                     With TBS_Transaksi_List
                         ' This is set before Show so the list opens on interest rows.
@@ -90,6 +92,7 @@ Public Class Menu_Transaksi
                     End With
                 End If
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
 
             End Try
 
@@ -98,7 +101,7 @@ Public Class Menu_Transaksi
     End Sub
 
     Private Sub btnLaporan_Click(sender As Object, e As EventArgs) Handles btnTransaksiDeposito.Click
-        Context_Deposito.Show(btnTransaksiDeposito, Me.Location)
+        Context_Deposito.Show(btnTransaksiDeposito, New Point(0, btnTransaksiDeposito.Height))
     End Sub
 
     Private Sub btnLaporanAkuntansi_Click(sender As Object, e As EventArgs)
@@ -109,7 +112,7 @@ Public Class Menu_Transaksi
     End Sub
 
     Private Sub btnTools_Click(sender As Object, e As EventArgs) Handles btnSimpananAnggota.Click
-        Context_Anggota.Show(btnSimpananAnggota, Me.Location)
+        Context_Anggota.Show(btnSimpananAnggota, New Point(0, btnSimpananAnggota.Height))
     End Sub
 
     Private Sub mnuAngsuran_Click(sender As Object, e As EventArgs) Handles mnuAngsuran.Click
