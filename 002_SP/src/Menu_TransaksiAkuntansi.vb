@@ -85,7 +85,9 @@ Public Class Menu_TransaksiAkuntansi
             .Parameters.AddWithValue("@Keterangan", "Bunga Tabungan Bulan " & Format(Date.Today.Date, "MMM yy"))
             Try
                 Reader = .ExecuteReader
-                If Reader.HasRows Then
+                Dim Ada As Boolean = Reader.HasRows
+                Reader.Close()
+                If Ada Then
                     MsgBox("Transaksi Bunga Tabungan Bulan " & Format(Date.Today.Date, "MMM yy") & " Sudah Ada.", MsgBoxStyle.Exclamation)
 
                     With TBS_Transaksi_List
@@ -107,7 +109,7 @@ Public Class Menu_TransaksiAkuntansi
                     End With
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
