@@ -80,6 +80,8 @@ Partial Public Class MoPul
             ' response.
             reader.XmlResolver = Nothing
             Me.doc.Load(reader)
+            reader.Close()
+            res.Close()
             Try
                 ' The balance reply is text with "SUCCESS00" in front of the amount. For example,
                 ' "SUCCESS00150000" becomes "150,000". Text that is not a number is returned
@@ -98,6 +100,7 @@ Partial Public Class MoPul
     End Function
     Private Function Topup()
         Dim Reff_ID As String = txtReff_ID.Text
+        Me.doc = Nothing
 
         'get signature
         Using md5Hash As MD5 = MD5.Create()
@@ -136,12 +139,14 @@ Partial Public Class MoPul
             reader = New XmlTextReader(res.GetResponseStream)
             reader.XmlResolver = Nothing
             Me.doc.Load(reader)
+            reader.Close()
+            res.Close()
 
             GET_Result("Topup")
         Catch ex As Exception
             ' A missing element in the response makes GET_Result throw and land here as well.
-            ' Me.doc is only replaced after a response is read, so this reads whatever document it
-            ' last held.
+            ' Me.doc is cleared at the start, so a failure before a response is read shows
+            ' "KONEKSI ERROR" instead of an earlier transaction's reply.
             Try
                 Result = Me.doc.InnerText.ToString
             Catch
@@ -189,6 +194,8 @@ Partial Public Class MoPul
             reader = New XmlTextReader(res.GetResponseStream)
             reader.XmlResolver = Nothing
             Me.doc.Load(reader)
+            reader.Close()
+            res.Close()
             GET_Result(Method)
         Catch ex As Exception
             Try
@@ -230,20 +237,16 @@ Partial Public Class MoPul
                     If Source = "Topup" Then
                         .Print_To_Printer()
                         SAVE_Trx("SAVE")
-                    ElseIf Source = "Auto" Then
-                        ' The "Auto" inquiry comes from the timer, so polling stops before the
-                        ' sale is recorded and the receipt printed.
-                        TimerCekStatus.Stop()
                         If cboCaraBayar.Text <> "Kas" Then
-                            ' For payments other than "Kas", these three calls run before the sale
-                            ' is inserted, in this order.
                             GET_NUM()
                             INS_NUM()
                             UPDATE_Transaksi()
                         End If
-                        ' Margin is Harga minus HPP taken from the text boxes. Either box holding
-                        ' non-numeric text throws here.
                         INSERT_Transaksi(tr_id, cboTipe.Text, txtKodePulsa.Text, txtHPP.Text, txtHarga.Text, Convert.ToDecimal(txtHarga.Text) - Convert.ToDecimal(txtHPP.Text), txtNo_Rek.Text, txtNo_Trx.Text)
+                    ElseIf Source = "Auto" Then
+                        ' The "Auto" inquiry comes from the timer, so polling stops before the
+                        ' receipt is printed. The sale was recorded when the top-up was pending.
+                        TimerCekStatus.Stop()
                         .Print_To_Printer()
                         SAVE_Trx("UPDATE")
                     ElseIf Source = "Manual" Then
@@ -254,6 +257,14 @@ Partial Public Class MoPul
                         SAVE_Trx("UPDATE")
                     End If
                 End With
+            ElseIf Source = "Topup" Then
+                SAVE_Trx("SAVE")
+                If cboCaraBayar.Text <> "Kas" Then
+                    GET_NUM()
+                    INS_NUM()
+                    UPDATE_Transaksi()
+                End If
+                INSERT_Transaksi(tr_id, cboTipe.Text, txtKodePulsa.Text, txtHPP.Text, txtHarga.Text, Convert.ToDecimal(txtHarga.Text) - Convert.ToDecimal(txtHPP.Text), txtNo_Rek.Text, txtNo_Trx.Text)
             Else
                 SAVE_Trx("UPDATE")
             End If
@@ -362,6 +373,8 @@ Partial Public Class MoPul
             reader = New XmlTextReader(res.GetResponseStream)
             reader.XmlResolver = Nothing
             xmlDoc.Load(reader)
+            reader.Close()
+            res.Close()
             Dim xmlReader As XmlNodeReader
 
             xmlReader = New XmlNodeReader(xmlDoc)
@@ -465,7 +478,7 @@ Partial Public Class MoPul
                             ' Adds 5% to cost and rounds up to the next thousand. For example, HPP
                             ' 20,150 gives 21,157.5, which becomes 22,000.
                             Harga = Math.Ceiling((HPP + (HPP * 5 / 100)) / 1000) * 1000
-                            Nominal = Nominal_CalResult
+                            Nominal = dr("pulsa_nominal")
                         End Try
                     Else
                         If Tipe.ToUpper = "PULSA" Then
@@ -477,7 +490,7 @@ Partial Public Class MoPul
                                 Nominal = Format(Nominal_CalResult, "###,##0")
                             Catch ex As Exception
                                 Harga = Math.Ceiling((HPP + (HPP * 5 / 100)) / 1000) * 1000
-                                Nominal = Nominal_CalResult
+                                Nominal = dr("pulsa_nominal")
                             End Try
                         Else
                             Harga = Math.Ceiling((HPP + (HPP * 5 / 100)) / 1000) * 1000
@@ -569,6 +582,7 @@ Partial Public Class MoPul
 
     Private Sub btnNewReff_ID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewReff_ID.Click
         message = "FIX Auto"
+        status = ""
         balance = ""
         tr_id = ""
         sn = ""
@@ -765,6 +779,7 @@ Partial Public Class MoPul
 
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
 
             GET_Inquiry_Result(CODE)
 

@@ -201,6 +201,13 @@ Public Class MessagingTests
                         Assert.Equal(1, debit.Rows.Count)
                         Assert.Equal("5001|7000|3000", String.Join("|", debit.Rows(0)(0), Format(debit.Rows(0)(1), "0"), Format(debit.Rows(0)(2), "0")))
                         Assert.Equal("Tabungan", CStr(Fx.Query("SELECT CaraBayar FROM MoPul_Transaksi WHERE TBS_Rek='77700001'").Rows(0)(0)))
+                        ' A PLN token that the supplier sells at once (status 1) is recorded as a sale too.
+                        .cboCaraBayar.SelectedItem = "Kas"
+                        .cboTipe.SelectedItem = "PLN Prepaid"
+                        .txtNumber.Text = "532110000001"
+                        .txtKodePulsa.Text = "20"
+                        .btnTopup.PerformClick()
+                        Assert.Equal(1, Fx.Query("SELECT * FROM MoPul_Transaksi WHERE Kode='hpln20000'").Rows.Count)
 
                         ' Pascabayar lists the postpaid products; a bill inquiry is answered by the supplier.
                         .btnPascaBayar.PerformClick()
