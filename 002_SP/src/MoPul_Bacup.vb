@@ -127,6 +127,7 @@ Public Class MoPul_Bacup
             Dim xmlReader As XmlTextReader = Nothing
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
             Try
                 Return Format(Convert.ToDecimal(doc.InnerText.ToString.Replace("SUCCESS00", "")), "###,##0")
 
@@ -210,12 +211,13 @@ Public Class MoPul_Bacup
 
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
 
             GET_Result("Topup")
 
         Catch ex As Exception
             Try
-                Result = doc.InnerText.ToString
+                Result = "KONEKSI ERROR" & vbNewLine & ex.Message.ToString
             Catch exx As Exception
                 Result = "KONEKSI ERROR"
             End Try
@@ -289,6 +291,7 @@ Public Class MoPul_Bacup
 
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
 
 
             GET_Result(Method)
@@ -296,7 +299,11 @@ Public Class MoPul_Bacup
 
         Catch ex As Exception
 
-            Result = doc.InnerText.ToString
+            If doc IsNot Nothing Then
+                Result = doc.InnerText.ToString
+            Else
+                Result = "KONEKSI ERROR"
+            End If
         End Try
 
         Return Result
@@ -327,16 +334,15 @@ Public Class MoPul_Bacup
 
 
                         SAVE_Trx("SAVE")
-
-                    ElseIf Source = "Auto" Then
-                        TimerCekStatus.Stop()
-                        'Save_Transaksi
                         If cboCaraBayar.Text <> "Kas" Then
                             GET_NUM()
                             INS_NUM()
                             UPDATE_Transaksi()
                         End If
                         INSERT_Transaksi(CDbl(txtHPP.Text), CDbl(txtHarga.Text), Convert.ToDouble(Convert.ToDecimal(txtHarga.Text) - Convert.ToDecimal(txtHPP.Text)))
+
+                    ElseIf Source = "Auto" Then
+                        TimerCekStatus.Stop()
                         'print
                         .Print_To_Printer()
                         SAVE_Trx("UPDATE")
@@ -349,7 +355,17 @@ Public Class MoPul_Bacup
                     End If
                 End With
             Else
-                SAVE_Trx("UPDATE")
+                If Source = "Topup" Then
+                    SAVE_Trx("SAVE")
+                    If cboCaraBayar.Text <> "Kas" Then
+                        GET_NUM()
+                        INS_NUM()
+                        UPDATE_Transaksi()
+                    End If
+                    INSERT_Transaksi(CDbl(txtHPP.Text), CDbl(txtHarga.Text), Convert.ToDouble(Convert.ToDecimal(txtHarga.Text) - Convert.ToDecimal(txtHPP.Text)))
+                Else
+                    SAVE_Trx("UPDATE")
+                End If
             End If
             Result = message & "SN : " & sn & vbNewLine & "TR_ID : " & tr_id & "SALDO : " & balance
             Clear_MopulText()
@@ -480,6 +496,7 @@ Public Class MoPul_Bacup
 
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
 
             Dim myReader As New XmlNodeReader(doc)
             Dim myXML As New DataSet()
@@ -546,6 +563,7 @@ Public Class MoPul_Bacup
             For Each r As DataRow In CekBaris
                 r.Delete()
             Next
+            myDatatable.AcceptChanges()
 
             Dim cmd As New SqlClient.SqlCommand
             With cmd
@@ -571,7 +589,7 @@ Public Class MoPul_Bacup
                             SebutNama = Format(ValNominal, "###,##0")
                         Catch ex As Exception
                             Hrg = Math.Ceiling(((HPP + ((HPP * 5) / 100)) / 1000)) * 1000
-                            SebutNama = ValNominal
+                            SebutNama = row("pulsa_nominal")
                         End Try
                     Else
                         If Tipe.ToUpper = "PULSA" Then
@@ -581,7 +599,7 @@ Public Class MoPul_Bacup
                                 SebutNama = Format(ValNominal, "###,##0")
                             Catch ex As Exception
                                 Hrg = Math.Ceiling(((HPP + ((HPP * 5) / 100)) / 1000)) * 1000
-                                SebutNama = ValNominal
+                                SebutNama = row("pulsa_nominal")
                             End Try
                         Else
                             Hrg = Math.Ceiling(((HPP + ((HPP * 5) / 100)) / 1000)) * 1000
@@ -672,6 +690,7 @@ Public Class MoPul_Bacup
 
     Private Sub btnNewReff_ID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewReff_ID.Click
         message = "FIX Auto"
+        status = ""
         balance = ""
         tr_id = ""
         sn = ""
@@ -883,6 +902,7 @@ Public Class MoPul_Bacup
 
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
 
             GET_Inquiry_Result(CODE)
 
@@ -1001,6 +1021,7 @@ Public Class MoPul_Bacup
 
         xmlReader = New XmlTextReader(response.GetResponseStream())
         doc.Load(xmlReader)
+        response.Close()
 
         GET_Payment_Result(ref_id_pending)
 
@@ -1023,6 +1044,7 @@ Public Class MoPul_Bacup
             Save_Pending_Postpaid(ref_id_pending, "PENDING")
         Else
             tr_id = ""
+            PaymentResponse = "ERROR " & response_code
             Dim CekRowes() As DataRow
             CekRowes = dtResponse.Select("Code='" & response_code & "'")
             For Each r As DataRow In CekRowes
@@ -1098,6 +1120,7 @@ Public Class MoPul_Bacup
 
             xmlReader = New XmlTextReader(response.GetResponseStream())
             doc.Load(xmlReader)
+            response.Close()
             GET_Payment_Result("")
 
         Catch ex As Exception
@@ -1305,12 +1328,18 @@ Public Class MoPul_Bacup
             .Parameters.AddWithValue("@Kode", txtKodePulsa.Text)
         End With
         Reader = CMD.ExecuteReader
-        If Reader.Read Then
+        Dim Ditemukan As Boolean = Reader.Read
+        If Ditemukan Then
             txtHarga.Text = Format(Reader("Harga"), "###,##0")
             txtHPP.Text = Reader("HPP")
 
         End If
         Reader.Close()
+        If Not Ditemukan Then
+            isSaldoCukup = False
+            MsgBox("Kode Pulsa tidak ditemukan.", vbExclamation)
+            Exit Sub
+        End If
         If cboCaraBayar.Text = "Tabungan" Then
             HITUNG_Saldo(Convert.ToDouble(txtHarga.Text))
 
