@@ -12,7 +12,6 @@ Partial Public Class MoPul
     Public Sub UPDATE_Transaksi()
         Dim CmdTRX As New SqlCommand
         With CmdTRX
-            .Connection = CONN.Open
             .Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
             ' Date.Today carries no time part, so Tgl_Trx is stored at midnight.
@@ -32,12 +31,15 @@ Partial Public Class MoPul
             ' matches, nothing is updated and no error is raised.
             .CommandText = "UPDATE TBS_Transaksi SET No_Trx=@No_Trx,No_Rek=@No_Rek,Tgl_Trx=@Tgl_Trx,Kode_Trx=@Kode_trx,Debet=@Debet,Kredit=@Kredit,Saldo=@Saldo,Keterangan=@Keterangan,Jurnal_ID=@Jurnal_ID,User_ID=@User_ID WHERE No_Trx=@No_Trx"
         End With
+        CmdTRX.Connection = CONN.Open
         Try
             CmdTRX.ExecuteNonQuery()
             ' Posted is reset only when the update ran without an exception.
             Posted = False
         Catch E As Exception
             MsgBox("ERROR Update Transaksi " & E.Message, MsgBoxStyle.Critical)
+        Finally
+            CmdTRX.Connection.Close()
         End Try
        
     End Sub
