@@ -98,7 +98,7 @@ Partial Public Class PB_Angsuran
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As SqlException
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -181,12 +181,12 @@ Partial Public Class PB_Angsuran
                 ' confirm before the form is filled.
                 If Verifikasi <= 0D Then
                     Msg = MsgBox("Kredit ini sudah lunas. Lanjutkan?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
-                    If Msg = vbNo Then : Exit Sub : End If
+                    If Msg = vbNo Then : Reader.Close() : CONN.Close() : Exit Sub : End If
                 End If
 
                 txtNo_Rek2.Text = txtNo_Rek.Text
                 txtNama.Text = Reader.Item("Nama_Nasabah")
-                txtAlamat.Text = Reader.Item("Alamat")
+                txtAlamat.Text = Reader.Item("Alamat") & ""
                 txtSuku_Bunga.Text = Reader.Item("Bunga")
                 Suku_Bunga = txtSuku_Bunga.Text
                 txtJenis.Text = Reader.Item("Jenis")
@@ -201,8 +201,8 @@ Partial Public Class PB_Angsuran
                 txtAngsuran.Text = Format(CDec(Reader.Item("Angsuran")), "###,##0")
                 Anuitas = txtAngsuran.Text
                 txtSisa.Text = Format(CDec(Reader.Item("Sisa")), "###,##0")
-                txtTBS_Rek.Text = Reader.Item("TBS_Rek")
-                txtPhone.Text = Reader.Item("Telephone")
+                txtTBS_Rek.Text = Reader.Item("TBS_Rek") & ""
+                txtPhone.Text = Reader.Item("Telephone") & ""
 
                 Try
                     ' Principal per period is the loan divided by the term, so 12,000,000 over 12
@@ -252,7 +252,8 @@ Partial Public Class PB_Angsuran
             End If
 
         Catch ex As Exception
-
+            MsgBox("Program Error" & vbCrLf + Err.Description)
+            btnBatal.PerformClick()
         End Try
 
         CONN.Close()
