@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 Partial Public Class PB_Angsuran
     Inherits System.Windows.Forms.Form
+    Private Simpan_Gagal As Boolean
     ''' <summary>
     ''' Works out this payment's interest and late fee and reads any unpaid shortfall carried from
     ''' earlier payments. Every amount is rounded up to a multiple of My.Settings.Pembulatan, e.g.
@@ -25,6 +26,8 @@ Partial Public Class PB_Angsuran
                 TunggakanLalu = 0
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Sisa = CDbl(txtSisa.Text)
@@ -338,6 +341,7 @@ Partial Public Class PB_Angsuran
             cmdUP_Piutang_B_Head.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR Update PB_Head " & ex.Message, MsgBoxStyle.Critical)
+            Simpan_Gagal = True
         End Try
     End Sub
 
@@ -362,6 +366,8 @@ Partial Public Class PB_Angsuran
             CONN.Close()
         Catch ex As Exception
             CONN.Close()
+            MsgBox("ERROR Insert PB_Kurang " & ex.Message, MsgBoxStyle.Critical)
+            Simpan_Gagal = True
         End Try
     End Sub
 
@@ -395,7 +401,7 @@ Partial Public Class PB_Angsuran
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -413,10 +419,13 @@ Partial Public Class PB_Angsuran
             UPDATE_TBS_Transaksi()
         End If
 
+        Simpan_Gagal = False
         UPDATE_Piutang_B_Head()
+        If Simpan_Gagal Then Exit Sub
         UPDATE_Piutang_B_Kurang()
         ' Called only when Tunggakan is positive. Zero or a negative value skips it.
         If Tunggakan > 0 Then INSERT_Piutang_B_Kurang()
+        If Simpan_Gagal Then Exit Sub
         ' txtSisa must already hold the new outstanding balance, because it becomes the
         ' collateral's Saldo_Kredit.
         Update_TBS_Jaminan()
@@ -512,6 +521,8 @@ Partial Public Class PB_Angsuran
                 ' For Anuitas loans the method stops here, without computing interest or penalty.
                 If txtJenis.Text = "Anuitas" Then
                     MsgBox("No Angsuran " & txtNo_Angsuran.Text & " sudah ada. Lanjutkan pembayaran tanpa bunga dan denda.?", MsgBoxStyle.Critical)
+                    Reader.Close()
+                    CONN.Close()
                     Exit Sub
                 Else
                     Msg = MsgBox("No Angsuran " & txtNo_Angsuran.Text & " sudah ada. Lanjutkan pembayaran tanpa bunga dan denda.?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
@@ -651,6 +662,7 @@ Partial Public Class PB_Angsuran
         ' Cek_Saldo can switch the method back to Cash, so it runs before the amount is put into
         ' words.
         If cboCaraBayar.Text <> "Cash" Then Cek_Saldo()
+        If txtJumlah.Text = "" Then Exit Sub
 
         ' CLng rounds to the nearest whole rupiah, with halves going to even.
         Bilangan = Terbilang(CLng(Convert.ToDecimal(Convert.ToDecimal(txtJumlah.Text)))) & " Rupiah"
@@ -679,7 +691,10 @@ Partial Public Class PB_Angsuran
             End If
         Catch ex As Exception
             Saldo_Lalu = 0
+            MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
+        If Reader IsNot Nothing Then Reader.Close()
+        CONN.Close()
     End Sub
 
     Public Sub Cek_Saldo()
