@@ -96,7 +96,7 @@ Partial Public Class PB_Angsuran_Backup
                 .ExecuteNonQuery()
                 CONN.Close()
 
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -169,12 +169,16 @@ Partial Public Class PB_Angsuran_Backup
                 If Sisa <= 0 Then
                     Msg = MsgBox("Kredit ini sudah lunas. Lanjutkan?", vbYesNo + vbQuestion)
                     ' Answering No leaves the loan fields as they were.
-                    If Msg = vbNo Then Exit Sub
+                    If Msg = vbNo Then
+                        Reader.Close()
+                        CONN.Close()
+                        Exit Sub
+                    End If
                 End If
                 txtNo_Rek2.Text = txtNo_Rek.Text
 
                 txtNama.Text = Reader.Item("Nama_Nasabah")
-                txtAlamat.Text = Reader.Item("Alamat")
+                txtAlamat.Text = Reader.Item("Alamat") & ""
                 txtSuku_Bunga.Text = Reader.Item("Bunga")
                 Suku_Bunga = txtSuku_Bunga.Text
 
@@ -193,8 +197,8 @@ Partial Public Class PB_Angsuran_Backup
                 ' Anuitas is likewise the rounded installment shown on screen.
                 Anuitas = txtAngsuran.Text
                 txtSisa.Text = Format(CDec(Reader.Item("Sisa")), "###,##0")
-                txtTBS_Rek.Text = Reader.Item("TBS_Rek")
-                txtPhone.Text = Reader.Item("Telephone")
+                txtTBS_Rek.Text = Reader.Item("TBS_Rek") & ""
+                txtPhone.Text = Reader.Item("Telephone") & ""
 
                 Dim Telat As Date
 
@@ -230,7 +234,8 @@ Partial Public Class PB_Angsuran_Backup
                 btnBatal.PerformClick()
             End If
         Catch ex As Exception
-
+            MsgBox("Program Error" & vbCrLf & ex.Message, vbExclamation)
+            btnBatal.PerformClick()
         End Try
 
 
