@@ -3,6 +3,8 @@ Imports System.Data.SqlClient
 Partial Public Class PB_Angsuran_Backup
     Inherits Form
 
+    Private Simpan_Gagal As Boolean
+
     ''' <summary>
     ''' Works out this payment's interest and late fee and reads any unpaid shortfall carried from
     ''' earlier payments. Every amount is rounded up to a multiple of My.Settings.Pembulatan, e.g.
@@ -27,6 +29,8 @@ Partial Public Class PB_Angsuran_Backup
                 TunggakanLalu = 0
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Sisa = CDbl(txtSisa.Text)
@@ -340,6 +344,7 @@ Partial Public Class PB_Angsuran_Backup
             cmdPiutang_B_Head.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERROR Update PB_Head " & ex.Message, MsgBoxStyle.Critical)
+            Simpan_Gagal = True
         End Try
     End Sub
 
@@ -364,6 +369,8 @@ Partial Public Class PB_Angsuran_Backup
             CONN.Close()
         Catch ex As Exception
             CONN.Close()
+            MsgBox("ERROR Insert PB_Kurang " & ex.Message, MsgBoxStyle.Critical)
+            Simpan_Gagal = True
         End Try
     End Sub
 
@@ -396,7 +403,7 @@ Partial Public Class PB_Angsuran_Backup
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -410,12 +417,15 @@ Partial Public Class PB_Angsuran_Backup
             INS_NUM_TBS()
             UPDATE_TBS_Transaksi()
         End If
+        Simpan_Gagal = False
         UPDATE_Piutang_B_Head()
+        If Simpan_Gagal Then Exit Sub
         ' This must run before the insert below, or the new shortfall would be marked paid
         ' straight away.
         UPDATE_Piutang_B_Kurang()
         If Tunggakan > 0 Then
             INSERT_Piutang_B_Kurang()
+            If Simpan_Gagal Then Exit Sub
         End If
         Update_TBS_Jaminan()
         MsgBox("Data Tersimpan", MsgBoxStyle.Information)
