@@ -87,6 +87,7 @@ Partial Public Class PB_Angsuran_Backup
             If Reader.Read Then
                 If txtJenis.Text = "Anuitas" Then
                     MsgBox("No Angsuran " & txtNo_Angsuran.Text & " sudah ada. Lanjutkan pembayaran tanpa bunga dan denda.?", vbCritical)
+                    CONN.Close()
                     Exit Sub
                 Else
                     ' Answering yes recalculates with Status_Bunga_Denda off, so the payment is
@@ -214,7 +215,9 @@ Partial Public Class PB_Angsuran_Backup
             End If
         Catch ex As Exception
             Saldo_Lalu = 0
+            MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
+        CONN.Close()
     End Sub
 
     Public Sub Cek_Saldo()
