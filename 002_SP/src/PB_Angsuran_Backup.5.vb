@@ -312,6 +312,7 @@ Partial Public Class PB_Angsuran_Backup
             If cboCaraBayar.Text <> "Cash" Then
                 Cek_Saldo()
             End If
+            If txtJumlah.Text = "" Then Exit Sub
             Bilangan = Terbilang(Convert.ToDecimal(txtJumlah.Text)) & " Rupiah"
             ' Interest and fine are locked once the amount is accepted.
             txtBunga.Enabled = False
@@ -327,7 +328,7 @@ Partial Public Class PB_Angsuran_Backup
         If Ubah_Anuitas = True Then
             Msg = MsgBox("Jumlah Kredit Tidak Sesuai dengan Perhitungan Anuitas. Ubah Kredit dari Menurun Anuitas Menjadi Menurun?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical)
             If Msg = vbNo Then Exit Sub
-            ' If this update fails, only a message is shown. Printing and Simpan still go ahead.
+            ' If this update fails, a message is shown and nothing is printed or saved.
             Try
                 Dim cmd As New SqlCommand
                 With cmd
@@ -338,6 +339,7 @@ Partial Public Class PB_Angsuran_Backup
                 End With
             Catch ex As Exception
                 MsgBox(MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
             End Try
         End If
         ReportType = "Nota Piutang"
@@ -378,6 +380,7 @@ Partial Public Class PB_Angsuran_Backup
                 LOG("Edit", "Kredit", txtNo_Rek.Text, 0, "Pembayaran tidak sesuai,Kredit berubah dari Anuitas menjadi Menurun")
             Catch ex As Exception
                 MsgBox(MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
             End Try
         End If
         Simpan()
