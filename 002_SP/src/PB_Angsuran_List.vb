@@ -8,6 +8,8 @@ Public Class PB_Angsuran_List
     ''' </summary>
     Dim AngsuranBiger As Boolean
     Dim KodeFilter As String = ""
+    Dim HeaderTerhapus As Boolean
+    Dim ParameterGagal As Boolean
 
     Sub SELECT_PB_Header()
         cmdPB_Head = New SqlClient.SqlCommand
@@ -16,8 +18,8 @@ Public Class PB_Angsuran_List
             .CommandType = CommandType.Text
             .CommandText = strSQLPB_Head
             .Parameters.AddWithValue("@Kode", KodeFilter)
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
         Try
             daPB_Head = New SqlClient.SqlDataAdapter(cmdPB_Head)
@@ -113,8 +115,8 @@ Public Class PB_Angsuran_List
                                "Tgl_Bayar Between @Dari AND @Sampai AND " & _
                                "Jurnal_ID<>'Data Lama'"
             End If
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
         Reader = Command.ExecuteReader
         Try
@@ -136,8 +138,8 @@ Public Class PB_Angsuran_List
     End Sub
 
     Sub CEK_Posted()
-        ' For "Auto" rows no journal is read and Posted is not assigned, so the caller sees the
-        ' value left by the previous check.
+        ' For "Auto" rows no journal is read, so Posted stays False as reset here.
+        Posted = False
         If DG.Item(10, DG.CurrentRow.Index).Value = "Auto" Then Exit Sub
         cmdJurnal_Head = New SqlClient.SqlCommand
         With cmdJurnal_Head
@@ -146,12 +148,15 @@ Public Class PB_Angsuran_List
             .Parameters.AddWithValue("@No_Trx", DG.Item(10, DG.CurrentRow.Index).Value)
             Try
                 Reader = cmdJurnal_Head.ExecuteReader
-                ' If no Jurnal_Head row matches, Posted is likewise left unchanged.
+                ' If no Jurnal_Head row matches, Posted likewise stays False.
                 While Reader.Read
                     Posted = Reader.GetBoolean(0)
                 End While
+                Reader.Close()
+                CONN.Close()
             Catch ex As Exception
                 MsgBox("ERROR Read Jurnal_ID " & ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -173,9 +178,12 @@ Public Class PB_Angsuran_List
             Else
                 AngsuranBiger = False
             End If
+            Reader.Close()
+            CONN.Close()
         Catch ex As Exception
-            ' A failed query counts as "no later installment", which lets the delete go ahead.
-            AngsuranBiger = False
+            ' A failed query counts as a later installment, so the delete is refused.
+            AngsuranBiger = True
+            CONN.Close()
         End Try
     End Sub
 
@@ -188,8 +196,11 @@ Public Class PB_Angsuran_List
         End With
         Try
             Command.ExecuteNonQuery()
+            HeaderTerhapus = True
             CONN.Close()
         Catch ex As Exception
+            HeaderTerhapus = False
+            MsgBox("ERROR Delete PIUTANG_B_Header " & ex.Message, MsgBoxStyle.Critical)
             CONN.Close()
         End Try
     End Sub
@@ -255,7 +266,10 @@ Public Class PB_Angsuran_List
         End With
         Try
             Command.ExecuteNonQuery()
+            CONN.Close()
         Catch ex As Exception
+            MsgBox("ERROR Delete TBS_Transaksi " & ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
         End Try
     End Sub
 
@@ -268,7 +282,10 @@ Public Class PB_Angsuran_List
         End With
         Try
             Command.ExecuteNonQuery()
+            CONN.Close()
         Catch ex As Exception
+            MsgBox("ERROR Delete Jurnal_Head " & ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
         End Try
     End Sub
 
@@ -281,7 +298,10 @@ Public Class PB_Angsuran_List
         End With
         Try
             Command.ExecuteNonQuery()
+            CONN.Close()
         Catch ex As Exception
+            MsgBox("ERROR Delete Jurnal_Detail " & ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
         End Try
     End Sub
 
@@ -413,13 +433,14 @@ Public Class PB_Angsuran_List
                             Msg = MsgBox("Apakah anda akan menghapus transaksi penerimaan angsuran No." & DG.Item(0, DG.CurrentRow.Index).Value & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                             ' Once confirmed, the receipt, its savings entry, its journal, its
                             ' shortfall rows and its extension rows are removed one statement at a
-                            ' time, with no shared transaction. Each step catches its own errors,
-                            ' so a failure in one does not stop the rest. Every step reads
+                            ' time, with no shared transaction. Each step catches its own errors;
+                            ' only a failed receipt delete stops the rest. Every step reads
                             ' DG.CurrentRow, so the grid must not be rebound until the log below
                             ' has run.
                             If Msg = vbYes Then
                                 'Delete Piutang_B_Header
                                 DELETE_PB_Header()
+                                If HeaderTerhapus = False Then Exit Sub
                                 'Delete TBS_Transaksi
                                 DELETE_TBS()
                                 'Delete Jurnal
@@ -495,6 +516,7 @@ Public Class PB_Angsuran_List
         Dim ds = New DataSet
         Dim dt = New DataTable
         Dim dr As DataRow
+        ParameterGagal = False
         Try
             cm = New SqlClient.SqlCommand
             With cm
@@ -641,7 +663,11 @@ Public Class PB_Angsuran_List
                     crParameterFieldLocation = crParameterFieldDefinitions.Item("Saldo_Lalu")
                     crParameterValues = crParameterFieldLocation.CurrentValues
                     crParameterDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
-                    crParameterDiscreteValue.Value = dr(15) + dr(7)
+                    If dr.IsNull(15) Then
+                        crParameterDiscreteValue.Value = dr(15)
+                    Else
+                        crParameterDiscreteValue.Value = dr(15) + dr(7)
+                    End If
                     crParameterValues.Add(crParameterDiscreteValue)
                     crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
@@ -650,7 +676,7 @@ Public Class PB_Angsuran_List
                     crParameterDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
                     ' A NULL or empty TBS_ID prints "Cash"; any other value is printed after
                     ' "Tabungan No.Rek".
-                    If dr.IsNull(14) = True Or dr(14) = "" Then
+                    If dr.IsNull(14) = True OrElse dr(14) = "" Then
                         crParameterDiscreteValue.Value = "Cash"
                     Else
                         crParameterDiscreteValue.Value = "Tabungan No.Rek " & dr(14) & ""
@@ -696,6 +722,7 @@ Public Class PB_Angsuran_List
 
         Catch ex As Exception
             MsgBox("ERROR GETING PARAMETER " & ex.Message, MsgBoxStyle.Critical)
+            ParameterGagal = True
 
         End Try
 
@@ -717,6 +744,7 @@ Public Class PB_Angsuran_List
         cryRpt.Close()
         cryRpt.Load(Application.StartupPath & "\" & "Report\rptPB_Nota_Piutang.rpt")
         GET_PARAMETER()
+        If ParameterGagal = True Then Exit Sub
         CrDBLogin()
         CR.ReportSource = cryRpt
         ' Prints one copy, uncollated. The CR viewer stays hidden and only holds the report
