@@ -29,7 +29,7 @@ Public Class PB_Angsuran_Per_Nasabah
                 MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
             End If
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -364,8 +364,8 @@ Public Class PB_Angsuran_Per_Nasabah
     End Sub
     Private Sub txtJumlahBaris_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJumlahBaris.TextChanged
         If txtJumlahBaris.Text = "" OrElse txtJumlahBaris.Text = 0 Then
-            ' An empty or zero count falls back to CALDATRO_Baris, while the form loads with PB_Baris.
-            txtJumlahBaris.Text = My.Settings.CALDATRO_Baris
+            ' An empty or zero count falls back to PB_Baris, the same setting the form loads with.
+            txtJumlahBaris.Text = My.Settings.PB_Baris
         End If
     End Sub
     Private Sub btnPrintPassbook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPassbook.Click
