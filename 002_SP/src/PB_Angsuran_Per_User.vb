@@ -27,7 +27,7 @@ Public Class PB_Angsuran_Per_User
                 End If
                 CONN.Close()
 
-            Catch ex As DataException
+            Catch ex As Exception
 
                 MessageBox.Show(ex.Message)
                 CONN.Close()
