@@ -57,12 +57,18 @@ Public Class PB_Kelompok
         If Msg = vbCancel Then Exit Sub
 
         Dim CMD As New SqlCommand
-        With CMD
-            .Connection = CONN.Open
-            .CommandText = "DELETE FROM Piutang_B_Kelompok WHERE Kelompok=@Kelompok"
-            .Parameters.AddWithValue("@Kelompok", txtKelompok.Text)
-            .ExecuteNonQuery()
-        End With
+        Try
+            With CMD
+                .Connection = CONN.Open
+                .CommandText = "DELETE FROM Piutang_B_Kelompok WHERE Kelompok=@Kelompok"
+                .Parameters.AddWithValue("@Kelompok", txtKelompok.Text)
+                .ExecuteNonQuery()
+            End With
+        Catch ex As Exception
+            MsgBox("Program error" & ex.Message)
+            CONN.Close()
+            Exit Sub
+        End Try
         ' Logged only if the delete did not throw, even when no row matched.
         LOG("Delete", "Kelompok Kredit", txtKelompok.Text, 0, "")
 
