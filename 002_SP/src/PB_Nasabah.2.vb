@@ -60,6 +60,7 @@ Partial Class PB_Nasabah
             txtNo_Rek.Text = NewNo
             CONN.Close()
         Catch ex As Exception
+            CONN.Close()
             txtNo_Rek.Select()
         End Try
     End Sub
@@ -70,16 +71,20 @@ Partial Class PB_Nasabah
     Public Sub INS_NUM()
         Dim cmd As New SqlCommand
 
-        With cmd
-            .Connection = CONN.Open
-            .CommandText = "Insert Into PIUTANG_B_Nasabah " & _
-                           "(No_Rek,Kas_ID) VALUES" & _
-                           "(@No_Rek,@Kas_ID)"
-            .Parameters.Clear()
-            .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
-            .Parameters.AddWithValue("@Kas_ID", My.Settings.DefaultKas)
-            .ExecuteNonQuery()
-        End With
+        Try
+            With cmd
+                .Connection = CONN.Open
+                .CommandText = "Insert Into PIUTANG_B_Nasabah " & _
+                               "(No_Rek,Kas_ID) VALUES" & _
+                               "(@No_Rek,@Kas_ID)"
+                .Parameters.Clear()
+                .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
+                .Parameters.AddWithValue("@Kas_ID", My.Settings.DefaultKas)
+                .ExecuteNonQuery()
+            End With
+        Finally
+            CONN.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -143,8 +148,11 @@ Partial Class PB_Nasabah
             Else
                 MsgBox("Nasabah tidak ditemukan. Masukkan kembali ID Nasabah, atau tekan F5 untuk mencari.", MsgBoxStyle.Exclamation)
             End If
-        Catch
+            Reader.Close()
             CONN.Close()
+        Catch ex As Exception
+            CONN.Close()
+            MsgBox("Error " + ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -170,6 +178,7 @@ Partial Class PB_Nasabah
             End With
 
         Catch ex As Exception
+            CONN.Close()
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name + " " + ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
