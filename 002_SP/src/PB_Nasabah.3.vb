@@ -231,7 +231,7 @@ Partial Public Class PB_Nasabah
         txtBunga.Enabled = True
         txtRealisasi.Enabled = True
         txtJW.Enabled = True
-        txtPinjaman.Enabled = True
+        If Status = "New" Or Not (Chk_Lama.Checked = True And My.Settings.Data_Awal = "Locked") Then txtPinjaman.Enabled = True
         txtAdm.Enabled = True
         txtMaterai.Enabled = True
         txtTab_Wajib.Enabled = True
