@@ -415,6 +415,7 @@ Partial Public Class PB_Nasabah
         If Autorizhed = False Then
             Otorisasi()
         Else
+            Autorizhed = False
             Try
                 ' Once Posted is set, saving is refused whatever the approval state.
                 If Posted = False Then
