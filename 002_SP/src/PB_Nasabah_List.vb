@@ -16,6 +16,10 @@ Public Class PB_Nasabah_List
     ''' row.
     ''' </summary>
     Dim TRX, TB As Boolean
+    ''' <summary>
+    ''' Set by DELETE_PB_Nasabah: True only when the account row delete ran without error.
+    ''' </summary>
+    Dim Terhapus As Boolean
     Public Sub SELECT_NASABAH()
         Try
             cmdPiutang_Nasabah = New SqlClient.SqlCommand
@@ -336,10 +340,11 @@ Public Class PB_Nasabah_List
                 End With
                 Try
                     Reader = cmdJurnal_Head.ExecuteReader
-                    ' If no Jurnal_Head row matches, nothing is assigned and Posted keeps whatever
-                    ' value it held before.
+                    ' If no Jurnal_Head row matches, or Posted is null, the row counts as not
+                    ' posted.
+                    Posted = False
                     While Reader.Read
-                        Posted = Reader.GetBoolean(0)
+                        Posted = Not Reader.IsDBNull(0) AndAlso Reader.GetBoolean(0)
                     End While
                     CONN.Close()
                 Catch ex As Exception
@@ -364,10 +369,13 @@ Public Class PB_Nasabah_List
             .CommandText = "DELETE FROM PIUTANG_B_Nasabah Where No_Rek=@No_Rek"
             .Parameters.AddWithValue("@No_Rek", DG.Item(0, DG.CurrentRow.Index).Value)
         End With
+        Terhapus = False
         Try
             sqlComm.ExecuteNonQuery()
+            Terhapus = True
             CONN.Close()
         Catch ex As Exception
+            MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
             CONN.Close()
         End Try
     End Sub
@@ -381,9 +389,15 @@ Public Class PB_Nasabah_List
             ' One parameter serves both statements, so head and detail are removed for the same
             ' No_Trx.
             .CommandText = "DELETE FROM Jurnal_Head Where No_Trx=@No_Trx"
-            .ExecuteNonQuery()
-            .CommandText = "DELETE FROM Jurnal_Detail Where No_Trx=@No_Trx"
-            .ExecuteNonQuery()
+            Try
+                .ExecuteNonQuery()
+                .CommandText = "DELETE FROM Jurnal_Detail Where No_Trx=@No_Trx"
+                .ExecuteNonQuery()
+                CONN.Close()
+            Catch ex As Exception
+                MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
+            End Try
         End With
     End Sub
     ''' <summary>
@@ -546,6 +560,8 @@ Public Class PB_Nasabah_List
             ' cboCari text is inserted as a column name, so every item added in Load must be a
             ' column of the view.
             strSQLPiutang_Nasabah = "SELECT * FROM PIUTANG_B_Nasabah_Q Where " & cboCari.Text & " Like '%" & Replace(txtCari.Text, "'", "''") & "%' And Status =0"
+        ElseIf Status_Form = "Penyesuaian" Then
+            strSQLPiutang_Nasabah = "SELECT * FROM PIUTANG_B_Nasabah_Q Where " & cboCari.Text & " Like '%" & Replace(txtCari.Text, "'", "''") & "%' And Data_Lama=1"
         Else
             If chkLunas.CheckState = CheckState.Checked Then
                 ' With chkLunas checked, the search covers paid-off accounts too. Unchecked, it
@@ -599,6 +615,7 @@ Public Class PB_Nasabah_List
                                 ' No_Rek and Pinjaman below are read from it before the refresh
                                 ' reloads the list.
                                 DELETE_PB_Nasabah()
+                                If Not Terhapus Then Exit Sub
                                 ' "Auto" rows have no journal of their own, so nothing is removed
                                 ' from the journal tables.
                                 If DG.Item(15, DG.CurrentRow.Index).Value <> "Auto" Then
