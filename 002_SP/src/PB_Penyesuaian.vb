@@ -84,7 +84,7 @@ Public Class PB_Penyesuaian
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch myException As DataException
+            Catch myException As Exception
                 MessageBox.Show(myException.Message)
                 CONN.Close()
             End Try
@@ -98,8 +98,8 @@ Public Class PB_Penyesuaian
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
         End With
 
-        ' Any exception here is swallowed with no message. The fields keep their previous values,
-        ' and txtNama stays empty for a new lookup.
+        ' Any exception here is shown and txtNama is cleared, so the grid is not loaded for
+        ' this lookup.
         Try
             Reader = Cmd_Cek_Nasabah.ExecuteReader()
             If Reader.Read Then
@@ -120,10 +120,12 @@ Public Class PB_Penyesuaian
                 txtNo_Angsuran.Select()
                 btnBatal.Enabled = True
             Else
+                txtNama.Text = ""
                 MsgBox("Nasabah Tidak Ditemukan. Masukkan kembali No. Nasabah atau tekan F5 untuk mencari.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            txtNama.Text = ""
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         End Try
         CONN.Close()
     End Sub
@@ -280,8 +282,7 @@ Public Class PB_Penyesuaian
             .Parameters.AddWithValue("@Keterangan", "Data Lama")
 
             ' Updates the row reserved by INS_NUM. If that row is gone, nothing matches and
-            ' nothing is stored. Errors are swallowed, so the only sign of failure is the missing
-            ' confirmation.
+            ' nothing is stored. Errors are shown in a message box.
             .CommandText = "UPDATE PIUTANG_B_Header " & _
                            "SET No_Trx=@No_Trx," & _
                                "No_Rek=@No_Rek," & _
@@ -303,6 +304,7 @@ Public Class PB_Penyesuaian
             cmdUPDATE_Piutang_B_Head.ExecuteNonQuery()
             MsgBox("Data Tersimpan.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         End Try
         CONN.Close()
 
@@ -316,7 +318,7 @@ Public Class PB_Penyesuaian
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch myException As DataException
+            Catch myException As Exception
                 MessageBox.Show(myException.Message)
                 CONN.Close()
             End Try
@@ -646,11 +648,12 @@ Public Class PB_Penyesuaian
     End Sub
 
     ''' <summary>
-    ''' Every date change deletes the reserved row and reserves a fresh number. The date is locked
-    ''' on Enter so this does not fire during entry.
+    ''' While Status is "New", every date change deletes the reserved row and reserves a fresh
+    ''' number. The date is locked on Enter so this does not fire during entry.
     ''' </summary>
     Private Sub dtTanggal_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtTanggal.ValueChanged
 
+        If Status <> "New" Then Exit Sub
         If txtNo_Trx.Text <> "" Then DELETE_Piutang_B_Head()
         GET_NUM()
         INS_NUM()
