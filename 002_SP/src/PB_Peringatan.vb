@@ -29,11 +29,15 @@ Public Class PB_Peringatan
                     txtDenda.Text = Format(CDec(Reader.Item("Denda")), "###,##0")
                     btnPrint.Focus()
                 Else
+                    txtNama.Text = ""
+                    txtPokok.Text = Format(0D, "###,##0")
+                    txtBunga.Text = Format(0D, "###,##0")
+                    txtDenda.Text = Format(0D, "###,##0")
                     MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
                 End If
                 ' The connection is closed on both the found and not-found paths.
                 CONN.Close()
-            Catch myerror As DataException
+            Catch myerror As Exception
                 MessageBox.Show(myerror.Message)
                 CONN.Close()
             End Try
@@ -57,7 +61,7 @@ Public Class PB_Peringatan
                 End If
                 btnPrint.Focus()
                 CONN.Close()
-            Catch myerror As DataException
+            Catch myerror As Exception
                 MessageBox.Show(myerror.Message)
                 CONN.Close()
             End Try
@@ -130,7 +134,7 @@ Public Class PB_Peringatan
             ' Assigning 0 raises TextChanged again, which then reads "0" and carries on.
             txtPokok.Text = 0
         End If
-        Pokok = txtPokok.Text
+        Double.TryParse(txtPokok.Text, Pokok)
         ' Kurang is never assigned in this class, so it stays 0 here and the total covers only the
         ' first three amounts.
         Jumlah = Pokok + Bunga + Denda + Kurang
@@ -147,7 +151,7 @@ Public Class PB_Peringatan
         If txtBunga.Text = "" Then
             txtBunga.Text = 0
         End If
-        Bunga = txtBunga.Text
+        Double.TryParse(txtBunga.Text, Bunga)
         Jumlah = Pokok + Bunga + Denda + Kurang
         txtJumlah.Text = Format(CDec(Jumlah), "###,##0")
     End Sub
@@ -162,7 +166,7 @@ Public Class PB_Peringatan
         If txtDenda.Text = "" Then
             txtDenda.Text = 0
         End If
-        Denda = txtDenda.Text
+        Double.TryParse(txtDenda.Text, Denda)
         Jumlah = Pokok + Bunga + Denda + Kurang
         txtJumlah.Text = Format(CDec(Jumlah), "###,##0")
     End Sub
