@@ -22,6 +22,7 @@ Public Class PB_Perpanjang
     ''' months.
     ''' </summary>
     Dim Jenis As String
+    Dim Perpanjang_Tersimpan As Boolean
 
     Sub FIRST_LOAD()
         GET_NUM()
@@ -112,7 +113,7 @@ Public Class PB_Perpanjang
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -128,24 +129,26 @@ Public Class PB_Perpanjang
             Try
                 Reader = cmd.ExecuteReader
                 If Reader.Read Then
-                    txtNo_Identitas.Text = Reader("No_Identitas")
-                    txtNama.Text = Reader("Nama_Nasabah")
-                    txtAlamat.Text = Reader("Alamat")
-                    txtKota.Text = Reader("Kota")
-                    txtPekerjaan.Text = Reader("Pekerjaan")
-                    txtPhone.Text = Reader("Telephone")
-                    txtTempat_L.Text = Reader("TempatLahir")
-                    txtTanggal_L.Text = Reader("TanggalLahir")
-                    txtAgama.Text = Reader("Agama")
-                    txtSex.Text = Reader("Sex")
+                    txtNo_Identitas.Text = Reader("No_Identitas") & ""
+                    txtNama.Text = Reader("Nama_Nasabah") & ""
+                    txtAlamat.Text = Reader("Alamat") & ""
+                    txtKota.Text = Reader("Kota") & ""
+                    txtPekerjaan.Text = Reader("Pekerjaan") & ""
+                    txtPhone.Text = Reader("Telephone") & ""
+                    txtTempat_L.Text = Reader("TempatLahir") & ""
+                    txtTanggal_L.Text = Reader("TanggalLahir") & ""
+                    txtAgama.Text = Reader("Agama") & ""
+                    txtSex.Text = Reader("Sex") & ""
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
         ' This resets the unpaid-arrears option for a new account. CheckedChanged fires only if
         ' the box was ticked.
         chkTunggakan.Checked = False
         GET_NO_Angsuran()
+        CONN.Close()
     End Sub
 
     Sub CEK_Rekening()
@@ -274,7 +277,7 @@ Public Class PB_Perpanjang
         txtPekerjaan.Text = ""
         txtPhone.Text = ""
         txtTempat_L.Text = ""
-        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
         txtAgama.Text = ""
         txtSex.Text = ""
         txtBunga.Text = ""
@@ -368,7 +371,7 @@ Public Class PB_Perpanjang
                 .Parameters.AddWithValue("@Tgl_Trx", dtTanggal.Value.Date)
                 .Parameters.AddWithValue("@JW", Convert.ToDecimal(txtJW.Text))
                 .Parameters.AddWithValue("@Saldo_Lalu", Convert.ToDecimal(txtSisa.Text))
-                .Parameters.AddWithValue("@Administrasi", Convert.ToDecimal(txtAdm.Text))
+                .Parameters.AddWithValue("@Administrasi", If(txtAdm.Text = "", 0D, Convert.ToDecimal(txtAdm.Text)))
                 .Parameters.AddWithValue("@Tagihan", Convert.ToDecimal(txtTagihan.Text))
                 .Parameters.AddWithValue("@Cash", Convert.ToDecimal(txtCash.Text))
                 .Parameters.AddWithValue("@Piutang", Convert.ToDecimal(txtPiutang.Text))
@@ -384,8 +387,10 @@ Public Class PB_Perpanjang
                 ' Piutang_B_Perpanjang.
                 .CommandText = "INSERT INTO Piutang_B_Perpanjang VALUES(@No_Trx,@No_Rek,@Tgl_Trx,@JW,@Saldo_Lalu,@Administrasi,@Tagihan,@Cash,@Piutang,@Saldo,@PB_Head,@Jurnal_ID,@User_ID,@T_Bunga,@T_Denda,@T_Lalu,@Kas_ID)"
                 .ExecuteNonQuery()
+                Perpanjang_Tersimpan = True
             End With
         Catch ex As Exception
+            Perpanjang_Tersimpan = False
             MsgBox("ERROR INSERT Perpanjangan " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -414,7 +419,7 @@ Public Class PB_Perpanjang
                 ' Arrears interest and the earlier shortfall are booked together as interest.
                 .Parameters.AddWithValue("@Bunga", Convert.ToDecimal(txtTunggakanBunga.Text) + Convert.ToDecimal(txtTunggakanLalu.Text))
                 ' The admin fee is booked together with the fine.
-                .Parameters.AddWithValue("@Denda", Convert.ToDecimal(txtTunggakanDenda.Text) + Convert.ToDecimal(txtAdm.Text))
+                .Parameters.AddWithValue("@Denda", Convert.ToDecimal(txtTunggakanDenda.Text) + If(txtAdm.Text = "", 0D, Convert.ToDecimal(txtAdm.Text)))
                 .Parameters.AddWithValue("@Jumlah", Convert.ToDecimal(txtCash.Text))
                 .Parameters.AddWithValue("@Jurnal_ID", "Auto")
                 .Parameters.AddWithValue("@Keterangan", ("Perpanjangan " & Jumlah_Angsuran & " X Angsuran"))
@@ -719,6 +724,7 @@ Public Class PB_Perpanjang
         End If
 
         INSERT_Perpanjang()
+        If Not Perpanjang_Tersimpan Then Exit Sub
         INSERT_PB_Header()
         LOG("Insert", "Perpanjangan Kredit", txtNo_Trx.Text, txtPiutang.Text, txtNo_Rek.Text & "Tambah JW:" & txtJW2.Text)
         CLEAR_Text()
@@ -805,19 +811,19 @@ Public Class PB_Perpanjang
         If txtTunggakanBunga.Text = "" Then
             T = 0
         Else
-            T = CDbl(txtTunggakanBunga.Text)
+            Double.TryParse(txtTunggakanBunga.Text, T)
         End If
 
         If txtTunggakanDenda.Text = "" Then
             D = 0
         Else
-            D = CDbl(txtTunggakanDenda.Text)
+            Double.TryParse(txtTunggakanDenda.Text, D)
         End If
 
         If txtTunggakanLalu.Text = "" Then
             L = 0
         Else
-            L = CDbl(txtTunggakanLalu.Text)
+            Double.TryParse(txtTunggakanLalu.Text, L)
         End If
 
         All = T + D + L
@@ -825,6 +831,7 @@ Public Class PB_Perpanjang
         ' any admin fee already added.
         txtTunggakanTotal.Text = Format(CDec(All), "###,##0")
         txtTagihan.Text = Format(CDec(All), "###,##0")
+        btnSimpan.Enabled = False
         ' A log entry is written on every call, including calls caused by code setting the arrears
         ' boxes.
         LOG("Edit", "Perpanjangan Kredit", txtNo_Rek.Text, 0, "Tunggakan sebelumnya dirubah")
