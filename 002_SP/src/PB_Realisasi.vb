@@ -6,9 +6,9 @@ Public Class PB_Realisasi
         Me.BackColor = My.Settings.FormColour
         Tahun = CInt(Format(Date.Today, "yyyy"))
         Bulan = CInt(Format(Date.Today, "MM"))
-        ' Sets the start to the first day of the current month. For month 3 the text is "3/1/"
-        ' followed by the year, read as month first.
-        dtDari.Value = CStr(Bulan & "/1/" & Tahun & "")
+        ' Sets the start to the first day of the current month, built from the year, month and
+        ' day directly.
+        dtDari.Value = New Date(Tahun, Bulan, 1)
         dtSampai.Value = Date.Today
         ' Callers set Status_Form before showing the form, or the designer title is replaced with
         ' an empty one.
