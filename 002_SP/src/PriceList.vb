@@ -82,8 +82,9 @@ Public Class PriceList
 
 
         Catch ex As Exception
+            MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
-        ' Reached even after an error, since the Catch above is empty.
+        ' Reached even after an error, since the Catch above does not rethrow.
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -102,12 +103,25 @@ Public Class PriceList
     Private Sub txtFilter_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFilter.TextChanged
         ' Doubling single quotes keeps the typed text inside the filter literal, so XL'S becomes
         ' XL''S.
-        Dim strSearch As String = txtFilter.Text.Replace("'", "''")
+        Dim strSearch As String = EscapeLikeValue(txtFilter.Text).Replace("'", "''")
         ' A row stays visible when any one of Kode, Operator or Nominal contains the text.
         FilterSearch = "Kode like '%" & strSearch & "%' OR Operator like '%" & strSearch & "%' OR Nominal like '%" & strSearch & "%'"
         ' Filter is set to empty on Shown, so only the search expression applies here.
         DV = New DataView(dtMoPulPriceList, Filter & FilterSearch, "Kode ASC,Operator ASC,Harga ASC", DataViewRowState.CurrentRows) : PopulateDG()
     End Sub
+
+    Private Function EscapeLikeValue(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In value
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
 
     Private Sub DG_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG.CellDoubleClick
         If DG.CurrentRow Is Nothing Then Exit Sub
