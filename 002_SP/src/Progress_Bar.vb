@@ -30,9 +30,13 @@ Public Class Progress_Bar
     End Sub
 
     Private Sub TBJ_Bunga_Progress_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Clicks stay blocked until OK_Button becomes visible, so the caller must show it when
-        ' work ends.
+        ' Clicks stay blocked until OK_Button becomes visible or the form is closed or disposed,
+        ' so the caller must show it when work ends.
         Application.AddMessageFilter(Me)
+    End Sub
+
+    Private Sub Progress_Bar_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed, MyBase.Disposed
+        Application.RemoveMessageFilter(Me)
     End Sub
 
     Private Sub OK_Button_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.VisibleChanged
