@@ -46,8 +46,8 @@ Public Class QueryRunner
 
     Private Sub ShowData()
         Try
-            ' Removes the rows from the previous run before "DGResult" is filled again.
-            dsRun.Clear()
+            ' Removes the table from the previous run, rows and columns, before "DGResult" is filled again.
+            dsRun.Reset()
             DG.DataSource = dsRun.DefaultViewManager
             DG.Refresh()
 
