@@ -312,7 +312,7 @@ Public Class Report_Adm
             Case "Lain-Lain"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\Adm\PB\Lain-Lain.rpt")
-                cryRpt.RecordSelectionFormula = "{Administrasi_Kredit.No_Reg} = " + FormulaString(PB_Nasabah.txtNo_Rek.Text)
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.No_Rek} = " + FormulaString(PB_Nasabah.txtNo_Rek.Text)
                 GET_PARAMETER()
                 Call CrDBLogin()
                 CR.ReportSource = cryRpt
@@ -472,7 +472,7 @@ Public Class Report_Adm
                 cryRpt.SetDatabaseLogon(My.Settings.UserID, My.Settings.Password)
 
             Catch ex As Exception
-                MsgBox("Set Manualy User ID = " & My.Settings.UserID & ", Password = " & My.Settings.Password & "", MsgBoxStyle.Exclamation)
+                MsgBox("Set Manualy User ID = " & My.Settings.UserID & "", MsgBoxStyle.Exclamation)
             End Try
         End If
 
@@ -493,5 +493,6 @@ Public Class Report_Adm
 
         app.StartInfo = info
         app.Start()
+        app.Dispose()
     End Sub
 End Class
