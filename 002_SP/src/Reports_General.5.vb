@@ -15,6 +15,7 @@ Partial Public Class Reports_General
         ps.WindowStyle = ProcessWindowStyle.Normal
         tempProcess.StartInfo = ps
         tempProcess.Start()
+        tempProcess.Dispose()
     End Sub
 
     Private Sub btnPrint_Click_1(sender As Object, e As EventArgs) Handles btnPrint.Click
