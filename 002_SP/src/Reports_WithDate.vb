@@ -59,6 +59,10 @@ Public Class Reports_WithDate
         crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
     End Sub
 
+    Private Function CrDateTime(ByVal d As Date) As String
+        Return "DateTime(" & d.ToString("yyyy, M, d", System.Globalization.CultureInfo.InvariantCulture) & ", 0, 0, 0)"
+    End Function
+
     Public Sub GET_System()
         cmdSystem = New SqlClient.SqlCommand
         With cmdSystem
@@ -128,7 +132,7 @@ Public Class Reports_WithDate
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Nasabah_JT.rpt")
                 ' Dari is not used here. The filter keeps every record due on or before Sampai
                 ' that still has a remaining balance above zero.
-                cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.JT} <= #" & dtSampai.Value.Date() & "#" & _
+                cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.JT} <= " & CrDateTime(dtSampai.Value.Date()) & _
                             " AND " & _
                             "{TBJ_Nasabah_Q.Sisa}>0"
                 ' Parameters and logon are set before ReportSource is assigned, so the viewer gets
@@ -141,7 +145,7 @@ Public Class Reports_WithDate
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptAnggota_Simpanan.rpt")
                 ' IN ... TO includes both end dates.
-                cryRpt.RecordSelectionFormula = "{Anggota_Simpanan.TglTrx} IN #" & dtDari.Value.Date & "# TO #" & dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{Anggota_Simpanan.TglTrx} IN " & CrDateTime(dtDari.Value.Date) & " TO " & CrDateTime(dtSampai.Value.Date)
                 Call GET_PARAMETER()
                 Call GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -149,7 +153,7 @@ Public Class Reports_WithDate
             Case "TBJ Penerimaan"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Penerimaan_List.rpt")
-                cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.Tgl_Simpan} IN #" & dtDari.Value.Date & "# TO #" & dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.Tgl_Simpan} IN " & CrDateTime(dtDari.Value.Date) & " TO " & CrDateTime(dtSampai.Value.Date)
                 Call GET_PARAMETER()
                 Call GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -157,7 +161,7 @@ Public Class Reports_WithDate
             Case "TBJ Penarikan"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Penarikan_List.rpt")
-                cryRpt.RecordSelectionFormula = "{TBJ_Transaksi.Tgl_Trx} IN #" & dtDari.Value.Date & "# TO #" & dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{TBJ_Transaksi.Tgl_Trx} IN " & CrDateTime(dtDari.Value.Date) & " TO " & CrDateTime(dtSampai.Value.Date)
                 Call GET_PARAMETER()
                 Call GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -168,7 +172,7 @@ Public Class Reports_WithDate
             Try
                 cryRpt.SetDatabaseLogon(My.Settings.UserID, My.Settings.Password)
             Catch ex As Exception
-                MsgBox("Set Manualy User ID = " & My.Settings.UserID & ", Password = " & My.Settings.Password & "", MsgBoxStyle.Exclamation)
+                MsgBox("Set Manualy User ID = " & My.Settings.UserID & "", MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
@@ -188,5 +192,6 @@ Public Class Reports_WithDate
         ps.WindowStyle = ProcessWindowStyle.Normal
         tempProcess.StartInfo = ps
         tempProcess.Start()
+        tempProcess.Dispose()
     End Sub
 End Class

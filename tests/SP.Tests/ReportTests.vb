@@ -207,7 +207,7 @@ Public Class ReportTests
             Forms.Reports_WithDate.dtSampai.Value = #5/31/2026#
             Dim t = WithDateViewer()
             Assert.Contains("rptTBJ_Nasabah_JT.rpt", t)
-            Assert.Contains("{TBJ_Nasabah_Q.JT} <= #" & D(#5/31/2026#) & "# AND {TBJ_Nasabah_Q.Sisa}>0", t)
+            Assert.Contains("{TBJ_Nasabah_Q.JT} <= DateTime(2026, 5, 31, 0, 0, 0) AND {TBJ_Nasabah_Q.Sisa}>0", t)
         End Using
     End Sub
 
@@ -222,7 +222,7 @@ Public Class ReportTests
             Forms.Menu_Laporan.SimpananAnggotaToolStripMenuItem.PerformClick()
             Dim t = WithDateViewer()
             Assert.Contains("rptAnggota_Simpanan.rpt", t)
-            Assert.Contains("{Anggota_Simpanan.TglTrx} IN #" & D(SP.Fungsi.GetFirstDayOfMonth(Today)), t)
+            Assert.Contains("{Anggota_Simpanan.TglTrx} IN DateTime(" & Today.Year & ", " & Today.Month & ", 1, 0, 0, 0)", t)
         End Using
     End Sub
 
