@@ -45,7 +45,7 @@ Partial Class SandiDalsatroAdd
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.Location = New System.Drawing.Point(5, -15)
+        Me.Label5.Location = New System.Drawing.Point(23, 37)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(77, 17)
         Me.Label5.TabIndex = 132
@@ -64,7 +64,7 @@ Partial Class SandiDalsatroAdd
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.Location = New System.Drawing.Point(23, 37)
+        Me.Label2.Location = New System.Drawing.Point(23, 68)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(43, 17)
         Me.Label2.TabIndex = 130
