@@ -1,7 +1,9 @@
 Imports System.Data.SqlClient
 Public Class SandiDalsatroAdd
+    Private akunSaved As Boolean
     Public Sub UPDATE_Akun()
         cmdAkun = New SqlCommand
+        akunSaved = False
         Try
             With cmdAkun
                 .Connection = CONN.Open
@@ -13,15 +15,17 @@ Public Class SandiDalsatroAdd
                 ' two columns, code first, then name.
                 .CommandText = "INSERT INTO Sandi_Dalsatro VALUES (@KodeAkun,@Nama)"
                 .ExecuteNonQuery()
+                akunSaved = True
             End With
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' UPDATE_Akun reports its own errors and returns nothing, so the refresh and close below
-        ' run whether or not the row was inserted.
+        ' UPDATE_Akun reports its own errors and returns nothing; the refresh and close below
+        ' run only when the row was inserted.
         UPDATE_Akun()
+        If Not akunSaved Then Exit Sub
         With SandiDalsatro
             .Get_Akun()
             .Get_Dalsatro()
