@@ -263,7 +263,7 @@ Partial Class Server
         '
         Me.txtConnString.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtConnString.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
+        Me.txtConnString.CharacterCasing = System.Windows.Forms.CharacterCasing.Normal
         Me.txtConnString.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtConnString.Location = New System.Drawing.Point(101, 215)
         Me.txtConnString.Multiline = True
