@@ -18,13 +18,12 @@ Public Class Server
 		Dim Strkoneksi As String
 		Dim sqlkoneksi As SqlConnection
 
-		' A non-empty manual connection string overrides every other field. The box forces lower
-		' case, so the pasted string arrives lower-cased.
+		' A non-empty manual connection string overrides every other field.
 		If Not txtConnString.Text = "" Then
 			Strkoneksi = txtConnString.Text
 		Else
 			If chkOnline.Checked = True Then
-				If My.Settings.Authentication = "SQL Server Authentication" Then
+				If cmbAuthentication.Text = "SQL Server Authentication" Then
 					' Online mode uses the "server,port" form with the TCP/IP library, e.g. server
 					' db1 and port 1433 give "Data Source=db1,1433".
 					Strkoneksi = "Data Source=" + cmbServer.Text + "," + txtPort.Text + ";Network library=DBMSSOCN;Initial Catalog=" & cboDBName.Text & ";" + "User ID=" + txtUserID.Text + ";Password=" + txtPassword.Text + ";"
@@ -216,7 +215,11 @@ Public Class Server
 	Private Sub cboDBName_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDBName.DropDown
 		' Clearing first keeps repeated drop-downs from duplicating names.
 		cboDBName.Items.Clear()
-		GetDatabaseNames()
+		Try
+			GetDatabaseNames()
+		Catch ex As Exception
+			MsgBox(ex.Message)
+		End Try
 	End Sub
 
 	Private Sub btnAttach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAttach.Click
