@@ -15,11 +15,12 @@ Public Class ServerDate
                     .CommandText = "Select GetDate()"
                 End With
                 SDate = MCom.ExecuteScalar
-                MDI_Parent.lblServerTime.Text = Format(SDate, "dd-MM-yyyy hh:mm:ss")
+                MDI_Parent.lblServerTime.Text = Format(SDate, "dd-MM-yyyy HH:mm:ss")
 
                 ' Skipped on failure, so the next tick queries again.
                 IsFirstTime = False
             Catch ex As Exception
+                tmrLocalTimer.Enabled = False
                 MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
 
             End Try
@@ -28,7 +29,7 @@ Public Class ServerDate
         End If
 
         tmrLocalTimer.Enabled = True
-        MDI_Parent.lblServerTime.Text = Format(SDate, "dd-MM-yyyy hh:mm:ss")
+        MDI_Parent.lblServerTime.Text = Format(SDate, "dd-MM-yyyy HH:mm:ss")
     End Sub
 
     Sub GetServerDateTime()
