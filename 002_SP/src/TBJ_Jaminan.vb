@@ -88,17 +88,20 @@ Public Class TBJ_Jaminan
 #Region "Save"
 
     Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSimpan.Click
-        '' CEK SALDO TABUNGAN DENGAN KREDIT
-        If Convert.ToDecimal(txtSaldo_Tab.Text) < Convert.ToDecimal(txtSisa_Kredit.Text) Then
-            MsgBox("Saldo Deposito Lebih Kecil Dari Sisa Kredit. Tidak dapat dilanjutkan", MsgBoxStyle.Critical)
-            Exit Sub
-        End If
-        'SAVE
-
+        Dim TRX As SqlTransaction = Nothing
         Try
+            '' CEK SALDO TABUNGAN DENGAN KREDIT
+            If Convert.ToDecimal(txtSaldo_Tab.Text) < Convert.ToDecimal(txtSisa_Kredit.Text) Then
+                MsgBox("Saldo Deposito Lebih Kecil Dari Sisa Kredit. Tidak dapat dilanjutkan", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
+            'SAVE
+
             Dim CMD As New SqlCommand
             With CMD
                 .Connection = CONN.Open
+                TRX = .Connection.BeginTransaction()
+                .Transaction = TRX
                 ' The delete first makes saving replace any earlier pledge on this deposit, so
                 ' each deposit keeps at most one row.
                 .CommandText = "DELETE FROM TBJ_Jaminan WHERE No_Rek_Tab=@No_Rek_Tab"
@@ -112,10 +115,12 @@ Public Class TBJ_Jaminan
                 ' have changed after the lookup.
                 .Parameters.AddWithValue("@Sisa", Convert.ToDecimal(txtSisa_Kredit.Text))
                 .ExecuteNonQuery()
+                TRX.Commit()
             End With
             LOG("Insert", "Deposito Sebagai Jaminan", "Deposito:" & txtNo_Rek_Tab.Text & " Kredit:" & txtNo_Rek_Kredit.Text & "", 0, "")
             MsgBox("Sukses", MsgBoxStyle.Information)
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
             MsgBox(Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
