@@ -208,7 +208,7 @@ Public Class TBJ_Nasabah_List
     ''' <summary>
     ''' If column 17 is 0, the "Auto" value in column 9 means not posted. Any other column 9 value
     ''' is looked up as a No_Trx in Jurnal_Head. If column 17 is nonzero, the Data_Awal setting
-    ''' decides. When Jurnal_Head has no row, Posted keeps whatever value it held before.
+    ''' decides. When Jurnal_Head has no row, Posted is False.
     ''' </summary>
     Sub CEK_Posted()
 
@@ -222,6 +222,7 @@ Public Class TBJ_Nasabah_List
                     .CommandText = "Select (Posted) From Jurnal_Head Where No_Trx=@No_Trx"
                     .Parameters.AddWithValue("@No_Trx", DG.Item(9, DG.CurrentRow.Index).Value)
                     Try
+                        Posted = False
                         Reader = cmdJurnal_Head.ExecuteReader
                         While Reader.Read
                             Posted = Reader.GetBoolean(0)
@@ -315,7 +316,7 @@ Public Class TBJ_Nasabah_List
             cmdTBJ_Nasabah_.Connection = CONN.Open
             cmdTBJ_Nasabah_.CommandType = CommandType.Text
             cmdTBJ_Nasabah_.CommandText = "Select * From TBJ_Nasabah_Q " & _
-            "Where Saldo_Bunga>0 And Sisa >0 And TBS_Rek <> '""'"
+            "Where Saldo_Bunga>0 And Sisa >0 And TBS_Rek <> '""' And TBS_Rek <> ''"
             daTBJ_Nasabah_ = New SqlClient.SqlDataAdapter(cmdTBJ_Nasabah_)
             dsTBJ_Nasabah_.Clear()
             daTBJ_Nasabah_.Fill(dsTBJ_Nasabah_, "MDT_TBJ_Nasabah_")
@@ -411,8 +412,9 @@ Public Class TBJ_Nasabah_List
             cmdTBJ_Nasabah_.Connection = CONN.Open
             cmdTBJ_Nasabah_.CommandType = CommandType.Text
             cmdTBJ_Nasabah_.CommandText = "Select * From TBJ_Nasabah_Q " & _
-            "Where Sisa >0 And JT<='" & Date.Today.Date & "' " & _
+            "Where Sisa >0 And JT<=@JT " & _
                         "AND (Auto_Perpanjang=1 Or Auto_Perpanjang=2) "
+            cmdTBJ_Nasabah_.Parameters.AddWithValue("@JT", Date.Today.Date)
             daTBJ_Nasabah_ = New SqlClient.SqlDataAdapter(cmdTBJ_Nasabah_)
             dsTBJ_Nasabah_.Clear()
             daTBJ_Nasabah_.Fill(dsTBJ_Nasabah_, "MDT_TBJ_Nasabah_")
