@@ -6,6 +6,7 @@ Public Class TBJ_Perubahan_Bunga
     Public Status As String
     Private Saldo_Lalu, Nominal, Saldo As Double
     Private TBJ_NoTrx As String
+    Private Simpan_OK As Boolean
 
     Public Sub FIRST_LOAD()
         btnSimpan.Text = "Save"
@@ -25,22 +26,23 @@ Public Class TBJ_Perubahan_Bunga
             Try
                 Reader = cmd.ExecuteReader
                 If Reader.Read Then
-                    txtNo_Identitas.Text = Reader.Item("No_Identitas")
-                    txtNama.Text = Reader.Item("Nama_Nasabah")
-                    txtAlamat.Text = Reader.Item("Alamat")
-                    txtKota.Text = Reader.Item("Kota")
-                    txtProv.Text = Reader.Item("Provinsi")
-                    txtPekerjaan.Text = Reader.Item("Pekerjaan")
-                    txtPhone.Text = Reader.Item("Telephone")
-                    txtTempat_L.Text = Reader.Item("TempatLahir")
-                    txtTanggal_L.Text = Reader.Item("TanggalLahir")
-                    txtAgama.Text = Reader.Item("Agama")
-                    txtSex.Text = Reader.Item("Sex")
+                    txtNo_Identitas.Text = Reader.Item("No_Identitas").ToString()
+                    txtNama.Text = Reader.Item("Nama_Nasabah").ToString()
+                    txtAlamat.Text = Reader.Item("Alamat").ToString()
+                    txtKota.Text = Reader.Item("Kota").ToString()
+                    txtProv.Text = Reader.Item("Provinsi").ToString()
+                    txtPekerjaan.Text = Reader.Item("Pekerjaan").ToString()
+                    txtPhone.Text = Reader.Item("Telephone").ToString()
+                    txtTempat_L.Text = Reader.Item("TempatLahir").ToString()
+                    txtTanggal_L.Text = If(IsDBNull(Reader.Item("TanggalLahir")), "", Reader.Item("TanggalLahir"))
+                    txtAgama.Text = Reader.Item("Agama").ToString()
+                    txtSex.Text = Reader.Item("Sex").ToString()
                 End If
                 CONN.Close()
                 '------------------------------------------------------------
-            Catch
+            Catch ex As Exception
                 CONN.Close()
+                MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
 
             End Try
         End With
@@ -77,11 +79,14 @@ Public Class TBJ_Perubahan_Bunga
                 '------------------------------------------------------------
             Catch ex As Exception
                 MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
             End Try
         End With
     End Sub
     Public Sub SIMPAN()
         Dim cmd As New SqlClient.SqlCommand
+        Simpan_OK = False
+        Try
         With cmd
             .Connection = CONN.Open
             'UPDATE TBJ_Nasabah
@@ -89,14 +94,16 @@ Public Class TBJ_Perubahan_Bunga
             .Parameters.AddWithValue("@Suku_Bunga", Convert.ToDecimal(txtBunga.Text))
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
         End With
-        Try
             cmd.ExecuteNonQuery()
+            Simpan_OK = True
             ' Only reached when the update succeeds. After an error the account field stays
             ' locked.
             Call Enable_Content()
             Call FIRST_LOAD()
         Catch ex As Exception
             MsgBox("ERROR ON UPDATE TBJ_Nasabah " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            CONN.Close()
         End Try
     End Sub
 
@@ -112,7 +119,8 @@ Public Class TBJ_Perubahan_Bunga
         txtPekerjaan.Text = ""
         txtPhone.Text = ""
         txtTempat_L.Text = ""
-        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
+        txtTBS_Rek.Text = ""
         txtAgama.Text = ""
         txtSex.Text = ""
         txtBunga.Text = ""
@@ -158,6 +166,7 @@ Public Class TBJ_Perubahan_Bunga
 
     Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSimpan.Click
         Call SIMPAN()
+        If Not Simpan_OK Then Exit Sub
         ' Reads the account and amount fields, so it must come before CLEAR_Text empties them.
         Call LOG("Edit", "Perubahan Bunga Deposito", txtNo_Rek.Text, txtSimpanan.Text, "")
         Call CLEAR_Text()
@@ -169,6 +178,7 @@ Public Class TBJ_Perubahan_Bunga
 
     Private Sub btnBatal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBatal.Click
         Call CLEAR_Text()
+        Call Enable_Content()
         btnSimpan.Enabled = False
         btnBatal.Enabled = False
         Status = "New"
