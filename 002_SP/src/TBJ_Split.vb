@@ -56,12 +56,18 @@ Public Class TBJ_Split
 
     Private Sub txtSplited_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSplited.TextChanged
         If txtSplited.Text = "" Then
+            Splited = 0
             txtJumlah.Text = ""
             txtJumlahBulan.Text = ""
             Exit Sub
         End If
 
-        Splited = CDbl(txtSplited.Text)
+        If Not Double.TryParse(txtSplited.Text, Splited) Then
+            Splited = 0
+            txtJumlah.Text = ""
+            txtJumlahBulan.Text = ""
+            Exit Sub
+        End If
         ' Example: deposit 10,000,000 at 1.5 for 12 months gives 150,000 a month and 1,800,000 in
         ' total.
         Jumlah = Deposito * (Splited / 100) * JW
@@ -79,8 +85,8 @@ Public Class TBJ_Split
                 .Connection = CONN.Open
 
                 .CommandText = "UPDATE TBJ_Nasabah SET Splited=@Splited WHERE No_Rek=@No_Rek"
-                ' Saves the value last parsed in TextChanged, not the box text; emptying the box
-                ' leaves the earlier value in Splited.
+                ' Saves the value last parsed in TextChanged, not the box text; an empty or
+                ' unreadable box leaves 0 in Splited.
                 .Parameters.AddWithValue("@Splited", Splited)
                 .Parameters.AddWithValue("@No_Rek", No_Rek)
                 .ExecuteNonQuery()
