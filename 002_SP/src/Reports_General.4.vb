@@ -47,7 +47,7 @@ Partial Public Class Reports_General
                 ' IN #a# TO #b# is inclusive at both ends. .Date drops the time of day from the
                 ' pickers. The dates become text in the current culture's format, and the report's
                 ' formula parser must read that text as a date.
-                cryRpt.RecordSelectionFormula = "{BS_Transaksi.Tgl_Trx} IN #" & BS_Transaksi_List.dtDari.Value.Date & "# TO #" & BS_Transaksi_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{BS_Transaksi.Tgl_Trx} IN " & CrDateTime(BS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(BS_Transaksi_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -59,7 +59,7 @@ Partial Public Class Reports_General
                 ' included. Rows with Jurnal_ID '00' are left out. The account number goes through
                 ' FormulaText so a quote typed in the box cannot end the string literal early.
                 ' This branch calls Refresh and skips GET_PARAMETER.
-                cryRpt.RecordSelectionFormula = "{BS_Transaksi.Tgl_Trx} >= #" & BS_Transaksi_Per_Nasabah.dtDari.Value.Date & "#  AND {BS_Nasabah_Q.No_Rek}='" & FormulaText(BS_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "' AND {BS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{BS_Transaksi.Tgl_Trx} >= " & CrDateTime(BS_Transaksi_Per_Nasabah.dtDari.Value.Date) & "  AND {BS_Nasabah_Q.No_Rek}='" & FormulaText(BS_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "' AND {BS_Transaksi.Jurnal_ID}<>'00'"
                 cryRpt.Refresh()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -67,7 +67,7 @@ Partial Public Class Reports_General
             Case "PB Angsuran Wilayah"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Header Wilayah.rpt")
-                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {PIUTANG_B_Header_Q.Tgl_Bayar} IN #" & PB_Angsuran_List.dtDari.Value.Date & "# TO #" & PB_Angsuran_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {PIUTANG_B_Header_Q.Tgl_Bayar} IN " & CrDateTime(PB_Angsuran_List.dtDari.Value.Date) & " TO " & CrDateTime(PB_Angsuran_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -75,7 +75,7 @@ Partial Public Class Reports_General
             Case "KRK Transaksi Wilayah"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_List Wilayah.rpt")
-                cryRpt.RecordSelectionFormula = " {KRK_Transaksi.Jurnal_ID}<>'00' AND {Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_List.dtDari.Value.Date & "# TO #" & KRK_Transaksi_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = " {KRK_Transaksi.Jurnal_ID}<>'00' AND {Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -85,7 +85,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Bunga_List Wilayah.rpt")
                 ' Only the four listed transaction type codes are kept. "KRK Bunga" uses the same
                 ' four, so a change to the set belongs in both places.
-                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_List.dtDari.Value.Date & "# TO #" & KRK_Transaksi_List.dtSampai.Value.Date & "# AND ({KRK_Jenis_Trx.Kode}='4001' OR {KRK_Jenis_Trx.Kode}='4002' OR {KRK_Jenis_Trx.Kode}='5001' OR {KRK_Jenis_Trx.Kode}='5002')"
+                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_List.dtSampai.Value.Date) & " AND ({KRK_Jenis_Trx.Kode}='4001' OR {KRK_Jenis_Trx.Kode}='4002' OR {KRK_Jenis_Trx.Kode}='5001' OR {KRK_Jenis_Trx.Kode}='5002')"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -93,7 +93,7 @@ Partial Public Class Reports_General
             Case "TBS Transaksi Per Wilayah"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List Wilayah.rpt")
-                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -102,7 +102,7 @@ Partial Public Class Reports_General
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Bunga_List Wilayah.rpt")
                 ' These are the same two codes as "TBS Bunga"; keep the two lists in step.
-                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND ({TBS_Jenis_Trx.Kode}='4001' OR {TBS_Jenis_Trx.Kode}='4002')"
+                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND ({TBS_Jenis_Trx.Kode}='4001' OR {TBS_Jenis_Trx.Kode}='4002')"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -110,7 +110,7 @@ Partial Public Class Reports_General
             Case "CALDATRO Transaksi Per Wilayah"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List Wilayah.rpt")
-                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -118,7 +118,7 @@ Partial Public Class Reports_General
             Case "CALDATRO Bunga Per Wilayah"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Bunga_List Wilayah.rpt")
-                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND ({CALDATRO_Jenis_Trx.Kode}='4001' OR {CALDATRO_Jenis_Trx.Kode}='4002')"
+                cryRpt.RecordSelectionFormula = "{Wilayah.Kode}='" & Wilayah.KodeWil & "' AND {CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND ({CALDATRO_Jenis_Trx.Kode}='4001' OR {CALDATRO_Jenis_Trx.Kode}='4002')"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -129,7 +129,7 @@ Partial Public Class Reports_General
                 ' This filters on TBS_Transaksi.Kolektor, the collector stored on each
                 ' transaction. "TBS Transaksi Per Kolektor" filters on the account's collector in
                 ' TBS_Nasabah_Q instead.
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_Per_Kolektor.dtDari.Value.Date & "# TO #" & TBS_Transaksi_Per_Kolektor.dtSampai.Value.Date & "# AND {TBS_Transaksi.Kolektor}='" & FormulaText(TBS_Transaksi_Per_Kolektor.txtKolektor.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_Per_Kolektor.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_Per_Kolektor.dtSampai.Value.Date) & " AND {TBS_Transaksi.Kolektor}='" & FormulaText(TBS_Transaksi_Per_Kolektor.txtKolektor.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -139,7 +139,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List_Kolektif_Rekap.rpt")
                 ' There is no collector condition, so the recap covers every collector in the date
                 ' range.
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_Per_Kolektor.dtDari.Value.Date & "# TO #" & TBS_Transaksi_Per_Kolektor.dtSampai.Value.Date & "# AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_Per_Kolektor.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_Per_Kolektor.dtSampai.Value.Date) & " AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -163,7 +163,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\Laporan_Kegiatan.rpt")
                 ' Single day: only rows whose Tanggal equals the chosen date are kept. No
                 ' GET_PARAMETER call is made here.
-                cryRpt.RecordSelectionFormula = "{L_K.Tanggal}=#" & Report_Accounting.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{L_K.Tanggal}=" & CrDateTime(Report_Accounting.dtSampai.Value.Date)
                 cryRpt.Refresh()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
@@ -497,7 +497,7 @@ Partial Public Class Reports_General
             Case "PB Realisasi"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Realisasi.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.Realisasi}IN #" & PB_Realisasi.dtDari.Value.Date & "# TO #" & PB_Realisasi.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.Realisasi}IN " & CrDateTime(PB_Realisasi.dtDari.Value.Date) & " TO " & CrDateTime(PB_Realisasi.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -505,7 +505,7 @@ Partial Public Class Reports_General
             Case "PB Realisasi Kolektor"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Realisasi_Kolektor.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.Realisasi}IN #" & PB_Realisasi.dtDari.Value.Date & "# TO #" & PB_Realisasi.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.Realisasi}IN " & CrDateTime(PB_Realisasi.dtDari.Value.Date) & " TO " & CrDateTime(PB_Realisasi.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -513,7 +513,7 @@ Partial Public Class Reports_General
             Case "PB Realisasi Kolektor Rekap"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Realisasi_kolektor_Rekap.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.Realisasi}IN #" & PB_Realisasi.dtDari.Value.Date & "# TO #" & PB_Realisasi.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.Realisasi}IN " & CrDateTime(PB_Realisasi.dtDari.Value.Date) & " TO " & CrDateTime(PB_Realisasi.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -523,14 +523,14 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Nasabah_JT.rpt")
                 ' Selects loans due on or before today, where today is read from the clock when
                 ' the form loads, so reopening on a later day widens the list.
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.JT} <= #" & Date.Today.Date & "# And {PIUTANG_B_Nasabah_Q.Status}>0"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Nasabah_Q.JT} <= " & CrDateTime(Date.Today.Date) & " And {PIUTANG_B_Nasabah_Q.Status}>0"
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
             Case "PB Angsuran"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Header.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.Tgl_Bayar} IN #" & PB_Angsuran_List.dtDari.Value.Date & "# TO #" & PB_Angsuran_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.Tgl_Bayar} IN " & CrDateTime(PB_Angsuran_List.dtDari.Value.Date) & " TO " & CrDateTime(PB_Angsuran_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -538,7 +538,7 @@ Partial Public Class Reports_General
             Case "PB Angsuran Rekap Kolektor"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Header_Kolektor_Rekap.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.Tgl_Bayar} IN #" & PB_Angsuran_List.dtDari.Value.Date & "# TO #" & PB_Angsuran_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.Tgl_Bayar} IN " & CrDateTime(PB_Angsuran_List.dtDari.Value.Date) & " TO " & CrDateTime(PB_Angsuran_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -546,7 +546,7 @@ Partial Public Class Reports_General
             Case "PB Angsuran Detail Kolektor"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Header_Kolektor.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.Tgl_Bayar} IN #" & PB_Angsuran_List.dtDari.Value.Date & "# TO #" & PB_Angsuran_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.Tgl_Bayar} IN " & CrDateTime(PB_Angsuran_List.dtDari.Value.Date) & " TO " & CrDateTime(PB_Angsuran_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -570,7 +570,7 @@ Partial Public Class Reports_General
             Case "PB Angsuran Per User"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Header Per User.rpt")
-                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.User_ID} = '" & FormulaText(PB_Angsuran_Per_User.txtUserID.Text) & "' AND {PIUTANG_B_Header_Q.Tgl_Bayar} IN #" & PB_Angsuran_Per_User.dtDari.Value.Date & "# TO #" & PB_Angsuran_Per_User.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{PIUTANG_B_Header_Q.User_ID} = '" & FormulaText(PB_Angsuran_Per_User.txtUserID.Text) & "' AND {PIUTANG_B_Header_Q.Tgl_Bayar} IN " & CrDateTime(PB_Angsuran_Per_User.dtDari.Value.Date) & " TO " & CrDateTime(PB_Angsuran_Per_User.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -638,7 +638,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_TB_Header.rpt")
                 ' This filters a date range but does not call GET_DATE_PARAMETER, unlike most
                 ' ranged reports here.
-                cryRpt.RecordSelectionFormula = "{TB_Header_Q.Tgl_Transaksi} IN #" & TB_Header_List.dtDari.Value.Date & "# TO #" & TB_Header_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{TB_Header_Q.Tgl_Transaksi} IN " & CrDateTime(TB_Header_List.dtDari.Value.Date) & " TO " & CrDateTime(TB_Header_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
@@ -672,7 +672,7 @@ Partial Public Class Reports_General
             Case "PB Lunas"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptPB_Lunas.rpt")
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Lunas.Last_Trx} IN #" & PB_Lunas.dtDari.Value.Date & "# TO #" & PB_Lunas.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Lunas.Last_Trx} IN " & CrDateTime(PB_Lunas.dtDari.Value.Date) & " TO " & CrDateTime(PB_Lunas.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -745,7 +745,7 @@ Partial Public Class Reports_General
                 ' box is ignored.
                 If UserLevel = "Bag. Tabungan" Then
                     cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List_WithUser.rpt")
-                    cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND {TBS_Transaksi.User_ID}='" & User_ID & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                    cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND {TBS_Transaksi.User_ID}='" & User_ID & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                     GET_PARAMETER()
                     GET_DATE_PARAMETER()
                     CrDBLogin()
@@ -755,10 +755,10 @@ Partial Public Class Reports_General
                     ' file and differ only in the No_Rek condition.
                     If TBS_Transaksi_List.txtNo_Rek.Text = "" Then
                         cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List.rpt")
-                        cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                        cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                     Else
                         cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List.rpt")
-                        cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND {TBS_Transaksi.No_Rek}='" & FormulaText(TBS_Transaksi_List.txtNo_Rek.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                        cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND {TBS_Transaksi.No_Rek}='" & FormulaText(TBS_Transaksi_List.txtNo_Rek.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                     End If
                     GET_PARAMETER()
                     GET_DATE_PARAMETER()
@@ -768,7 +768,7 @@ Partial Public Class Reports_General
             Case "TBS Bunga"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Bunga_List.rpt")
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND ({TBS_Jenis_Trx.Kode}='4001' OR {TBS_Jenis_Trx.Kode}='4002')"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND ({TBS_Jenis_Trx.Kode}='4001' OR {TBS_Jenis_Trx.Kode}='4002')"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -776,7 +776,7 @@ Partial Public Class Reports_General
             Case "TBS Bunga Per Kolektor"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Bunga_List_Kolektor.rpt")
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND ({TBS_Jenis_Trx.Kode}='4001' OR {TBS_Jenis_Trx.Kode}='4002') AND {TBS_Nasabah_Q.Kolektor}='" & Kolektor & "'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND ({TBS_Jenis_Trx.Kode}='4001' OR {TBS_Jenis_Trx.Kode}='4002') AND {TBS_Nasabah_Q.Kolektor}='" & Kolektor & "'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -784,7 +784,7 @@ Partial Public Class Reports_General
             Case "TBS Transaksi Per Nasabah"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_Per Nasabah.rpt")
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} >= #" & TBS_Transaksi_Per_Nasabah.dtDari.Value.Date & "#  AND {TBS_Nasabah_Q.No_Rek}='" & FormulaText(TBS_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} >= " & CrDateTime(TBS_Transaksi_Per_Nasabah.dtDari.Value.Date) & "  AND {TBS_Nasabah_Q.No_Rek}='" & FormulaText(TBS_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 cryRpt.Refresh()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -794,7 +794,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List_WithUser.rpt")
                 ' The user ID typed on this screen passes through FormulaText, and rows with
                 ' Jurnal_ID '00' are left out.
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_Per_User.dtDari.Value.Date & "# TO #" & TBS_Transaksi_Per_User.dtSampai.Value.Date & "# AND {TBS_Transaksi.User_ID}='" & FormulaText(TBS_Transaksi_Per_User.txtUserID.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_Per_User.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_Per_User.dtSampai.Value.Date) & " AND {TBS_Transaksi.User_ID}='" & FormulaText(TBS_Transaksi_Per_User.txtUserID.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -804,7 +804,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List_Kolektor.rpt")
                 ' Filters on the account's collector in TBS_Nasabah_Q, taking the dates and
                 ' collector from the Per_Kolektor screen.
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_Per_Kolektor.dtDari.Value.Date & "# TO #" & TBS_Transaksi_Per_Kolektor.dtSampai.Value.Date & "# AND {TBS_Nasabah_Q.Kolektor}='" & FormulaText(TBS_Transaksi_Per_Kolektor.txtKolektor.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_Per_Kolektor.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_Per_Kolektor.dtSampai.Value.Date) & " AND {TBS_Nasabah_Q.Kolektor}='" & FormulaText(TBS_Transaksi_Per_Kolektor.txtKolektor.Text) & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -814,7 +814,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Transaksi_List_Kolektor.rpt")
                 ' This uses the same report as above, but the dates come from TBS_Transaksi_List
                 ' and the collector from the shared Kolektor value.
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN #" & TBS_Transaksi_List.dtDari.Value.Date & "# TO #" & TBS_Transaksi_List.dtSampai.Value.Date & "# AND {TBS_Nasabah_Q.Kolektor}='" & Kolektor & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Transaksi_List.dtSampai.Value.Date) & " AND {TBS_Nasabah_Q.Kolektor}='" & Kolektor & "' AND {TBS_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -831,7 +831,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBS_Baru.rpt")
                 ' New accounts are found by the exact description 'Saldo Awal'. An opening entry
                 ' worded any other way is not counted.
-                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Keterangan} = 'Saldo Awal' AND {TBS_Transaksi.Tgl_Trx} IN #" & TBS_Baru.dtDari.Value.Date & "# TO #" & TBS_Baru.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{TBS_Transaksi.Keterangan} = 'Saldo Awal' AND {TBS_Transaksi.Tgl_Trx} IN " & CrDateTime(TBS_Baru.dtDari.Value.Date) & " TO " & CrDateTime(TBS_Baru.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -859,7 +859,7 @@ Partial Public Class Reports_General
             Case "TBJ Beban Bunga"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Bunga.rpt")
-                cryRpt.RecordSelectionFormula = "{TBJ_Bunga_Auto.Tgl_Trx} IN #" & TBJ_Auto_Bunga_List.dtDari.Value.Date & "# TO #" & TBJ_Auto_Bunga_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{TBJ_Bunga_Auto.Tgl_Trx} IN " & CrDateTime(TBJ_Auto_Bunga_List.dtDari.Value.Date) & " TO " & CrDateTime(TBJ_Auto_Bunga_List.dtSampai.Value.Date)
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -927,7 +927,7 @@ Partial Public Class Reports_General
                         ' positive balance whose JT is on or before the date GetLastDayOfMonth
                         ' returns for today. Checked leaves the saved formula, with no JT limit
                         ' set from here.
-                        cryRpt.RecordSelectionFormula = "{CALDATRO_Nasabah_Q.Aktif} = True AND {CALDATRO_Nasabah_Q.JT}<= #" & GetLastDayOfMonth(Date.Today.Date) & "# AND {CALDATRO_Nasabah_Q.Saldo}>0"
+                        cryRpt.RecordSelectionFormula = "{CALDATRO_Nasabah_Q.Aktif} = True AND {CALDATRO_Nasabah_Q.JT}<= " & CrDateTime(GetLastDayOfMonth(Date.Today.Date)) & " AND {CALDATRO_Nasabah_Q.Saldo}>0"
                     End If
                 End With
                 GET_PARAMETER()
@@ -951,7 +951,7 @@ Partial Public Class Reports_General
                 ' Same per-user and per-account scheme as "TBS Transaksi".
                 If UserLevel = "Bag. Tabungan" Then
                     cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List_WithUser.rpt")
-                    cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Transaksi.User_ID}='" & User_ID & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                    cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Transaksi.User_ID}='" & User_ID & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                     GET_PARAMETER()
                     GET_DATE_PARAMETER()
                     CrDBLogin()
@@ -961,10 +961,10 @@ Partial Public Class Reports_General
                     ' file.
                     If CALDATRO_Transaksi_List.txtNo_Rek.Text = "" Then
                         cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List.rpt")
-                        cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                        cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                     Else
                         cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List.rpt")
-                        cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Transaksi.No_Rek}='" & FormulaText(CALDATRO_Transaksi_List.txtNo_Rek.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                        cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Transaksi.No_Rek}='" & FormulaText(CALDATRO_Transaksi_List.txtNo_Rek.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                     End If
                     GET_PARAMETER()
                     GET_DATE_PARAMETER()
@@ -984,7 +984,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Bunga_List.rpt")
                 ' Interest rows are picked by Jenis = 'Bunga', not by the numeric codes used in
                 ' the TBS and KRK interest reports.
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Jenis_Trx.Jenis}='Bunga'"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Jenis_Trx.Jenis}='Bunga'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -994,7 +994,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Bunga_List.rpt")
                 ' Same report file as "CALDATRO Bunga", with an added condition on the account's
                 ' collector.
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Jenis_Trx.Jenis}='Bunga' AND {CALDATRO_Nasabah_Q.Kolektor}='" & Kolektor & "'"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Jenis_Trx.Jenis}='Bunga' AND {CALDATRO_Nasabah_Q.Kolektor}='" & Kolektor & "'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1003,7 +1003,7 @@ Partial Public Class Reports_General
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_Per Nasabah.rpt")
                 ' There is only a lower date bound, as in the TBS per-account branch.
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} >= #" & CALDATRO_Transaksi_Per_Nasabah.dtDari.Value.Date & "# AND {CALDATRO_Nasabah_Q.No_Rek}='" & FormulaText(CALDATRO_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} >= " & CrDateTime(CALDATRO_Transaksi_Per_Nasabah.dtDari.Value.Date) & " AND {CALDATRO_Nasabah_Q.No_Rek}='" & FormulaText(CALDATRO_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                 cryRpt.Refresh()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1011,7 +1011,7 @@ Partial Public Class Reports_General
             Case "CALDATRO Transaksi Per User"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List_WithUser.rpt")
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_Per_User.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_Per_User.dtSampai.Value.Date & "# AND {CALDATRO_Transaksi.User_ID}='" & FormulaText(CALDATRO_Transaksi_Per_User.txtUserID.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_Per_User.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_Per_User.dtSampai.Value.Date) & " AND {CALDATRO_Transaksi.User_ID}='" & FormulaText(CALDATRO_Transaksi_Per_User.txtUserID.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1019,7 +1019,7 @@ Partial Public Class Reports_General
             Case "CALDATRO Transaksi Per Kolektor"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List_Kolektor.rpt")
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_Per_Kolektor.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_Per_Kolektor.dtSampai.Value.Date & "# AND {CALDATRO_Nasabah_Q.Kolektor}='" & FormulaText(CALDATRO_Transaksi_Per_Kolektor.txtKolektor.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_Per_Kolektor.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_Per_Kolektor.dtSampai.Value.Date) & " AND {CALDATRO_Nasabah_Q.Kolektor}='" & FormulaText(CALDATRO_Transaksi_Per_Kolektor.txtKolektor.Text) & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1027,7 +1027,7 @@ Partial Public Class Reports_General
             Case "CALDATRO Transaksi Per Kolektor2"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\CALDATRO\rptCALDATRO_Transaksi_List_Kolektor.rpt")
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN #" & CALDATRO_Transaksi_List.dtDari.Value.Date & "# TO #" & CALDATRO_Transaksi_List.dtSampai.Value.Date & "# AND {CALDATRO_Nasabah_Q.Kolektor}='" & Kolektor & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Transaksi.Tgl_Trx} IN " & CrDateTime(CALDATRO_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(CALDATRO_Transaksi_List.dtSampai.Value.Date) & " AND {CALDATRO_Nasabah_Q.Kolektor}='" & Kolektor & "' AND {CALDATRO_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1074,7 +1074,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Nasabah_JT.rpt")
                 With KRK_Nasabah_List
                     If .chkAktif.CheckState = CheckState.Unchecked Then
-                        cryRpt.RecordSelectionFormula = "{KRK_Nasabah_Q.Aktif} = True AND {KRK_Nasabah_Q.JT}<=#" & GetLastDayOfMonth(Date.Today.Date) & "#"
+                        cryRpt.RecordSelectionFormula = "{KRK_Nasabah_Q.Aktif} = True AND {KRK_Nasabah_Q.JT}<=" & CrDateTime(GetLastDayOfMonth(Date.Today.Date))
                     End If
                 End With
                 GET_PARAMETER()
@@ -1098,7 +1098,7 @@ Partial Public Class Reports_General
                 ' Same per-user and per-account scheme as "TBS Transaksi".
                 If UserLevel = "Bag. Tabungan" Then
                     cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_List_WithUser.rpt")
-                    cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_List.dtDari.Value.Date & "# TO #" & KRK_Transaksi_List.dtSampai.Value.Date & "# AND {KRK_Transaksi.User_ID}='" & User_ID & "' AND {KRK_Transaksi.Jurnal_ID}<>'00'"
+                    cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_List.dtSampai.Value.Date) & " AND {KRK_Transaksi.User_ID}='" & User_ID & "' AND {KRK_Transaksi.Jurnal_ID}<>'00'"
                     GET_PARAMETER()
                     GET_DATE_PARAMETER()
                     CrDBLogin()
@@ -1106,10 +1106,10 @@ Partial Public Class Reports_General
                 Else
                     If KRK_Transaksi_List.txtNo_Rek.Text = "" Then
                         cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_List.rpt")
-                        cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_List.dtDari.Value.Date & "# TO #" & KRK_Transaksi_List.dtSampai.Value.Date & "# AND {KRK_Transaksi.Jurnal_ID}<>'00'"
+                        cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_List.dtSampai.Value.Date) & " AND {KRK_Transaksi.Jurnal_ID}<>'00'"
                     Else
                         cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_List.rpt")
-                        cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_List.dtDari.Value.Date & "# TO #" & KRK_Transaksi_List.dtSampai.Value.Date & "# AND {KRK_Transaksi.No_Rek}='" & FormulaText(KRK_Transaksi_List.txtNo_Rek.Text) & "' AND {KRK_Transaksi.Jurnal_ID}<>'00'"
+                        cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_List.dtSampai.Value.Date) & " AND {KRK_Transaksi.No_Rek}='" & FormulaText(KRK_Transaksi_List.txtNo_Rek.Text) & "' AND {KRK_Transaksi.Jurnal_ID}<>'00'"
                     End If
                     GET_PARAMETER()
                     GET_DATE_PARAMETER()
@@ -1120,7 +1120,7 @@ Partial Public Class Reports_General
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Bunga_List.rpt")
                 ' Same four codes as "KRK Transaksi Bunga Wilayah"; keep the two in step.
-                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_List.dtDari.Value.Date & "# TO #" & KRK_Transaksi_List.dtSampai.Value.Date & "# AND ({KRK_Jenis_Trx.Kode}='4001' OR {KRK_Jenis_Trx.Kode}='4002' OR {KRK_Jenis_Trx.Kode}='5001' OR {KRK_Jenis_Trx.Kode}='5002')"
+                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_List.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_List.dtSampai.Value.Date) & " AND ({KRK_Jenis_Trx.Kode}='4001' OR {KRK_Jenis_Trx.Kode}='4002' OR {KRK_Jenis_Trx.Kode}='5001' OR {KRK_Jenis_Trx.Kode}='5002')"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1130,7 +1130,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_Per Nasabah.rpt")
                 ' Both date bounds apply. Unlike the TBS and CALDATRO per-account reports, rows with
                 ' Jurnal_ID '00' are kept here.
-                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_Per_Nasabah.dtDari.Value.Date & "# TO #" & KRK_Transaksi_Per_Nasabah.dtSampai.Value.Date & "# AND {KRK_Nasabah_Q.No_Rek}='" & FormulaText(KRK_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "'"
+                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_Per_Nasabah.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_Per_Nasabah.dtSampai.Value.Date) & " AND {KRK_Nasabah_Q.No_Rek}='" & FormulaText(KRK_Transaksi_Per_Nasabah.txtNo_Rek.Text) & "'"
                 cryRpt.Refresh()
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
@@ -1141,7 +1141,7 @@ Partial Public Class Reports_General
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_Per Nasabah.rpt")
                 ' Same report file as "KRK Transaksi Per Nasabah", fed from the KRK_Rekening_Koran
                 ' screen.
-                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Rekening_Koran.dtDari.Value.Date & "# TO #" & KRK_Rekening_Koran.dtSampai.Value.Date & "# AND {KRK_Nasabah_Q.No_Rek}='" & FormulaText(KRK_Rekening_Koran.txtNo_Rek.Text) & "'"
+                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Rekening_Koran.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Rekening_Koran.dtSampai.Value.Date) & " AND {KRK_Nasabah_Q.No_Rek}='" & FormulaText(KRK_Rekening_Koran.txtNo_Rek.Text) & "'"
                 cryRpt.Refresh()
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
@@ -1150,7 +1150,7 @@ Partial Public Class Reports_General
             Case "KRK Transaksi Per User"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\KRK\rptKRK_Transaksi_List_WithUser.rpt")
-                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN #" & KRK_Transaksi_Per_User.dtDari.Value.Date & "# TO #" & KRK_Transaksi_Per_User.dtSampai.Value.Date & "# AND {KRK_Transaksi.User_ID}='" & FormulaText(KRK_Transaksi_Per_User.txtUserID.Text) & "' AND {KRK_Transaksi.Jurnal_ID}<>'00'"
+                cryRpt.RecordSelectionFormula = "{KRK_Transaksi.Tgl_Trx} IN " & CrDateTime(KRK_Transaksi_Per_User.dtDari.Value.Date) & " TO " & CrDateTime(KRK_Transaksi_Per_User.dtSampai.Value.Date) & " AND {KRK_Transaksi.User_ID}='" & FormulaText(KRK_Transaksi_Per_User.txtUserID.Text) & "' AND {KRK_Transaksi.Jurnal_ID}<>'00'"
                 GET_PARAMETER()
                 GET_DATE_PARAMETER()
                 CrDBLogin()
@@ -1180,7 +1180,7 @@ Partial Public Class Reports_General
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
                 ' Keeps members registered on or before the cut-off date, inclusive (the periodic list only).
-                If ReportType = "Daftar Anggota Periodic" Then cryRpt.RecordSelectionFormula = "{Anggota_Daftar_Q.TglRegistrasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "#"
+                If ReportType = "Daftar Anggota Periodic" Then cryRpt.RecordSelectionFormula = "{Anggota_Daftar_Q.TglRegistrasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date)
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1200,7 +1200,7 @@ Partial Public Class Reports_General
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
                 ' Saldo<>0 keeps negative as well as positive balances.
-                cryRpt.RecordSelectionFormula = "{KRK_Nasabah_Q.Tgl_Buka} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {KRK_Nasabah_Q.Saldo}<>0"
+                cryRpt.RecordSelectionFormula = "{KRK_Nasabah_Q.Tgl_Buka} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {KRK_Nasabah_Q.Saldo}<>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1222,7 +1222,7 @@ Partial Public Class Reports_General
                 ' Besides the open date and a nonzero balance, each row's KRK_Transaksi_Periodic
                 ' date must lie between Dari and Sampai inclusive. Rows outside that span are
                 ' dropped.
-                cryRpt.RecordSelectionFormula = "{KRK_Nasabah_Q.Tgl_Buka} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {KRK_Nasabah_Q.Saldo}<>0 AND {KRK_Transaksi_Periodic.Tgl_Trx} IN #" & Periodic_Daftar_Nasabah.dtDari.Value.Date & "# TO #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{KRK_Nasabah_Q.Tgl_Buka} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {KRK_Nasabah_Q.Saldo}<>0 AND {KRK_Transaksi_Periodic.Tgl_Trx} IN " & CrDateTime(Periodic_Daftar_Nasabah.dtDari.Value.Date) & " TO " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date)
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
@@ -1243,7 +1243,7 @@ Partial Public Class Reports_General
                 ' Keeps loans realized on or before the cut-off with Sisa above zero. The
                 ' following five Periodic PB cases use this same formula with different report
                 ' layouts.
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1262,7 +1262,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1281,7 +1281,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1300,7 +1300,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1319,7 +1319,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1338,7 +1338,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
@@ -1356,7 +1356,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {Piutang_B_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{Piutang_B_Nasabah_Q.Realisasi} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {Piutang_B_Nasabah_Q.Sisa}>0"
                 GET_PARAMETER()
                 CrDBLogin()
                 CR.ReportSource = cryRpt
@@ -1375,7 +1375,7 @@ Partial Public Class Reports_General
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
                 ' Keeps accounts opened on or before the cut-off with a balance above zero.
-                cryRpt.RecordSelectionFormula = "{CALDATRO_Nasabah_Q.Tgl_Buka} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {CALDATRO_Nasabah_Q.Saldo}>0"
+                cryRpt.RecordSelectionFormula = "{CALDATRO_Nasabah_Q.Tgl_Buka} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {CALDATRO_Nasabah_Q.Saldo}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1394,7 +1394,7 @@ Partial Public Class Reports_General
                 crParameterValues.Add(crParameterDiscreteValue)
                 crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
 
-                cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.Tgl_Simpan} <= #" & Periodic_Daftar_Nasabah.dtSampai.Value.Date & "# AND {TBJ_Nasabah_Q.Sisa}>0"
+                cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.Tgl_Simpan} <= " & CrDateTime(Periodic_Daftar_Nasabah.dtSampai.Value.Date) & " AND {TBJ_Nasabah_Q.Sisa}>0"
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1596,7 +1596,7 @@ Partial Public Class Reports_General
 
                 ' The parameters and the formula read the same two pickers. Change them together
                 ' so the printed period and the selected rows agree.
-                cryRpt.RecordSelectionFormula = "{Aktiva_Penyusutan.Tanggal} IN #" & AktivaPenyusutan_List.dtDari.Value.Date & "# TO #" & AktivaPenyusutan_List.dtSampai.Value.Date & "#"
+                cryRpt.RecordSelectionFormula = "{Aktiva_Penyusutan.Tanggal} IN " & CrDateTime(AktivaPenyusutan_List.dtDari.Value.Date) & " TO " & CrDateTime(AktivaPenyusutan_List.dtSampai.Value.Date)
 
                 GET_PARAMETER()
                 CrDBLogin()
@@ -1642,6 +1642,11 @@ Partial Public Class Reports_General
         ' Only the single quote is changed. An empty box yields '', which matches only empty
         ' fields rather than all rows.
         Return value.Replace("'", "''")
+    End Function
+
+    ' A date as a Crystal DateTime(...) literal, the same whatever the machine's date format.
+    Private Shared Function CrDateTime(ByVal d As Date) As String
+        Return "DateTime(" & d.ToString("yyyy, M, d", System.Globalization.CultureInfo.InvariantCulture) & ", 0, 0, 0)"
     End Function
 
 End Class

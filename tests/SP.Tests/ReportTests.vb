@@ -123,7 +123,7 @@ Public Class ReportTests
             End With
             Forms.PB_Angsuran_List.Close()
             Dim t = Viewer()
-            Assert.Contains("{Wilayah.Kode}='RW9' AND {PIUTANG_B_Header_Q.Tgl_Bayar} IN #" & D(#6/1/2026#) & "# TO #" & D(#6/20/2026#) & "#", t)
+            Assert.Contains("{Wilayah.Kode}='RW9' AND {PIUTANG_B_Header_Q.Tgl_Bayar} IN DateTime(2026, 6, 1, 0, 0, 0) TO DateTime(2026, 6, 20, 0, 0, 0)", t)
             Assert.Contains("Dari = " & D(#6/1/2026#), t)
             Assert.Contains("Sampai = " & D(#6/20/2026#), t)
         End Using
@@ -141,7 +141,7 @@ Public Class ReportTests
                 .ToolStripMenuItem1.PerformClick()
                 Dim t = Viewer()
                 Assert.Contains("Periodic\rptPB_Nasabah_List.rpt", t)
-                Assert.Contains("{Piutang_B_Nasabah_Q.Realisasi} <= #" & D(#4/30/2026#) & "# AND {Piutang_B_Nasabah_Q.Sisa}>0", t)
+                Assert.Contains("{Piutang_B_Nasabah_Q.Realisasi} <= DateTime(2026, 4, 30, 0, 0, 0) AND {Piutang_B_Nasabah_Q.Sisa}>0", t)
                 .Close()
             End With
             Assert.Empty(dl.Texts)
@@ -256,7 +256,7 @@ Public Class ReportTests
             End With
             Dim t = Viewer()
             Assert.Contains("Laporan_Kegiatan.rpt", t)
-            Assert.Contains("{L_K.Tanggal}=#" & D(#6/30/2026#) & "#", t)
+            Assert.Contains("{L_K.Tanggal}=DateTime(2026, 6, 30, 0, 0, 0)", t)
             Assert.Empty(dl.Texts)
         End Using
         ' The table and column the report's selection reads are in the database.
