@@ -41,9 +41,12 @@ Public Class Account_Category
                 Call LOG("Edit/Insert", "Account Category", txtID.Text, 0, txtCategoryName.Text)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Berhasil = False
+                Exit Sub
             End Try
         End With
         MsgBox("Data Tersimpan.", MsgBoxStyle.Information)
+        Berhasil = True
     End Sub
 
     Public Sub CLEAR_TEXT()
@@ -88,9 +91,12 @@ Public Class Account_Category
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
+                Berhasil = False
+                Exit Sub
             End Try
         End With
         MsgBox("Data Terhapus.", MsgBoxStyle.Information)
+        Berhasil = True
     End Sub
 
     ''' <summary>
@@ -98,6 +104,7 @@ Public Class Account_Category
     ''' </summary>
     Public Status As String
     Private cmdCategory As SqlCommand
+    Private Berhasil As Boolean
 
     Private Sub Account_Category_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
@@ -150,6 +157,7 @@ Public Class Account_Category
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Call INS_Category()
+        If Not Berhasil Then Exit Sub
         ' Refreshes the main account tree so the change shows without reopening it.
         Call Account.TREE_Category()
         Call CLEAR_TEXT()
@@ -161,6 +169,7 @@ Public Class Account_Category
         Select Case Msg
             Case MsgBoxResult.Yes
                 Call DELETE_Category()
+                If Not Berhasil Then Exit Sub
                 Call Account.TREE_Category()
                 Call CLEAR_TEXT()
                 Me.Close()
