@@ -22,8 +22,8 @@ Public Class Buku_Besar_Rekap
       Try
         .Connection = CONN.Open
         .Parameters.Clear()
-        .Parameters.AddWithValue("@Dari", dtDari.Text)
-        .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+        .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+        .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
         .CommandText = strSQLBB_Rekap
         daBB_Rekap = New SqlClient.SqlDataAdapter(cmdBB_Rekap)
@@ -42,8 +42,8 @@ Public Class Buku_Besar_Rekap
       Try
         .Connection = CONN.Open
         .Parameters.Clear()
-        .Parameters.AddWithValue("@Dari", dtDari.Text)
-        .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+        .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+        .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         .Parameters.AddWithValue("@KodeAkun", txtNokun.Text)
         .CommandText = strSQLBB_RekapQ
         daBB_RekapQ = New SqlClient.SqlDataAdapter(cmdBB_RekapQ)
@@ -186,7 +186,7 @@ Public Class Buku_Besar_Rekap
     cmdSumJurnal = New SqlCommand
     With cmdSumJurnal
       .Connection = CONN.Open
-      .Parameters.AddWithValue("@Dari", dtDari.Text)
+      .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
       .Parameters.AddWithValue("@KodeAkun", CStr(txtNokun.Text))
       ' The comparison is strict, so entries dated on @Dari count in the period sums, not in the
       ' opening balance.
@@ -210,7 +210,7 @@ Public Class Buku_Besar_Rekap
     cmdSumJurnal = New SqlCommand
     With cmdSumJurnal
       .Connection = CONN.Open
-      .Parameters.AddWithValue("@Dari", dtDari.Text)
+      .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
       .Parameters.AddWithValue("@KodeAkun", CStr(txtNokun.Text))
       .CommandText = "Select Sum(Kredit) From Jurnal_Detail Where Tanggal< @Dari And KodeAkun=@KodeAkun"
     End With
@@ -245,10 +245,10 @@ Public Class Buku_Besar_Rekap
     With cmdSumJurnal
       .Connection = CONN.Open
       .Parameters.AddWithValue("@KodeAkun", CStr(txtNokun.Text))
-      .Parameters.AddWithValue("@Dari", dtDari.Text)
-      .Parameters.AddWithValue("@Sampai", dtSampai.Text)
-      ' BETWEEN includes both @Dari and @Sampai. The dates are sent as the pickers' short-format
-      ' text, so the server must read that format.
+      .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+      .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+      ' BETWEEN includes both @Dari and @Sampai. The dates are sent as the pickers' dates, not
+      ' as text.
       .CommandText = "Select Sum(Debet) From Jurnal_Detail Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai"
     End With
     txtSumDebet.Clear()
@@ -270,8 +270,8 @@ Public Class Buku_Besar_Rekap
     With cmdSumJurnal
       .Connection = CONN.Open
       .Parameters.AddWithValue("@KodeAkun", CStr(txtNokun.Text))
-      .Parameters.AddWithValue("@Dari", dtDari.Text)
-      .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+      .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+      .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
       .CommandText = "Select Sum(Kredit) From Jurnal_Detail Where KodeAkun=@KodeAkun AND Tanggal BETWEEN @Dari AND @Sampai"
     End With
     txtSumKredit.Clear()
