@@ -87,8 +87,10 @@ Partial Public Class DB_Upgrade
     ''' </summary>
     Sub IMPORT_SMS_Default()
         Dim Def_Format As String = Application.StartupPath & "\Default SMS Format\"
+        Dim cm As New SqlCommand("DELETE FROM SMS_Format")
         Try
-            Dim cm As New SqlCommand("DELETE FROM SMS_Format", CONN.Open)
+            cm.Connection = CONN.Open
+            cm.Transaction = cm.Connection.BeginTransaction()
             cm.ExecuteNonQuery()
             cm.CommandText = "INSERT INTO SMS_Format VALUES(@Transaksi,@Format)"
             For Each Transaksi As String In {"TBS_Trx", "CALDATRO_Trx", "KRK_Trx", "PB_Trx", "TBS_Blast", "PB_Blast"}
@@ -97,7 +99,9 @@ Partial Public Class DB_Upgrade
                 cm.Parameters.AddWithValue("@Format", System.IO.File.ReadAllText(Def_Format & Transaksi & ".txt"))
                 cm.ExecuteNonQuery()
             Next
+            cm.Transaction.Commit()
         Catch ex As Exception
+            If cm.Transaction IsNot Nothing Then cm.Transaction.Rollback()
             ErrorCount += 1
             System.IO.File.AppendAllText(FileName, String.Format("{0}{1}", Environment.NewLine, "  -" & ex.Message))
         End Try
