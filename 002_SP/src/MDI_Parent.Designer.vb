@@ -1779,7 +1779,7 @@ Partial Class MDI_Parent
         '
         'Hlp
         '
-        Me.Hlp.HelpNamespace = "D:\VS 2008\Brirovia\bin\Debug\Help\Help.chm"
+        Me.Hlp.HelpNamespace = System.Windows.Forms.Application.StartupPath & "\Help\Help.chm"
         '
         'TimerConnection
         '
