@@ -61,7 +61,7 @@ Partial Class Menu_Tools
         '
         'Hlp
         '
-        Me.Hlp.HelpNamespace = "D:\VS 2008\Brirovia\bin\Debug\Help\Help.chm"
+        Me.Hlp.HelpNamespace = System.Windows.Forms.Application.StartupPath & "\Help\Help.chm"
         '
         'Timer
         '
