@@ -150,7 +150,7 @@ Public Class Menu_Utama
         ' digits. A hyphen replaces the colon, which file names cannot hold.
         Date_Backup = Back_Up + "  " + Format(Now, "ddMMyy HH-mm") + ".Bak"
         Msg = MsgBox("Backup Database ?", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question)
-        If My.Computer.FileSystem.FileExists(Date_Backup) Then My.Computer.FileSystem.DeleteFile(Date_Backup)
+        If Msg = MsgBoxResult.Yes AndAlso My.Computer.FileSystem.FileExists(Date_Backup) Then My.Computer.FileSystem.DeleteFile(Date_Backup)
         If Msg = MsgBoxResult.Yes Then
             Try
                 ' Quotes are doubled because the path sits inside a T-SQL string literal. The path
