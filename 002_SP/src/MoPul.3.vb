@@ -179,12 +179,18 @@ Partial Public Class MoPul
         Reader = Comm.ExecuteReader
 
 
-        ' With no matching price row, the price boxes keep their previous text.
-        If Reader.Read Then
+        ' With no matching price row, the purchase stops with a message.
+        Dim Ditemukan As Boolean = Reader.Read
+        If Ditemukan Then
             txtHarga.Text = Format(Reader.Item("Harga"), "###,##0")
             txtHPP.Text = Reader.Item("HPP")
         End If
         Reader.Close()
+        If Not Ditemukan Then
+            isSaldoCukup = False
+            MsgBox("Kode Pulsa tidak ditemukan.", vbExclamation)
+            Exit Sub
+        End If
 
         ' Only a savings debit is checked against the balance; cash is always treated as
         ' sufficient.
@@ -456,17 +462,17 @@ Partial Public Class MoPul
             Try
                 Reader = .ExecuteReader
                 If Reader.Read Then
-                    txtNo_Identitas.Text = Reader.Item("No_Identitas")
-                    txtNama.Text = Reader.Item("Nama_Nasabah")
-                    txtAlamat.Text = Reader.Item("Alamat")
-                    txtKota.Text = Reader.Item("Kota")
-                    txtProv.Text = Reader.Item("Provinsi")
-                    txtPekerjaan.Text = Reader.Item("Pekerjaan")
-                    txtPhone.Text = Reader.Item("Telephone")
-                    txtTempat_L.Text = Reader.Item("TempatLahir")
-                    txtTanggal_L.Text = Reader.Item("TanggalLahir")
-                    txtAgama.Text = Reader.Item("Agama")
-                    txtSex.Text = Reader.Item("Sex")
+                    txtNo_Identitas.Text = Reader.Item("No_Identitas") & ""
+                    txtNama.Text = Reader.Item("Nama_Nasabah") & ""
+                    txtAlamat.Text = Reader.Item("Alamat") & ""
+                    txtKota.Text = Reader.Item("Kota") & ""
+                    txtProv.Text = Reader.Item("Provinsi") & ""
+                    txtPekerjaan.Text = Reader.Item("Pekerjaan") & ""
+                    txtPhone.Text = Reader.Item("Telephone") & ""
+                    txtTempat_L.Text = Reader.Item("TempatLahir") & ""
+                    txtTanggal_L.Text = Reader.Item("TanggalLahir") & ""
+                    txtAgama.Text = Reader.Item("Agama") & ""
+                    txtSex.Text = Reader.Item("Sex") & ""
 
                     Try
                         ' Reading a missing column or assigning a DBNull to a String throws, and
