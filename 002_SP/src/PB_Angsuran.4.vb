@@ -326,7 +326,7 @@ Partial Public Class PB_Angsuran
             Exit Sub
         End If
         ' Answering Yes sets the loan's Jenis to 1 before printing. If that update fails, the
-        ' message is shown and printing and saving still go ahead.
+        ' message is shown and nothing is printed or saved.
         If Ubah_Anuitas = True Then
             Msg = MsgBox("Jumlah Kredit Tidak Sesuai dengan Perhitungan Anuitas. Ubah Kredit dari Menurun Anuitas Menjadi Menurun?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
             If Msg = vbNo Then
@@ -342,6 +342,7 @@ Partial Public Class PB_Angsuran
                     End With
                 Catch ex As Exception
                     MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             End If
         End If
@@ -389,6 +390,7 @@ Partial Public Class PB_Angsuran
                     Fungsi.LOG("Edit", "Kredit", txtNo_Rek.Text, 0, "Pembayaran tidak sesuai,Kredit berubah dari Anuitas menjadi Menurun")
                 Catch ex As Exception
                     MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             End If
         End If
@@ -400,9 +402,11 @@ Partial Public Class PB_Angsuran
         ' "1,250,000" with the current culture's separator. CDec throws if txtJumlah or txtSisa2
         ' is not numeric.
         cmdSMS = F_PB_Trx.Replace("#", vbCr).Replace("(Now)", Now).Replace("(NoRek)", txtNo_Rek.Text).Replace("(Nama)", txtNama.Text).Replace("(Jumlah)", Format(CDec(txtJumlah.Text), "###,##0")).Replace("(Sisa)", Format(CDec(txtSisa2.Text), "###,##0")).Replace("(No_Trx)", txtNo_Trx.Text).Replace("(User_ID)", User_ID)
-        Call Fungsi.SMS(cmdNUM, cmdSMS, TelegramID)
+        ' A failed save sends no message and writes no log. The form is still cleared, so a second
+        ' save does not repeat the auto-debit steps that ran before the failure.
+        If Not Simpan_Gagal Then Call Fungsi.SMS(cmdNUM, cmdSMS, TelegramID)
         ' The logged amount is the raw text of txtJumlah, taken before CLEAR_Text empties it.
-        Fungsi.LOG("Insert", "Penerimaan Kredit", txtNo_Rek.Text, txtJumlah.Text, "")
+        If Not Simpan_Gagal Then Fungsi.LOG("Insert", "Penerimaan Kredit", txtNo_Rek.Text, txtJumlah.Text, "")
         Status = "New"
         Posted = False
         CLEAR_Text()
