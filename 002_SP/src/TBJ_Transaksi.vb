@@ -71,6 +71,7 @@ Public Class TBJ_Transaksi
 
     Sub CEK_Nasabah()
         Dim cmd As New SqlCommand
+        CLEAR_Nasabah()
         With cmd
             .Connection = CONN.Open
             .CommandText = "SELECT * FROM TBLNasabah WHERE No_ID=@No_ID"
@@ -78,25 +79,39 @@ Public Class TBJ_Transaksi
             Try
                 Reader = cmd.ExecuteReader
                 If Reader.Read Then
-                    ' A NULL column throws when converted to text. The Catch below then leaves
-                    ' this field and all later fields as they were.
-                    txtNo_Identitas.Text = Reader("No_Identitas")
-                    txtNama.Text = Reader("Nama_Nasabah")
-                    txtAlamat.Text = Reader("Alamat")
-                    txtKota.Text = Reader("Kota")
-                    txtProv.Text = Reader("Provinsi")
-                    txtPekerjaan.Text = Reader("Pekerjaan")
-                    txtPhone.Text = Reader("Telephone")
-                    txtTempat_L.Text = Reader("TempatLahir")
-                    txtTanggal_L.Text = Reader("TanggalLahir")
-                    txtAgama.Text = Reader("Agama")
-                    txtSex.Text = Reader("Sex")
+                    ' The fields were cleared above, and a NULL column gives empty text.
+                    txtNo_Identitas.Text = Reader("No_Identitas") & ""
+                    txtNama.Text = Reader("Nama_Nasabah") & ""
+                    txtAlamat.Text = Reader("Alamat") & ""
+                    txtKota.Text = Reader("Kota") & ""
+                    txtProv.Text = Reader("Provinsi") & ""
+                    txtPekerjaan.Text = Reader("Pekerjaan") & ""
+                    txtPhone.Text = Reader("Telephone") & ""
+                    txtTempat_L.Text = Reader("TempatLahir") & ""
+                    txtTanggal_L.Text = Reader("TanggalLahir") & ""
+                    txtAgama.Text = Reader("Agama") & ""
+                    txtSex.Text = Reader("Sex") & ""
                 End If
                 CONN.Close()
-            Catch
+            Catch ex As Exception
+                MsgBox("Program Error" & ex.Message, vbCritical)
                 CONN.Close()
             End Try
         End With
+    End Sub
+
+    Private Sub CLEAR_Nasabah()
+        txtNo_Identitas.Text = ""
+        txtNama.Text = ""
+        txtAlamat.Text = ""
+        txtKota.Text = ""
+        txtProv.Text = ""
+        txtPekerjaan.Text = ""
+        txtPhone.Text = ""
+        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
+        txtAgama.Text = ""
+        txtSex.Text = ""
     End Sub
 
     Sub CEK_Rekening()
@@ -107,6 +122,7 @@ Public Class TBJ_Transaksi
                         "Where No_Rek=@No_Rek"
             .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
             Try
+                txtNo_ID.Text = ""
                 Reader = cmd.ExecuteReader
                 If Reader.Read Then
                     txtNo_ID.Text = Reader("No_ID")
@@ -219,17 +235,7 @@ Public Class TBJ_Transaksi
         dtJT.Text = Date.Today.Date
 
         txtNo_ID.Text = ""
-        txtNo_Identitas.Text = ""
-        txtNama.Text = ""
-        txtAlamat.Text = ""
-        txtKota.Text = ""
-        txtProv.Text = ""
-        txtPekerjaan.Text = ""
-        txtPhone.Text = ""
-        txtTempat_L.Text = ""
-        txtTanggal_L.Text = ""
-        txtAgama.Text = ""
-        txtSex.Text = ""
+        CLEAR_Nasabah()
 
 
         Autorizhed = False
@@ -514,8 +520,8 @@ Public Class TBJ_Transaksi
     End Sub
 
     Private Sub txtNominal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNominal.KeyPress
-        ' Only digits, '.', '-' and Backspace (8) are allowed; every other key is replaced.
-        If InStr("0123456789.-", e.KeyChar) = 0 And Not (Asc(e.KeyChar) = 8) Then
+        ' Only digits, '.' and Backspace (8) are allowed; every other key is replaced.
+        If InStr("0123456789.", e.KeyChar) = 0 And Not (Asc(e.KeyChar) = 8) Then
             e.KeyChar = ""
         End If
     End Sub
