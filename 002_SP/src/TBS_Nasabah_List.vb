@@ -279,7 +279,7 @@ Public Class TBS_Nasabah_List
     ''' <summary>
     ''' Column 9 holds the journal number. "Data Lama" and "00" follow the Data_Awal setting, and
     ''' "Auto" and "000" never count as posted. Any other value is looked up in Jurnal_Head. If no
-    ''' head row is found, Posted keeps the value it had from an earlier call.
+    ''' head row is found, Posted is False.
     ''' </summary>
     Sub CEK_Posted()
         If DG.Item(9, DG.CurrentRow.Index).Value = "Data Lama" Or _
@@ -303,11 +303,12 @@ Public Class TBS_Nasabah_List
                 End With
                 Try
                     Reader = cmdJurnal_Head.ExecuteReader
+                    Posted = False
                     Do While Reader.Read
                         Posted = Reader.GetBoolean(0)
                     Loop
                     CONN.Close()
-                Catch ex As DataException
+                Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     CONN.Close()
                 End Try
@@ -327,7 +328,7 @@ Public Class TBS_Nasabah_List
         Try
             cmdTBS_Nasabah.ExecuteNonQuery()
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -345,7 +346,7 @@ Public Class TBS_Nasabah_List
         Try
             cmdTBS_Nasabah.ExecuteNonQuery()
             CONN.Close()
-        Catch ex As DataException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
             CONN.Close()
         End Try
@@ -420,7 +421,7 @@ Public Class TBS_Nasabah_List
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
