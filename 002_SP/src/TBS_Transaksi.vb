@@ -199,11 +199,13 @@ Public Class TBS_Transaksi
     End Sub
 
     ''' <summary>
-    ''' Looks up the customer by txtNo_ID, which CEK_Rekening fills, so this must run after it. On
-    ''' any failure the fields already set stay as they are and the connection is closed.
+    ''' Looks up the customer by txtNo_ID, which CEK_Rekening fills, so this must run after it. The
+    ''' fields are cleared first and a NULL column gives empty text; any other failure shows a
+    ''' message and closes the connection.
     ''' </summary>
     Public Sub CEK_Nasabah()
         Dim CMD_Nasabah As New SqlClient.SqlCommand
+        CLEAR_Nasabah()
         With CMD_Nasabah
             .Connection = Conn.Open
             .CommandText = "SELECT * FROM TBLNasabah WHERE No_ID=@No_ID"
@@ -212,17 +214,17 @@ Public Class TBS_Transaksi
                 Reader = CMD_Nasabah.ExecuteReader
                 If Reader.Read Then
                     With Me
-                        .txtNo_Identitas.Text = Reader("No_Identitas")
-                        .txtNama.Text = Reader("Nama_Nasabah")
-                        .txtAlamat.Text = Reader("Alamat")
-                        .txtKota.Text = Reader("Kota")
-                        .txtProv.Text = Reader("Provinsi")
-                        .txtPekerjaan.Text = Reader("Pekerjaan")
-                        .txtPhone.Text = Reader("Telephone")
-                        .txtTempat_L.Text = Reader("TempatLahir")
-                        .txtTanggal_L.Text = Reader("TanggalLahir")
-                        .txtAgama.Text = Reader("Agama")
-                        .txtSex.Text = Reader("Sex")
+                        .txtNo_Identitas.Text = Reader("No_Identitas") & ""
+                        .txtNama.Text = Reader("Nama_Nasabah") & ""
+                        .txtAlamat.Text = Reader("Alamat") & ""
+                        .txtKota.Text = Reader("Kota") & ""
+                        .txtProv.Text = Reader("Provinsi") & ""
+                        .txtPekerjaan.Text = Reader("Pekerjaan") & ""
+                        .txtPhone.Text = Reader("Telephone") & ""
+                        .txtTempat_L.Text = Reader("TempatLahir") & ""
+                        .txtTanggal_L.Text = Reader("TanggalLahir") & ""
+                        .txtAgama.Text = Reader("Agama") & ""
+                        .txtSex.Text = Reader("Sex") & ""
                         Try
                             ' The column may be missing or NULL; in either case the notification
                             ' gets an empty ID.
@@ -234,9 +236,25 @@ Public Class TBS_Transaksi
                 End If
                 Conn.Close()
             Catch ex As Exception
+                MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
                 Conn.Close()
             End Try
         End With
+    End Sub
+
+    Private Sub CLEAR_Nasabah()
+        txtNo_Identitas.Text = ""
+        txtNama.Text = ""
+        txtAlamat.Text = ""
+        txtKota.Text = ""
+        txtProv.Text = ""
+        txtPekerjaan.Text = ""
+        txtPhone.Text = ""
+        txtTempat_L.Text = ""
+        txtTanggal_L.Text = ""
+        txtAgama.Text = ""
+        txtSex.Text = ""
+        TelegramID = ""
     End Sub
 
     Public Sub CEK_Rekening()
@@ -246,6 +264,7 @@ Public Class TBS_Transaksi
             .CommandText = "Select * From TBS_Nasabah_Q Where No_Rek=@No_Rek"
             .Parameters.AddWithValue("@No_Rek", Me.txtNo_Rek.Text)
             Try
+                txtNo_ID.Text = ""
                 Reader = CMD_Rek.ExecuteReader
                 If Reader.Read Then
                     ' Columns are read by position: 1 goes to the customer ID, 7 is the balance, 8
@@ -565,17 +584,7 @@ Public Class TBS_Transaksi
         txtSaldo.Text = 0
         txtKeterangan.Text = ""
         txtNo_ID.Text = ""
-        txtNo_Identitas.Text = ""
-        txtNama.Text = ""
-        txtAlamat.Text = ""
-        txtKota.Text = ""
-        txtProv.Text = ""
-        txtPekerjaan.Text = ""
-        txtPhone.Text = ""
-        txtTempat_L.Text = ""
-        txtTempat_L.Text = ""
-        txtAgama.Text = ""
-        txtSex.Text = ""
+        CLEAR_Nasabah()
     End Sub
 
     ''' <summary>
@@ -837,9 +846,9 @@ Public Class TBS_Transaksi
     End Sub
 
     Private Sub txtNominal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNominal.KeyPress
-        ' Allows only digits, '.', '-' and backspace; Chr(0) discards any other key. Commas appear
+        ' Allows only digits, '.' and backspace; Chr(0) discards any other key. Commas appear
         ' only through the formatting.
-        If InStr("0123456789.-", e.KeyChar) = 0 And Asc(e.KeyChar) <> 8 Then
+        If InStr("0123456789.", e.KeyChar) = 0 And Asc(e.KeyChar) <> 8 Then
             e.KeyChar = Chr(0)
         End If
     End Sub
