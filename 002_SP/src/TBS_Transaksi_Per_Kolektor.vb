@@ -19,7 +19,7 @@ Public Class TBS_Transaksi_Per_Kolektor
                 End If
                 ' The connection is closed whether or not the collector was found.
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
