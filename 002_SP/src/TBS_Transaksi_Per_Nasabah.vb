@@ -20,7 +20,7 @@ Public Class TBS_Transaksi_Per_Nasabah
                     MsgBox("Nasabah tidak ditemukan. tekan F5 untuk mencari!")
                 End If
                 CONN.Close()
-            Catch myerror As DataException
+            Catch myerror As Exception
                 MessageBox.Show(myerror.Message)
                 CONN.Close()
             End Try
@@ -46,14 +46,16 @@ Public Class TBS_Transaksi_Per_Nasabah
                 .Parameters.AddWithValue("@No_Rek", txtNo_Rek.Text)
                 Try
                     Reader = cmdNasabah.ExecuteReader()
-                    ' A missing account row or a read error starts the running balance from 0.
-                    If Reader.Read Then
+                    ' A missing account row or a null Saldo_Awal starts the running balance from 0.
+                    If Reader.Read AndAlso Not IsDBNull(Reader.GetValue(0)) Then
                         tempSaldo = (Reader.GetValue(0))
                     Else
                         tempSaldo = 0
                     End If
                 Catch ex As Exception
-                    tempSaldo = 0
+                    MsgBox("ERROR READING Saldo_Awal " & ex.Message, MsgBoxStyle.Critical)
+                    CONN.Close()
+                    Exit Sub
                 End Try
             End With
             '-------------------------------------------------------
@@ -113,11 +115,14 @@ Public Class TBS_Transaksi_Per_Nasabah
                             MsgBox("ERROR ON UPDATING Transaksi " & ex.Message, MsgBoxStyle.Critical)
                             ' Rows updated before a failing one keep their new balances; later
                             ' rows keep their old ones.
+                            Me.Cursor = Cursors.Default
+                            CONN.Close()
                             Exit Sub
                         End Try
                     End With
                     PB.Value += 1
                 Next
+                CONN.Close()
 
                 Me.Cursor = Cursors.Default
                 MsgBox("Kalkulasi Ulang Rekening Tabungan No. " & txtNo_Rek.Text & " Sukses.", MsgBoxStyle.Information)
@@ -213,8 +218,8 @@ Public Class TBS_Transaksi_Per_Nasabah
 
         Tahun = Format(Date.Today, "yyyy")
         Bulan = Format(Date.Today, "MM")
-        ' Builds the first day of the current month as a month/day/year string.
-        dtDari.Value = CDate(Bulan & "/1/" & Tahun & "")
+        ' Builds the first day of the current month from the year and month directly.
+        dtDari.Value = New Date(Date.Today.Year, Date.Today.Month, 1)
         dtSampai.Value = Date.Today
 
         txtBarisMulai.Text = 1
@@ -337,18 +342,14 @@ Public Class TBS_Transaksi_Per_Nasabah
             End With
         Next
 
-        '**** CEK JUMLAH BARIS DATA
-        TotalBaris = DG.RowCount
-        If Convert.ToInt16(txtJumlahBaris.Text) <= DG.RowCount Then
-            TotalBaris = txtJumlahBaris.Text
-        Else
-            TotalBaris = DG.RowCount
-        End If
-
         '**** ISI DATA YANG DIPILIH 
         Dim LooprowCount As Integer = 0
         Try
-            For x As Integer = txtBarisMulai.Text To txtJumlahBaris.Text
+            '**** CEK JUMLAH BARIS DATA: the last line is JumlahBaris, or earlier when the grid runs
+            ' out of rows from the current one.
+            TotalBaris = DG.RowCount - DG.CurrentRow.Index + Convert.ToInt16(txtBarisMulai.Text) - 1
+            If Convert.ToInt16(txtJumlahBaris.Text) < TotalBaris Then TotalBaris = txtJumlahBaris.Text
+            For x As Integer = txtBarisMulai.Text To TotalBaris
                 Dim cmdTBSPass As New SqlCommand
                 With cmdTBSPass
                     .Parameters.Clear()
@@ -370,10 +371,11 @@ Public Class TBS_Transaksi_Per_Nasabah
                 LooprowCount += 1
             Next
         Catch ex As Exception
+            MsgBox("ERROR ON INSERTING TBS_Print " & ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
+            Exit Sub
         End Try
 
-        ' Printing runs even when the loop above stopped early, because its errors are caught with
-        ' no action.
         DP_Tabungan.Print_To_Printer()
     End Sub
 
@@ -389,7 +391,7 @@ Public Class TBS_Transaksi_Per_Nasabah
             Try
                 cryRpt.SetDatabaseLogon(My.Settings.UserID, My.Settings.Password)
             Catch ex As Exception
-                MsgBox("Set Manualy User ID = " & My.Settings.UserID & ", Password = " & My.Settings.Password & " ERROR LOGIN ODBC " & ex.Message, MsgBoxStyle.Exclamation)
+                MsgBox("Set Manualy User ID = " & My.Settings.UserID & " ERROR LOGIN ODBC " & ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
         '---------------------------------------------------------
