@@ -7,6 +7,8 @@ Public Class TB_Header_List
             .Connection = CONN.Open
             .CommandType = CommandType.Text
             .CommandText = strSQLTB_Head
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
         Try
             daTB_Head = New SqlClient.SqlDataAdapter(cmdTB_Head)
@@ -61,8 +63,8 @@ Public Class TB_Header_List
             ElseIf chkAllCabang.Checked = True Then
                 .CommandText = "Select SUM([Penarikan]) From TB_Header_Q Where Tgl_Transaksi Between @Dari And @Sampai"
             End If
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
         End With
         ' SUM returns NULL when no row matches. CDec then throws, and the Catch shows 0 instead.
         Reader = cmd.ExecuteReader
@@ -86,6 +88,7 @@ Public Class TB_Header_List
             .Parameters.AddWithValue("@No_Trx", DG.Item(5, DG.CurrentRow.Index).Value)
             Try
                 Reader = cmdJurnal_Head.ExecuteReader
+                Posted = False
                 While Reader.Read
                     Posted = Reader.GetBoolean(0)
                 End While
@@ -160,11 +163,11 @@ Public Class TB_Header_List
     End Sub
     Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         If Me.chkAllCabang.Checked = False And Me.chkAllKomputer.Checked = False Then
-            strSQLTB_Head = "Select * From TB_Header_Q Where No_Trx LIKE '" & My.Settings.KodeCabang & My.Settings.IDKomputer & "%' AND Tgl_Transaksi Between '" & dtDari.Text & "' And '" & dtSampai.Text & "' Order By No_Trx"
+            strSQLTB_Head = "Select * From TB_Header_Q Where No_Trx LIKE '" & My.Settings.KodeCabang & My.Settings.IDKomputer & "%' AND Tgl_Transaksi Between @Dari And @Sampai Order By No_Trx"
         ElseIf Me.chkAllKomputer.Checked = True And Me.chkAllCabang.Checked = False Then
-            strSQLTB_Head = "Select * From TB_Header_Q Where No_Trx LIKE '" & My.Settings.KodeCabang & "%' AND Tgl_Transaksi Between '" & dtDari.Text & "' And '" & dtSampai.Text & "' Order By No_Trx"
+            strSQLTB_Head = "Select * From TB_Header_Q Where No_Trx LIKE '" & My.Settings.KodeCabang & "%' AND Tgl_Transaksi Between @Dari And @Sampai Order By No_Trx"
         ElseIf Me.chkAllCabang.Checked = True Then
-            strSQLTB_Head = "Select * From TB_Header_Q Where Tgl_Transaksi Between '" & dtDari.Text & "' And '" & dtSampai.Text & "' Order By No_Trx"
+            strSQLTB_Head = "Select * From TB_Header_Q Where Tgl_Transaksi Between @Dari And @Sampai Order By No_Trx"
         End If
         SELECT_TB_Header()
         DG_TB_Head()
@@ -178,8 +181,7 @@ Public Class TB_Header_List
         ' The check keeps CurrentRow from being used on an empty grid.
         If DG.RowCount > 0 Then
             If e.KeyCode = Keys.Delete Then
-                ' Posted is only assigned when Jurnal_Head returns a row. With no matching journal
-                ' it keeps whatever value it had before.
+                ' Posted is reset first, so with no matching journal it is False.
                 CEK_Posted()
                 If Posted = False Then
                     ' Editing permits deletion of unposted withdrawals. Posted ones are refused
