@@ -12,8 +12,8 @@ Public Class Tutup_Buku
         Dim CMD As New SqlCommand
         With CMD
             .Connection = CONN.Open
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             .CommandText = "UPDATE Jurnal_Detail Set Posted=1 WHERE Posted=0 And Tanggal BETWEEN @Dari AND @Sampai"
             Try
                 .ExecuteNonQuery()
@@ -27,8 +27,8 @@ Public Class Tutup_Buku
         Dim CMD As New SqlCommand
         With CMD
             .Connection = CONN.Open
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             .CommandText = "UPDATE Jurnal_Head Set Posted=1 WHERE Posted=0 and Tanggal BETWEEN @Dari AND @Sampai"
             Try
                 .ExecuteNonQuery()
@@ -42,8 +42,8 @@ Public Class Tutup_Buku
         Dim CMD As New SqlCommand
         With CMD
             .Connection = CONN.Open
-            .Parameters.AddWithValue("@Dari", dtDari.Text)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Text)
+            .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             .CommandText = "Insert Into Jurnal_Closed (No_Trx,Tanggal,Idx,KodeAkun,Debet,Kredit)" & _
                            "SELECT No_Trx,Tanggal,Idx, KodeAkun,Debet, Kredit FROM Jurnal_Detail" & _
                            " WHERE Posted=0 And Tanggal BETWEEN @Dari AND @Sampai"
