@@ -64,6 +64,12 @@ Module Fungsi
         Return New Date(Tanggal.Year, Tanggal.Month, Date.DaysInMonth(Tanggal.Year, Tanggal.Month))
     End Function
 
+    ' A date as a Crystal DateTime(...) literal for a selection formula, the same whatever the
+    ' machine's date format.
+    Public Function CrDateTime(ByVal d As Date) As String
+        Return "DateTime(" & d.ToString("yyyy, M, d", System.Globalization.CultureInfo.InvariantCulture) & ", 0, 0, 0)"
+    End Function
+
     ''' <summary>
     ''' Logs every table of the loaded cryRpt on to the database with the connection settings.
     ''' The server and database come from the ODBC data source that CreateDSN.SQL writes.

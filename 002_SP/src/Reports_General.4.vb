@@ -1644,9 +1644,4 @@ Partial Public Class Reports_General
         Return value.Replace("'", "''")
     End Function
 
-    ' A date as a Crystal DateTime(...) literal, the same whatever the machine's date format.
-    Private Shared Function CrDateTime(ByVal d As Date) As String
-        Return "DateTime(" & d.ToString("yyyy, M, d", System.Globalization.CultureInfo.InvariantCulture) & ", 0, 0, 0)"
-    End Function
-
 End Class

@@ -59,10 +59,6 @@ Public Class Reports_WithDate
         crParameterFieldLocation.ApplyCurrentValues(crParameterValues)
     End Sub
 
-    Private Function CrDateTime(ByVal d As Date) As String
-        Return "DateTime(" & d.ToString("yyyy, M, d", System.Globalization.CultureInfo.InvariantCulture) & ", 0, 0, 0)"
-    End Function
-
     Public Sub GET_System()
         cmdSystem = New SqlClient.SqlCommand
         With cmdSystem
