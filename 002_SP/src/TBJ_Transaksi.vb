@@ -11,6 +11,7 @@ Public Class TBJ_Transaksi
 
     Dim Locked_Saldo As Double
     Dim No_Rek_Kredit As String
+    Dim Simpan_OK As Boolean
 
     Sub GET_NUM()
         Dim cmd As New SqlCommand("SELECT MAX([No_Trx]) AS MaxID FROM TBJ_Transaksi WHERE No_Trx LIKE @Pattern", CONN.Open)
@@ -139,6 +140,7 @@ Public Class TBJ_Transaksi
                         If Date.Today.Date < Tanggal_Jatuh_Tempo Then
                             Msg = MsgBox("Nasabah Belum Jatuh Tempo. Lanjutkan Penarikan?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
                             If Msg = MsgBoxResult.No Then
+                                CONN.Close()
                                 Exit Sub
                             End If
                         End If
@@ -156,7 +158,12 @@ Public Class TBJ_Transaksi
                     MsgBox("Nasabah tidak ditemukan. Masukkan kembali ID Nasabah, atau tekan F5 untuk mencari.", MsgBoxStyle.Exclamation)
                 End If
                 CONN.Close()
-            Catch
+            Catch ex As Exception
+                MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
+                If Status = "New" Then
+                    txtSaldo_Lalu.Text = 0
+                    txtNominal.Text = 0
+                End If
                 CONN.Close()
             End Try
         End With
@@ -191,6 +198,16 @@ Public Class TBJ_Transaksi
 
     Sub UPDATE_Transaksi()
         Dim cmd As New SqlCommand
+        Dim Nilai_Penalti As Decimal
+        Simpan_OK = False
+        If txtPenalti.Text = "" Then
+            txtPenalti.Text = 0
+        End If
+        If Not Decimal.TryParse(txtPenalti.Text, Nilai_Penalti) Then
+            MsgBox("Penalti tidak valid.", MsgBoxStyle.Exclamation)
+            txtPenalti.Select()
+            Exit Sub
+        End If
         With cmd
             .Connection = CONN.Open
             .Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
@@ -199,14 +216,11 @@ Public Class TBJ_Transaksi
             .Parameters.AddWithValue("@Jumlah", Convert.ToDecimal(txtNominal.Text))
             .Parameters.AddWithValue("@Keterangan", txtKeterangan.Text)
             .Parameters.AddWithValue("@Jurnal_ID", txtJurnal_ID.Text)
-            ' txtPenalti must hold a number, because Convert.ToDecimal throws on empty text and
-            ' this line runs outside the Try. txtPenalti_KeyDown writes 0 when Enter is pressed on
-            ' an empty box.
             .Parameters.AddWithValue("@Penalti", Convert.ToDecimal(txtPenalti.Text))
             .CommandText = "UPDATE TBJ_Transaksi SET No_Trx=@No_Trx,No_Rek=@No_Rek,Tgl_Trx=@Tgl_Trx,Jumlah=@Jumlah,Keterangan=@Keterangan,Jurnal_ID=@Jurnal_ID,Penalti=@Penalti WHERE No_Trx=@No_Trx"
         End With
         Try
-            cmd.ExecuteNonQuery()
+            Simpan_OK = cmd.ExecuteNonQuery() > 0
             CONN.Close()
         Catch ex As Exception
             MsgBox("Program Error" & ex.Message, vbCritical)
@@ -290,6 +304,7 @@ Public Class TBJ_Transaksi
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
+        CONN.Close()
     End Sub
     Sub GET_NUM_JURNAL()
         ' This literal is the value UPDATE_Transaksi stores as Jurnal_ID.
@@ -583,6 +598,10 @@ Public Class TBJ_Transaksi
         Else
 
             SIMPAN()
+            If Not Simpan_OK Then
+                Autorizhed = False
+                Exit Sub
+            End If
 
 
             ' Auto_Print only changes the default button; the question is always asked.
@@ -611,6 +630,11 @@ Public Class TBJ_Transaksi
             dtTanggal.Select()
             ' This reset makes the next close or cancel treat the form as a new transaction again.
             Status = "New"
+            If txtNo_Trx.Text = "" Then
+                GET_NUM()
+                GET_NUM_JURNAL()
+                INS_NUM()
+            End If
             Autorizhed = False
         End If
     End Sub
