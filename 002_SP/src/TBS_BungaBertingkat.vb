@@ -106,7 +106,7 @@ Public Class TBS_BungaBertingkat
     End Sub
 
     Private Sub DG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DG.CurrentRow IsNot Nothing Then
             ' Only Yes deletes.
             Msg = MsgBox("Hapus Bunga Bertingkat " & DG(0, DG.CurrentRow.Index).Value & "?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
             If Msg = vbNo Then
@@ -131,16 +131,16 @@ Public Class TBS_BungaBertingkat
 
     Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSimpan.Click
         Dim cmd As New SqlCommand
-        With cmd
-            .Connection = CONN.Open
-            .CommandText = _
-            "INSERT INTO TBS_BungaBertingkat VALUES (@Jenis,@Saldo_Min,@Suku_Bunga)"
-            .Parameters.AddWithValue("@Jenis", If(Jenis, ""))
-            ' Text is parsed with the current culture's separators.
-            .Parameters.AddWithValue("@Saldo_Min", Convert.ToDecimal(txtSaldoMin.Text))
-            .Parameters.AddWithValue("@Suku_Bunga", Convert.ToDecimal(txtSukuBunga.Text))
-        End With
         Try
+            With cmd
+                .CommandText = _
+                "INSERT INTO TBS_BungaBertingkat VALUES (@Jenis,@Saldo_Min,@Suku_Bunga)"
+                .Parameters.AddWithValue("@Jenis", If(Jenis, ""))
+                ' Text is parsed with the current culture's separators.
+                .Parameters.AddWithValue("@Saldo_Min", Convert.ToDecimal(txtSaldoMin.Text))
+                .Parameters.AddWithValue("@Suku_Bunga", Convert.ToDecimal(txtSukuBunga.Text))
+                .Connection = CONN.Open
+            End With
             cmd.ExecuteNonQuery()
             ' Logged only after the insert succeeds.
             Fungsi.LOG("Insert", "TBS Bunga Bertingkat", "", 0, "Menambah atau merubah struktur bunga bertingkat Tabungan")
