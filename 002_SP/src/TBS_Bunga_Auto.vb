@@ -276,8 +276,11 @@ Public Class TBS_Bunga_Auto
             PB.Value = 0
             lblRemaining.Text = Count & " Record Remaining"
             Me.Cursor = Cursors.WaitCursor
-            ' Close is disabled because DoEvents lets clicks through during the loop.
+            ' Close, Refresh and Bunga Bertingkat are disabled because DoEvents lets clicks through
+            ' during the loop.
             btnTutup.Enabled = False
+            btnRefresh.Enabled = False
+            btnBungaBertingkat.Enabled = False
             For Each dr As DataRow In dtTBS_Bunga.Rows
 
                 Application.DoEvents()
@@ -302,6 +305,8 @@ Public Class TBS_Bunga_Auto
                 lblRemaining.Text = (Count - PB.Value) & " Record Remaining" & " " & "Of" & " " & Format(CDec(Count), "###,##0") & " Record"
             Next
             ' Reloads the grid and totals after posting.
+            btnRefresh.Enabled = True
+            btnBungaBertingkat.Enabled = True
             btnRefresh.PerformClick()
             Me.Cursor = Cursors.Default
             btnTutup.Enabled = True
@@ -329,6 +334,8 @@ Public Class TBS_Bunga_Auto
                 lblRemaining.Text = Count & " Record Remaining"
                 Me.Cursor = Cursors.WaitCursor
                 btnTutup.Enabled = False
+                btnRefresh.Enabled = False
+                btnBungaBertingkat.Enabled = False
                 For Each dr As DataRow In dtTBS_Bunga.Rows
 
                     Application.DoEvents()
@@ -344,6 +351,8 @@ Public Class TBS_Bunga_Auto
                     lblProcess.Text = strNoRek & " : " & strNama & " ----> " & Format(CDec(Jumlah), "###,##0") & ""
                     lblRemaining.Text = (Count - PB.Value) & " Record Remaining" & " " & "Of" & " " & Format(CDec(Count), "###,##0") & " Record"
                 Next
+                btnRefresh.Enabled = True
+                btnBungaBertingkat.Enabled = True
                 btnRefresh.PerformClick()
                 Me.Cursor = Cursors.Default
                 btnTutup.Enabled = True
@@ -352,6 +361,10 @@ Public Class TBS_Bunga_Auto
         Catch ex As Exception
             MsgBox("Program Error" & vbNewLine & Err.Description)
             CONN.Close()
+            Me.Cursor = Cursors.Default
+            btnTutup.Enabled = True
+            btnRefresh.Enabled = True
+            btnBungaBertingkat.Enabled = True
         End Try
     End Sub
 
@@ -415,6 +428,7 @@ Public Class TBS_Bunga_Auto
 
     Public Sub PROSES_BungaBertingkat()
         'Bunga Bertingkat
+        Dim SimpanOn As Boolean = btnSimpan.Enabled
         Try
             cmdTBS_Bunga = New SqlCommand
             cmdTBS_Bunga.Connection = CONN.Open
@@ -433,10 +447,15 @@ Public Class TBS_Bunga_Auto
                 lblRemaining.Text = Count & " Record Remaining"
                 Me.Cursor = Cursors.WaitCursor
                 btnTutup.Enabled = False
+                btnRefresh.Enabled = False
+                btnBungaBertingkat.Enabled = False
+                btnSimpan.Enabled = False
                 For Each dr As DataRow In dtTBS_Bunga.Rows
 
                     Application.DoEvents()
                     strNoRek = CType((dr(0)), String)
+                    strNama = CType((dr(1)), String)
+                    Jumlah = CDbl(dr(6))
                     Jenis = CStr(dr("Jenis"))
                     Saldo_Min = CDbl(dr("Saldo_Min"))
 
@@ -448,6 +467,9 @@ Public Class TBS_Bunga_Auto
                     lblProcess.Text = strNoRek & " : " & strNama & " ----> " & Format(CDec(Jumlah), "###,##0") & ""
                     lblRemaining.Text = (Count - PB.Value) & " Record Remaining" & " " & "Of" & " " & Format(CDec(Count), "###,##0") & " Record"
                 Next
+                btnRefresh.Enabled = True
+                btnBungaBertingkat.Enabled = True
+                btnSimpan.Enabled = SimpanOn
                 btnRefresh.PerformClick()
                 Me.Cursor = Cursors.Default
                 btnTutup.Enabled = True
@@ -456,6 +478,11 @@ Public Class TBS_Bunga_Auto
         Catch ex As Exception
             MsgBox("Program Error" & vbNewLine & Err.Description)
             CONN.Close()
+            Me.Cursor = Cursors.Default
+            btnTutup.Enabled = True
+            btnRefresh.Enabled = True
+            btnBungaBertingkat.Enabled = True
+            btnSimpan.Enabled = SimpanOn
         End Try
     End Sub
 
