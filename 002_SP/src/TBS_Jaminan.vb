@@ -82,15 +82,18 @@ Public Class TBS_Jaminan
         ' Both fields hold text formatted as "###,##0" and are parsed back with the current
         ' culture. Equal amounts pass. A balance of 5,000,000 against an outstanding 6,000,000 is
         ' refused.
-        If Convert.ToDecimal(txtSaldo_Tab.Text) < Convert.ToDecimal(txtSisa_Kredit.Text) Then
-            MsgBox("Saldo Tabungan Lebih Kecil Dari Sisa Kredit. Tidak dapat dilanjutkan", MsgBoxStyle.Critical)
-            Exit Sub
-        End If
-
+        Dim trans As SqlTransaction = Nothing
         Try
+            If Convert.ToDecimal(txtSaldo_Tab.Text) < Convert.ToDecimal(txtSisa_Kredit.Text) Then
+                MsgBox("Saldo Tabungan Lebih Kecil Dari Sisa Kredit. Tidak dapat dilanjutkan", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
+
             Dim cmd As New SqlCommand
             With cmd
                 .Connection = CONN.Open
+                trans = .Connection.BeginTransaction
+                .Transaction = trans
                 ' Each savings account keeps at most one pledge row, so saving again replaces its
                 ' earlier loan link instead of adding another.
                 .CommandText = "DELETE FROM TBS_Jaminan WHERE No_Rek_Tab=@No_Rek_Tab"
@@ -107,11 +110,13 @@ Public Class TBS_Jaminan
                 .Parameters.AddWithValue("@Sisa", Convert.ToDecimal(txtSisa_Kredit.Text))
                 .ExecuteNonQuery()
             End With
+            trans.Commit()
 
             LOG("Insert", "Tabungan Sebagai Jaminan", "Deposito:" & txtNo_Rek_Tab.Text & " Kredit:" & txtNo_Rek_Kredit.Text & "", 0, "")
             MsgBox("Sukses", vbInformation)
 
         Catch ex As Exception
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             MsgBox(System.Reflection.MethodInfo.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
