@@ -62,6 +62,7 @@ Public Class TBS_Jenis
     Sub GET_CODE()
         ' Cells are read by position, so these indexes follow the column order returned by SELECT
         ' * and must change with it.
+        If DG.CurrentRow Is Nothing Then Exit Sub
         txtJenis.Text = DG(0, DG.CurrentRow.Index).Value
         txtPengendapan.Text = DG(1, DG.CurrentRow.Index).Value
         txtSuku_Bunga.Text = DG(2, DG.CurrentRow.Index).Value
@@ -122,7 +123,12 @@ Public Class TBS_Jenis
                     ",@Saldo_Min_Bunga" & _
                     ",@Administrasi)"
             End If
-            UPDATE_Jenis()
+            Try
+                UPDATE_Jenis()
+            Catch ex As Exception
+                MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
+            End Try
         End With
         LOG("Edit/Insert", "Jenis Tabungan", txtJenis.Text, 0, "")
         SELECT_TBS_Jenis()
@@ -136,6 +142,7 @@ Public Class TBS_Jenis
     Sub UPDATE_Jenis()
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
+        Try
         With New SqlCommand
             .Connection = CONN.Open
             .CommandText = strSQLUpdateJenis
@@ -160,7 +167,10 @@ Public Class TBS_Jenis
                 .ExecuteNonQuery()
             End If
         End With
-        Cursor = Cursors.Default
+        Finally
+            Cursor = Cursors.Default
+            CONN.Close()
+        End Try
     End Sub
 
     Private Sub DG_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG.CellDoubleClick
@@ -173,6 +183,7 @@ Public Class TBS_Jenis
         ElseIf e.KeyCode = Keys.Delete Then
             ' Loads the row first so that the delete below uses this row's Jenis, not whatever was
             ' typed.
+            If DG.CurrentRow Is Nothing Then Exit Sub
             GET_CODE()
             btnHapus.PerformClick()
         End If
