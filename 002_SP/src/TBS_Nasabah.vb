@@ -110,6 +110,9 @@ Public Class TBS_Nasabah
             txtNo_Rek.Text = strnumeric
             CONN.Close()
         Catch ex As Exception
+            CONN.Close()
+            txtNo_Rek.Text = ""
+            MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
             txtNo_Rek.Select()
         End Try
 
@@ -143,7 +146,7 @@ Public Class TBS_Nasabah
             Chk_Lama.Enabled = False
 
         Else
-            Chk_Lama.Checked = True
+            If Status <> "Edit" Then Chk_Lama.Checked = True
             Chk_Lama.Enabled = True
         End If
         txtNo_ID.Enabled = True
@@ -288,6 +291,7 @@ Public Class TBS_Nasabah
                 End If
                 ' This must stay after every Reader(...) read above, because CEK_Nasabah replaces
                 ' the shared Reader.
+                Reader.Close()
                 CEK_Nasabah()
                 ' The button caption is the save mode. UPDATE_TBS_Nasabah issues an UPDATE for
                 ' "Update" and an INSERT for "Simpan".
@@ -302,6 +306,7 @@ Public Class TBS_Nasabah
                     Disable_Content()
                 End If
             Else
+                Reader.Close()
                 Status = "New"
                 Msg = MsgBox("Kosongkan Data Isian?", MsgBoxStyle.YesNo)
                 If Msg = vbYes Then
@@ -326,10 +331,11 @@ Public Class TBS_Nasabah
         ' The account number stays locked after any lookup until Cancel or Save runs FIRST_Load.
         txtNo_Rek.Enabled = False
         btnBatal.Enabled = True
+        CONN.Close()
         SQLCmd = Nothing
     End Sub
     ''' <summary>
-    ''' Fills the member name for txtNo_ID. Errors are swallowed and leave the name as it was.
+    ''' Fills the member name for txtNo_ID. Errors are shown and leave the name as it was.
     ''' </summary>
     Sub CEK_Nasabah()
         Dim SQLCmd As New System.Data.SqlClient.SqlCommand
@@ -347,8 +353,11 @@ Public Class TBS_Nasabah
                 ' The F5 hint matches txtNo_ID_KeyDown, which opens the member search on F5.
                 MsgBox("Nasabah tidak ditemukan. Masukkan kembali ID Nasabah, atau tekan F5 untuk mencari.", MsgBoxStyle.Exclamation)
             End If
+            Reader.Close()
         Catch ex As Exception
+            MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
+        CONN.Close()
     End Sub
     Sub CEK_Kolektor()
         Dim SQLCmd As New System.Data.SqlClient.SqlCommand
@@ -370,6 +379,9 @@ Public Class TBS_Nasabah
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            CONN.Close()
         End Try
 
     End Sub
@@ -414,7 +426,11 @@ Public Class TBS_Nasabah
             .Parameters.AddWithValue("@User_ID", User_ID)
 
             .CommandText = "INSERT INTO TBS_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_Trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID) VALUES(@No_Trx,@No_Rek,@Tgl_Trx,@Kode_Trx,@Debet,@Kredit,@Saldo,@Keterangan,@Jurnal_ID,@User_ID)"
-            .ExecuteNonQuery()
+            Try
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
+            End Try
         End With
     End Sub
     ''' <summary>
@@ -452,6 +468,7 @@ Public Class TBS_Nasabah
                     ' screen.
                     Dim resizeImage2 As Image = ResizeImage(PicGambar.Image, New Size(135, 135), False)
                     resizeImage2.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+                    resizeImage2.Dispose()
                     Dim picinbyte = stream.ToArray
                     .Parameters.AddWithValue("@TTD", picinbyte)
                     GotImage = True
@@ -482,8 +499,11 @@ Public Class TBS_Nasabah
             End If
         End With
 
-        SQLCmd.ExecuteNonQuery()
-        CONN.Close()
+        Try
+            SQLCmd.ExecuteNonQuery()
+        Finally
+            CONN.Close()
+        End Try
 
     End Sub
 
@@ -821,7 +841,7 @@ Public Class TBS_Nasabah
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         OFDAmbil_Gambar.Filter = "Image File (*.jpg;*.jpeg;*.bmp;*.png)|*.jpg;*.jpeg;*.bmp;*.png"
         OFDAmbil_Gambar.RestoreDirectory = True
-        OFDAmbil_Gambar.ShowDialog()
+        If OFDAmbil_Gambar.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If OFDAmbil_Gambar.FileName <> "" Then
             PicGambar.SizeMode = PictureBoxSizeMode.StretchImage
             PicGambar.ImageLocation = OFDAmbil_Gambar.FileName

@@ -242,6 +242,8 @@ Public Class SavingsTests
             f.txtBunga.Text = "4"
             f.btnSimpan.PerformClick()
             Assert.Equal(4D, CDec(Scalar("SELECT Suku_Bunga FROM TBS_Nasabah WHERE No_Rek='77000003'")))
+            ' Editing a regular account keeps it regular: it is not flagged as old data.
+            Assert.Equal("000", CStr(Scalar("SELECT Jurnal_ID FROM TBS_Nasabah WHERE No_Rek='77000003'")))
             pick("77000004")
             Press(list.DG, Keys.Delete)
             Assert.StartsWith("Anda Tidak Dapat Menghapus Nasabah Ini.", d.Last)
