@@ -10,6 +10,7 @@ Public Class TBS_Pemindahan_Saldo
     Dim No_Rek As String
     Dim Tanggal As Date = Fungsi.GetFirstDayOfMonth(Date.Today.Date)
     Dim Saldo As Double
+    Dim DeleteOk As Boolean
 
     Sub DELETE_Pemindahan()
         Dim cmd As New SqlCommand
@@ -21,8 +22,10 @@ Public Class TBS_Pemindahan_Saldo
             .Parameters.AddWithValue("@Tgl_Awal", Fungsi.GetFirstDayOfMonth(Date.Today.Date))
             .Parameters.AddWithValue("@Tgl_Akhir", Fungsi.GetLastDayOfMonth(Date.Today.Date))
         End With
+        DeleteOk = False
         Try
             cmd.ExecuteNonQuery()
+            DeleteOk = True
         Catch ex As Exception
             MsgBox("ERROR ON DELETE " & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -45,6 +48,8 @@ Public Class TBS_Pemindahan_Saldo
                 lblStatus.Text = "Mohon Tunggu....."
                 ' With no control box, hiding OK leaves no way to close the form mid-run.
                 OK_Button.Visible = False
+                btnStart.Enabled = False
+                btnCancel.Enabled = False
                 Dim RecCount As Integer = dtTBS_Nasabah_.Rows.Count
                 PB.Maximum = RecCount
                 For Each row As DataRow In dtTBS_Nasabah_.Rows
@@ -83,6 +88,10 @@ Public Class TBS_Pemindahan_Saldo
             End If
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+            OK_Button.Visible = True
+        Finally
+            btnStart.Enabled = True
+            btnCancel.Enabled = True
         End Try
     End Sub
 
@@ -97,6 +106,7 @@ Public Class TBS_Pemindahan_Saldo
             ' The delete runs before the active-account check, so with no active accounts the
             ' month's earlier carry-over is removed and nothing replaces it.
             DELETE_Pemindahan()
+            If Not DeleteOk Then Exit Sub
             PROCESS_Pemindahan()
             LOG("Insert", "Pemindahan Saldo Tabungan", "Multi", 0, "")
         End If
@@ -106,6 +116,7 @@ Public Class TBS_Pemindahan_Saldo
         Msg = MsgBox("Anda Yakin?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = DialogResult.Yes Then
             DELETE_Pemindahan()
+            If Not DeleteOk Then Exit Sub
             LOG("Delete", "Pemindahan Saldo Tabungan", "Multi", 0, "")
             MsgBox("Sukses", MsgBoxStyle.Information)
         End If
