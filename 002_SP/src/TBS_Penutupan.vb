@@ -157,6 +157,9 @@ Public Class TBS_Penutupan
                 lblRemaining.Text = Total & " Record Remaining"
                 Me.Cursor = Cursors.WaitCursor
                 btnTutup.Enabled = False
+                btnRefresh.Enabled = False
+                btnSimpan2.Enabled = False
+                DG.Enabled = False
                 ' Each row runs in this order: number, withdrawal row, then deactivation.
                 ' GET_NUM_TBS reads MAX(No_Trx), so each insert must finish before the next row is
                 ' numbered or two rows get the same number.
@@ -185,6 +188,8 @@ Public Class TBS_Penutupan
                     lblProcess.Text = strNoRek & " : " & strNama & " ----> " & Format(CDec(Jumlah), "###,##0") & ""
                     lblRemaining.Text = Total - PB.Value & " Record Remaining"
                 Next
+                btnRefresh.Enabled = True
+                DG.Enabled = True
                 btnRefresh.PerformClick()
                 Me.Cursor = Cursors.Default
                 btnTutup.Enabled = True
@@ -193,6 +198,10 @@ Public Class TBS_Penutupan
         Catch
             MsgBox("Program Error" & vbNewLine & Err.Description)
             CONN.Close()
+            Me.Cursor = Cursors.Default
+            btnTutup.Enabled = True
+            btnRefresh.Enabled = True
+            DG.Enabled = True
         End Try
     End Sub
 
@@ -212,6 +221,9 @@ Public Class TBS_Penutupan
                 lblRemaining.Text = Total & " Record Remaining"
                 Me.Cursor = Cursors.WaitCursor
                 btnTutup.Enabled = False
+                btnRefresh.Enabled = False
+                btnSimpan2.Enabled = False
+                DG.Enabled = False
                 For Each R In dtTBS_Penutupan.Rows
                     Application.DoEvents()
                     strNoRek = R.Item(0)
@@ -229,6 +241,8 @@ Public Class TBS_Penutupan
                     lblProcess.Text = strNoRek & " : " & strNama & " ----> " & Format(CDec(Jumlah), "###,##0") & ""
                     lblRemaining.Text = Total - PB.Value & " Record Remaining"
                 Next
+                btnRefresh.Enabled = True
+                DG.Enabled = True
                 btnRefresh.PerformClick()
                 Me.Cursor = Cursors.Default
                 btnTutup.Enabled = True
@@ -237,6 +251,10 @@ Public Class TBS_Penutupan
         Catch
             MsgBox("Program Error" & vbNewLine & Err.Description)
             CONN.Close()
+            Me.Cursor = Cursors.Default
+            btnTutup.Enabled = True
+            btnRefresh.Enabled = True
+            DG.Enabled = True
         End Try
     End Sub
     Sub GET_NUM_TBS()
@@ -299,6 +317,7 @@ Public Class TBS_Penutupan
                 .ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox("ERROR INSERT TBS_Transaksi " & ex.Message, MsgBoxStyle.Critical)
+                Throw
             End Try
         End With
     End Sub
@@ -568,6 +587,8 @@ Public Class TBS_Penutupan
                     .DataSource = Nothing
                 End With
                 txtSaldo.Text = 0
+                btnSimpan.Enabled = False
+                btnSimpan2.Enabled = False
                 MsgBox("Pembatalan transaksi sukses.", MsgBoxStyle.Information)
             Else
                 MsgBox("Transaksi Sudah Ditutup. Perubahan tidak dapat dilakukan.", MsgBoxStyle.Information)
@@ -614,13 +635,25 @@ Public Class TBS_Penutupan
     End Sub
 
     Private Sub dtLast_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtLast.ValueChanged
-        ' Changing a criterion disables btnSimpan until Get Data or a refresh loads a matching
-        ' list.
+        ' Changing a criterion disables btnSimpan and btnSimpan2 until Get Data or a refresh loads
+        ' a matching list.
         btnSimpan.Enabled = False
+        btnSimpan2.Enabled = False
     End Sub
 
     Private Sub txtMinSaldo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMinSaldo.TextChanged
         btnSimpan.Enabled = False
+        btnSimpan2.Enabled = False
+    End Sub
+
+    Private Sub cboFilter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFilter.SelectedIndexChanged
+        btnSimpan.Enabled = False
+        btnSimpan2.Enabled = False
+    End Sub
+
+    Private Sub chkSetorTarik_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSetorTarik.CheckedChanged
+        btnSimpan.Enabled = False
+        btnSimpan2.Enabled = False
     End Sub
 
     Private Sub DG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG.KeyDown

@@ -319,6 +319,12 @@ Public Class SavingsTests
                     Press(f.DG, Keys.Delete)
                 End If
             Next
+            ' A list loaded under another filter is not closed until it is loaded again.
+            f.cboFilter.Text = "Tidak Aktif Dengan Saldo"
+            f.btnSimpan.PerformClick()
+            Assert.True(CBool(Scalar("SELECT Aktif FROM TBS_Nasabah WHERE No_Rek='77000007'")))
+            f.cboFilter.Text = "Aktif"
+            f.btnRefresh.PerformClick()
             f.btnSimpan.PerformClick()
         End Using
         Dim r = Fx.Query("SELECT Debet, Saldo FROM TBS_Transaksi WHERE No_Rek='77000007' AND Kode_Trx='2002'").Rows(0)
