@@ -129,7 +129,7 @@ Public Class Transaksi_Kas_Keluar
                 Me.txtNokun.Select()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -193,7 +193,7 @@ Public Class Transaksi_Kas_Keluar
                 iSQL = "Insert Into Jurnal_Detail_Temp (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)VALUES" _
                     & "(@No_Trx,@Tanggal,@Idx,@KodeAkun,@NamaAkun,@Debet,@Kredit,@Keterangan)"
             Else
-                iSQL = "UPDATE Jurnal_Detail_Temp SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan WHERE Idx=@Idx"
+                iSQL = "UPDATE Jurnal_Detail_Temp SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan WHERE Idx=@Idx And No_Trx=@No_Trx"
             End If
 
             .CommandText = iSQL
@@ -280,7 +280,7 @@ Public Class Transaksi_Kas_Keluar
             dtTemp = dsTemp.Tables("MDT_Jurnal_Temp")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
 
@@ -412,7 +412,7 @@ Public Class Transaksi_Kas_Keluar
         cmdTemp = New SqlClient.SqlCommand
         mySQLCommand = cmdTemp
         mySQLCommand.Connection = CONN.Open
-        iSQL = "DELETE FROM Jurnal_Detail_Temp"
+        iSQL = "DELETE FROM Jurnal_Detail_Temp WHERE No_Trx=@No_Trx"
         mySQLCommand.Parameters.Clear()
         mySQLCommand.Parameters.AddWithValue("@No_Trx", Me.txtNo.Text)
 
@@ -436,9 +436,10 @@ Public Class Transaksi_Kas_Keluar
         cmdTemp = New SqlClient.SqlCommand
         mySQLCommand = cmdTemp
         mySQLCommand.Connection = CONN.Open
-        iSQL = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx"
+        iSQL = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx And No_Trx=@No_Trx"
         mySQLCommand.Parameters.Clear()
         mySQLCommand.Parameters.AddWithValue("@Idx", Me.DGJurnal.Item(2, Me.DGJurnal.CurrentRow.Index).Value)
+        mySQLCommand.Parameters.AddWithValue("@No_Trx", Me.txtNo.Text)
 
         With mySQLCommand
             .CommandText = iSQL
@@ -559,14 +560,15 @@ Public Class Transaksi_Kas_Keluar
         Try
             Reader = cmdDetail.ExecuteReader()
             If Reader.Read() Then
-                ' Status_Trx keeps its previous value if the query throws.
+                ' Status_Trx is cleared if the query throws.
                 Status_Trx = "OK"
 
             Else
                 Status_Trx = "Not OK"
             End If
         Catch ex As Exception
-
+            Status_Trx = ""
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -916,7 +918,7 @@ Public Class Transaksi_Kas_Keluar
     End Sub
 
     Private Sub DGJurnal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGJurnal.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso Me.DGJurnal.CurrentRow IsNot Nothing Then
             Msg = MsgBox("Yakin Akan Dihapus.?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
             If Msg = vbYes Then
                 DELL_Temp()
