@@ -141,6 +141,8 @@ Public Class Transaksi_Kas_Masuk
 
         Catch ex As Exception
 
+            MessageBox.Show(ex.Message)
+
         End Try
 
         CONN.Close()
@@ -211,7 +213,7 @@ Public Class Transaksi_Kas_Masuk
 
                 .CommandText = "UPDATE Jurnal_Detail_Temp " & _
                  "SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan " & _
-                 "WHERE Idx=@Idx"
+                 "WHERE Idx=@Idx AND No_Trx=@No_Trx"
 
             End If
             Try
@@ -303,6 +305,8 @@ Public Class Transaksi_Kas_Masuk
                 daTemp.Fill(dsTemp, "MDT_Jurnal_Temp")
                 dtTemp = dsTemp.Tables("MDT_Jurnal_Temp")
             Catch ex As Exception
+
+                MessageBox.Show(ex.Message)
 
             End Try
             CONN.Close()
@@ -443,7 +447,7 @@ Public Class Transaksi_Kas_Masuk
 
             .Connection = CONN.Open
 
-            .CommandText = "DELETE FROM Jurnal_Detail_Temp"
+            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE No_Trx=@No_Trx"
             .Parameters.Clear()
             .Parameters.AddWithValue("@No_Trx", txtNo.Text)
 
@@ -467,9 +471,10 @@ Public Class Transaksi_Kas_Masuk
         With cmdTemp
 
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx"
+            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx AND No_Trx=@No_Trx"
             .Parameters.Clear()
             .Parameters.AddWithValue("@Idx", DGJurnal.Item(2, DGJurnal.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Trx", txtNo.Text)
 
             Try
                 .ExecuteNonQuery()
@@ -581,7 +586,7 @@ Public Class Transaksi_Kas_Masuk
     End Sub
     ''' <summary>
     ''' Status_Trx is "OK" when at least one saved detail row exists, meaning the head is more than
-    ''' a bare reservation. On error it keeps its previous value.
+    ''' a bare reservation. On error it is cleared.
     ''' </summary>
     Public Sub CEK_Detail()
 
@@ -606,6 +611,9 @@ Public Class Transaksi_Kas_Masuk
             End If
 
         Catch ex As Exception
+
+            Status_Trx = ""
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -977,9 +985,9 @@ Public Class Transaksi_Kas_Masuk
             DEL_ALL_Temp()
 
             If Status = "New" Then
-                LOG("Edit", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
-            Else
                 LOG("Insert", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
+            Else
+                LOG("Edit", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
             End If
 
             DISABLE_Control()
@@ -1000,7 +1008,7 @@ Public Class Transaksi_Kas_Masuk
     End Sub
     Private Sub DGJurnal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGJurnal.KeyDown
 
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DGJurnal.CurrentRow IsNot Nothing Then
 
             Msg = MsgBox("Yakin Akan Dihapus.?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
 

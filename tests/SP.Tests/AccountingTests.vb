@@ -147,6 +147,33 @@ Public Class AccountingTests
         Forms.List_Transaksi.Close()
     End Sub
 
+    ' G1: cancelling a voucher on one entry form keeps the lines another open form is staging.
+    <Fact>
+    Public Sub G1_cancelling_a_voucher_keeps_the_lines_of_another_open_voucher()
+        Dim staged As Integer
+        Using d As New Dialogs
+            Forms.MDI_Parent.mnuBKK.PerformClick()
+            Forms.List_Transaksi.btnNew.PerformClick()
+            Dim k = Forms.Transaksi_Kas_Keluar
+            k.dtTanggal.Value = #3/16/2019#
+            Press(k.dtTanggal, Keys.Enter)
+            Line(k, "Kredit", Kas, "Staged ACC", 7000D)
+            Forms.MDI_Parent.mnuBKM.PerformClick()
+            Forms.List_Transaksi.btnNew.PerformClick()
+            Dim m = Forms.Transaksi_Kas_Masuk
+            m.dtTanggal.Value = #3/16/2019#
+            Press(m.dtTanggal, Keys.Enter)
+            Line(m, "Debet", Kas, "Other ACC", 5000D)
+            m.btnCancel.PerformClick()
+            m.Close()
+            staged = Count("SELECT COUNT(*) FROM Jurnal_Detail_Temp WHERE No_Trx=@p0", CLng(k.txtNo.Text))
+            k.btnCancel.PerformClick()
+            k.Close()
+            Forms.List_Transaksi.Close()
+        End Using
+        Assert.Equal(1, staged)
+    End Sub
+
     ' Every voucher's lines balance and each line is one-sided.
     <Fact>
     Public Sub G1_each_voucher_has_debits_equal_to_credits()
