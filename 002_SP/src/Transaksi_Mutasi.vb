@@ -120,6 +120,7 @@ Public Class Transaksi_Mutasi
                 txtNokun.Select()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -176,7 +177,7 @@ Public Class Transaksi_Mutasi
                 .CommandText = "Insert Into Jurnal_Detail_Temp (No_Trx,Tanggal,Idx,KodeAkun,NamaAkun,Debet,Kredit,Keterangan)" & _
             "VALUES(@No_Trx,@Tanggal,@Idx,@KodeAkun,@NamaAkun,@Debet,@Kredit,@Keterangan)"
             Else
-                .CommandText = "UPDATE Jurnal_Detail_Temp SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan WHERE Idx=@Idx"
+                .CommandText = "UPDATE Jurnal_Detail_Temp SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan WHERE Idx=@Idx AND No_Trx=@No_Trx"
             End If
 
             Try
@@ -244,6 +245,7 @@ Public Class Transaksi_Mutasi
             dtTemp = dsTemp.Tables("MDT_Jurnal_Temp")
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -362,7 +364,7 @@ Public Class Transaksi_Mutasi
 
         With cmdTemp
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM Jurnal_Detail_Temp"
+            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE No_Trx=@No_Trx"
             .Parameters.Clear()
             .Parameters.AddWithValue("@No_Trx", txtNo.Text)
             Try
@@ -380,9 +382,10 @@ Public Class Transaksi_Mutasi
 
         With cmdTemp
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx"
+            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx AND No_Trx=@No_Trx"
             .Parameters.Clear()
             .Parameters.AddWithValue("@Idx", DGJurnal.Item(2, DGJurnal.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Trx", txtNo.Text)
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
@@ -495,6 +498,8 @@ Public Class Transaksi_Mutasi
                 Status_Trx = "Not OK"
             End If
         Catch ex As Exception
+            Status_Trx = ""
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -785,15 +790,16 @@ Public Class Transaksi_Mutasi
             DEL_Detail()
             INSERT_Detail()
             DEL_ALL_Temp()
+
+            If Status = "New" Then
+                LOG("Insert", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
+            Else
+                LOG("Edit", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
+            End If
+
             DISABLE_Control()
             CLEAR_Text()
             DG()
-
-            If Status = "New" Then
-                LOG("Edit", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
-            Else
-                LOG("Insert", "Jurnal Umum", txtNo.Text, txtSumDebet.Text, "")
-            End If
 
             dtTanggal.Enabled = True
             dtTanggal.Select()
@@ -808,7 +814,7 @@ Public Class Transaksi_Mutasi
     End Sub
 
     Private Sub DGJurnal_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DGJurnal.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DGJurnal.CurrentRow IsNot Nothing Then
             Msg = MsgBox("Yakin Akan Dihapus.?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             ' After removing the line, Idx is recomputed and the grid and totals are reloaded.
             If Msg = vbYes Then
