@@ -24,6 +24,8 @@ Public Class Tutup_Buku_Batal
             Try
                 CMD.ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -43,6 +45,8 @@ Public Class Tutup_Buku_Batal
             Try
                 CMD.ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -63,8 +67,8 @@ Public Class Tutup_Buku_Batal
                 .ExecuteNonQuery()
                 CONN.Close()
             Catch ex As Exception
-                MessageBox.Show(ex.Message)
                 CONN.Close()
+                Throw
             End Try
         End With
     End Sub
@@ -80,6 +84,8 @@ Public Class Tutup_Buku_Batal
             Try
                 CMD.ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -98,6 +104,8 @@ Public Class Tutup_Buku_Batal
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -116,6 +124,8 @@ Public Class Tutup_Buku_Batal
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -133,10 +143,11 @@ Public Class Tutup_Buku_Batal
             Try
                 Reader = cmd.ExecuteReader
                 Do While Reader.Read
-                    SHU_Awal = Reader.GetValue(0)
+                    SHU_Awal = If(Reader.IsDBNull(0), 0, CDbl(Reader.GetValue(0)))
                 Loop
             Catch ex As Exception
-
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -205,7 +216,7 @@ Public Class Tutup_Buku_Batal
                     ' Example: an opening profit-and-loss total of 5,000,000, posted debit of
                     ' 1,200,000 and posted credit of 300,000 give SHU = 5,000,000 - 1,200,000 +
                     ' 300,000 = 4,100,000.
-                    SHU = Reader.GetValue(0) - Debet + Kredit
+                    SHU = If(Reader.IsDBNull(0), 0, CDbl(Reader.GetValue(0))) - Debet + Kredit
                 Loop
             Catch ex As Exception
             End Try
@@ -227,6 +238,8 @@ Public Class Tutup_Buku_Batal
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
 
             CONN.Close()
@@ -252,7 +265,13 @@ Public Class Tutup_Buku_Batal
         Msg = MsgBox("Apakah anda yakin akan membatalkan tutup buku pada periode tersebut.?", vbQuestion + vbYesNo)
 
         If Msg = vbYes Then
-            Batal()
+            Try
+                Batal()
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
 
             MsgBox("Proses Batal Tutup Buku Selesai", MsgBoxStyle.Information)
         Else
