@@ -2,6 +2,7 @@ Public Class Vendors
     Dim SQLVendor As String
     Dim Dalsatro As String
     Dim Text_Status As String
+    Dim Update_Status As Boolean
     Sub FIRST_LOAD()
         txtDalsatro.Select()
         btnSimpan.Text = "Simpan"
@@ -62,8 +63,10 @@ Public Class Vendors
             .Parameters.AddWithValue("@WA", txtWA.Text)
             .Parameters.AddWithValue("@Promo", txtPromo.Text)
         End With
+        Update_Status = False
         Try
             cmdUpdateVendor.ExecuteNonQuery()
+            Update_Status = True
             MsgBox("Data Tersimpan", MsgBoxStyle.Information)
             CONN.Close()
         Catch ex As Exception
@@ -111,9 +114,11 @@ Public Class Vendors
             ' Reloading refills the data set from the table, so the fields cleared just above show
             ' the stored values again.
             Call FIRST_LOAD()
-            ' This runs whether or not the update succeeded, because UPDATE_Vendor shows its own
-            ' errors and does not rethrow.
-            LOG("Edit", "Perusahaan", "", 0, "Modifikasi Data Perusahaan")
+            ' This runs only when the update succeeded; UPDATE_Vendor shows its own errors and
+            ' does not rethrow.
+            If Update_Status Then
+                LOG("Edit", "Perusahaan", "", 0, "Modifikasi Data Perusahaan")
+            End If
         Else
             MsgBox("Tidak Dapat Menyimpan. Data Belum Lengkap. Setiap Textbox Harus Terisi", MsgBoxStyle.Critical)
         End If
