@@ -172,14 +172,20 @@ Public Class Wilayah
             Exit Sub
         End If
         Dim CMD As New SqlCommand
-        With CMD
-            .Connection = CONN.Open()
-            ' Deletes by the code in txtKode, which may differ from the row currently selected in
-            ' the grid.
-            .CommandText = "DELETE FROM Wilayah WHERE Kode=@Kode"
-            .Parameters.AddWithValue("@Kode", txtKode.Text)
-            .ExecuteNonQuery()
-        End With
+        Try
+            With CMD
+                .Connection = CONN.Open()
+                ' Deletes by the code in txtKode, which may differ from the row currently selected in
+                ' the grid.
+                .CommandText = "DELETE FROM Wilayah WHERE Kode=@Kode"
+                .Parameters.AddWithValue("@Kode", txtKode.Text)
+                .ExecuteNonQuery()
+            End With
+        Catch ex As Exception
+            MsgBox("Program error" & ex.Message)
+            CONN.Close()
+            Exit Sub
+        End Try
         SELECT_Wilayah()
         DG_Wilayah()
         txtKode.Text = ""
@@ -187,7 +193,10 @@ Public Class Wilayah
     End Sub
 
     Private Sub btnBatal_Click(sender As Object, e As EventArgs) Handles btnBatal.Click
+        txtKode.Text = ""
         txtWilayah.Text = ""
+        txtBanjar.Text = ""
+        txtKelihan.Text = ""
     End Sub
 
     Private Sub btnSimpan_Click(sender As Object, e As EventArgs) Handles btnSimpan.Click
@@ -206,24 +215,30 @@ Public Class Wilayah
             End Try
         End With
         Dim CMD_SAVE As New SqlCommand
-        With CMD_SAVE
-            .Connection = CONN.Open()
-            If Exist = False Then
-                ' This has no column list, so the table's columns must be exactly Kode, Wilayah,
-                ' Banjar and Kelihan, in that order.
-                .CommandText = "INSERT INTO Wilayah VALUES(@Kode,@Wilayah,@Banjar,@Kelihan)"
-            Else
-                ' The code appears both in SET and in WHERE, so an existing row keeps its code;
-                ' typing a new code inserts a new row instead.
-                .CommandText = "UPDATE Wilayah SET Kode=@Kode,Wilayah=@Wilayah,Banjar=@Banjar,Kelihan=@Kelihan WHERE Kode=@Kode"
-            End If
-            .Parameters.AddWithValue("@Kode", txtKode.Text)
-            .Parameters.AddWithValue("@Wilayah", txtWilayah.Text)
-            .Parameters.AddWithValue("@Banjar", txtBanjar.Text)
-            .Parameters.AddWithValue("@Kelihan", txtKelihan.Text)
-            .ExecuteNonQuery()
-            Call LOG("Edit/Insert", "Wilayah", txtKode.Text, 0, txtWilayah.Text)
-        End With
+        Try
+            With CMD_SAVE
+                .Connection = CONN.Open()
+                If Exist = False Then
+                    ' This has no column list, so the table's columns must be exactly Kode, Wilayah,
+                    ' Banjar and Kelihan, in that order.
+                    .CommandText = "INSERT INTO Wilayah VALUES(@Kode,@Wilayah,@Banjar,@Kelihan)"
+                Else
+                    ' The code appears both in SET and in WHERE, so an existing row keeps its code;
+                    ' typing a new code inserts a new row instead.
+                    .CommandText = "UPDATE Wilayah SET Kode=@Kode,Wilayah=@Wilayah,Banjar=@Banjar,Kelihan=@Kelihan WHERE Kode=@Kode"
+                End If
+                .Parameters.AddWithValue("@Kode", txtKode.Text)
+                .Parameters.AddWithValue("@Wilayah", txtWilayah.Text)
+                .Parameters.AddWithValue("@Banjar", txtBanjar.Text)
+                .Parameters.AddWithValue("@Kelihan", txtKelihan.Text)
+                .ExecuteNonQuery()
+                Call LOG("Edit/Insert", "Wilayah", txtKode.Text, 0, txtWilayah.Text)
+            End With
+        Catch ex As Exception
+            MsgBox("Program error" & ex.Message)
+            CONN.Close()
+            Exit Sub
+        End Try
         SELECT_Wilayah()
         DG_Wilayah()
         txtKode.Text = ""
@@ -242,7 +257,10 @@ Public Class Wilayah
         ElseIf e.KeyCode = Keys.Delete Then
             ' The selected row is loaded into the fields first, so Hapus names and deletes that
             ' row.
+            Dim SavedSource As String = Source
+            Source = ""
             GET_CODE()
+            Source = SavedSource
             btnHapus.PerformClick()
         End If
     End Sub
