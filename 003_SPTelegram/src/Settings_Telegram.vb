@@ -22,7 +22,7 @@ Public Class Settings_Telegram
                 .CommandText = "SELECT * FROM System"
             End With
 
-            Reader = CMD.ExecuteReader
+            Reader = CMD.ExecuteReader(CommandBehavior.CloseConnection)
 
             If Reader.Read Then
 
@@ -34,6 +34,8 @@ Public Class Settings_Telegram
         Catch ex As Exception
             MsgBox("ERROR Read System : " & ex.Message, MsgBoxStyle.Critical)
 
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
     End Sub
 
