@@ -95,6 +95,7 @@ Partial Module Telegrams
                     ElseIf msg = "E-COMMERCE" Then
                         Await sendInlineMessage(uid, "Silahkan pilih menu", IRKM_ECommerce)
                     Else
+                        Dim failed As Boolean = False
                         Try
                             Dim key As String() = CEK_Steps(uid, "All").Split("#")
 
@@ -152,16 +153,24 @@ Partial Module Telegrams
                                 End With
 
                                 Dim msdr As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                                Dim found As Boolean = msdr.Read
+                                msdr.Close()
+                                cmd.Dispose()
 
-                                If msdr.Read Then
-                                    Topup(xTime, pxBiayaAdmin, pxKODE, pxOP, pxHarga, pxCashback, pxRekening, pxTotalHarga)
+                                If found Then
+                                    If Topup(xTime, pxBiayaAdmin, pxKODE, pxOP, pxHarga, pxCashback, pxRekening, pxTotalHarga) = "KONEKSI ERROR" Then failed = True
                                 Else
                                     Await sendMessage(uid, "PIN Salah", RKM_Default)
                                 End If
                             End If
                         Catch ex As Exception
                             DELETE_UsucessTrx(uid)
+                            Logging(Now.ToString & ": ERROR " & ex.Message)
+                            failed = True
                         End Try
+                        If failed Then
+                            Await sendMessage(uid, "Oops terjadi kesalahan, silahkan coba lagi", RKM_Default)
+                        End If
                     End If
                 End If
 
