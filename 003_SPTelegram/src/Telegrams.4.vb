@@ -61,7 +61,8 @@ Partial Module Telegrams
 
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Logging(Now.ToString & ": ERROR PriceList " & ex.Message & "")
+            Exit Function
         End Try
 
         Dim Keyboard_List As New List(Of String)
@@ -104,10 +105,10 @@ Partial Module Telegrams
                     Logging(Now.ToString & ": ERROR Send " & ex.Message & "")
                 End Try
             Else
-                Await sendMessage(uid, "Oops, Anda belum mempunyai Rekening Tabungan", RKM_Default)
+                Await sendMessage(destID, "Oops, Anda belum mempunyai Rekening Tabungan", RKM_Default)
             End If
         Else
-            Await sendMessage(uid, "Oops, Anda belum Terdaftar." & vbCrLf & "Silahkan Mendaftar Terlebih Dahulu", RKM_Register)
+            Await sendMessage(destID, "Oops, Anda belum Terdaftar." & vbCrLf & "Silahkan Mendaftar Terlebih Dahulu", RKM_Register)
         End If
 
     End Function
@@ -131,6 +132,7 @@ Partial Module Telegrams
                     No_Identitas = dtRowView.Item("No_Identitas")
                 Next
                 Dim cmdNasabah As New SqlClient.SqlCommand()
+                Dim Gagal As Boolean = False
                 Try
                     With cmdNasabah
                         .Connection = SQL_Conn.Open
@@ -145,7 +147,10 @@ Partial Module Telegrams
                     Await sendMessage(uid, "``` " & vbCrLf & "Nasabah dengan" & vbCrLf & vbCrLf & "Nomor HP     : " & msg & vbCrLf & "Nama         : " & Nama_Nasabah & vbCrLf & "Alamat       : " & Alamat & vbCrLf & "No Identitas : " & No_Identitas & vbCrLf & vbCrLf & "Berhasil didaftarkan.```", RKM_Default)
                 Catch ex As Exception
                     RegisteringID = Nothing
+                    Logging(Now.ToString & ": ERROR Register " & ex.Message & "")
+                    Gagal = True
                 End Try
+                If Gagal Then Await sendMessage(uid, "Oops, Pendaftaran gagal diproses." & vbCrLf & "Silahkan coba lagi", RKM_Register)
             End If
         Else
             Await sendMessage(uid, "Oops, Nasabah dengan No.HP " & msg & " tidak ditemukan." & vbCrLf & "Mohon lebih teliti", RKM_Register)
