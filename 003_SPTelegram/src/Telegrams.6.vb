@@ -43,8 +43,8 @@ Partial Module Telegrams
                         "AND Kode_Trx<>1002 AND Tgl_Trx Between @TglAwal AND @TglAkhir" & " " &
                         "Order By Tgl_Trx DESC,No_Trx DESC"
 
-                    ' An error here skips only this account's message, and the loop goes on to the
-                    ' next account.
+                    ' An error here is logged and skips only this account's message, and the loop
+                    ' goes on to the next account.
                     Try
                         Dim cmdMutasi As New SqlCommand
                         cmdMutasi.Connection = SQL_Conn.Open
@@ -94,6 +94,7 @@ Partial Module Telegrams
                         ' line up in a fixed-width font.
                         Await sendMessage(uid, "``` " & teksMutasi & "```", RKM_Simpanan)
                     Catch ex As Exception
+                        Logging(Now.ToString & ": ERROR Mutasi Tabungan " & dtrResult("No_Rek").ToString & " " & ex.Message)
                     End Try
                 Next
 
@@ -171,6 +172,7 @@ Partial Module Telegrams
 
                         Await sendMessage(uid, "``` " & teksMutasi & "```", RKM_Simpanan)
                     Catch ex As Exception
+                        Logging(Now.ToString & ": ERROR Mutasi Bulan Lalu " & dtrResult("No_Rek").ToString & " " & ex.Message)
                     End Try
                 Next
 
