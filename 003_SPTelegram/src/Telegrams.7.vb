@@ -65,6 +65,7 @@ Partial Module Telegrams
                                 & "FROM Piutang_B_Header_Q " _
                                 & "WHERE No_Rek=@No_Rek Order By Tgl_Bayar DESC,No_Trx DESC"
 
+                    Dim gagal As Boolean = False
                     Try
                         Dim Command As New SqlCommand
                         Command.Connection = SQL_Conn.Open
@@ -112,8 +113,12 @@ Partial Module Telegrams
                         Await sendMessage(uid, "``` " & outtext & "```", RKM_Pinjaman)
 
                     Catch ex As Exception
+                        gagal = True
 
                     End Try
+                    If gagal Then
+                        Await sendMessage(uid, "Oops, Mutasi Rekening " & row("No_Rek") & " belum dapat ditampilkan." & vbCrLf & "Silahkan coba lagi", RKM_Pinjaman)
+                    End If
 
 
                 Next
