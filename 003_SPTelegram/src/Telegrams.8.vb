@@ -38,7 +38,7 @@ Partial Module Telegrams
                                          "LEFT OUTER JOIN Piutang_B_Kurang_Sum Piutang_B_Kurang_Sum " & _
                                          "ON PIUTANG_B_Tunggakan_Bln_2.No_Rek = Piutang_B_Kurang_Sum.No_Rek " & _
                                          "WHERE PIUTANG_B_Tunggakan_Bln_2.No_Rek=@No_Rek"
-                    ' An exception for one account is caught and ignored. Nothing is sent for that
+                    ' An exception for one account is caught and logged. Nothing is sent for that
                     ' account and the loop goes on to the next one.
                     Try
                         Dim cmdToExecute As SqlCommand = New SqlCommand()
@@ -91,7 +91,7 @@ Partial Module Telegrams
                         Await sendMessage(uid, Pesan, RKM_Pinjaman)
 
                     Catch ex As Exception
-
+                        Logging(Now.ToString & ": ERROR Tagihan " & dr.Item("No_Rek").ToString & " " & ex.Message)
                     End Try
                 Next
             Else
@@ -151,9 +151,17 @@ Partial Module Telegrams
                     SAVE_Trx("UPDATE", ReffID, [Number], Kode)
                 End If
             Else
-                ' A non-PLN success only updates the record, and no balance or ledger step runs
-                ' here, even for a top-up.
-                SAVE_Trx("UPDATE", ReffID, [Number], Kode)
+                ' A non-PLN top-up runs the same booking steps as PLN, and any other source only
+                ' updates the record.
+                If Source = "Topup" Then
+                    SAVE_Trx("SAVE", ReffID, [Number], Kode)
+                    GET_NUM()
+                    INS_NUM()
+                    UPDATE_TBS_Transaksi(TBSRek, Harga, Saldo)
+                    INSERT_Transaksi(HPP, Harga, Harga - HPP, Kode, TBSRek, TBSTrx)
+                Else
+                    SAVE_Trx("UPDATE", ReffID, [Number], Kode)
+                End If
                 Await sendMessage(uid, "Transaksi Sukses", RKM_Default)
 
             End If

@@ -139,6 +139,39 @@ Public Class BotTests
                             "TS0002", "01.0001", Today, "1001", 0D, 100000D, 589000D, "Setoran", "Auto", "admin", "1111011001")
                      Assert.Contains("Saldo      : 589,000", F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "SALDO TABUNGAN")(0).Text)
                  End Sub)
+
+        ' A supplier that answers a phone top-up with SUCCESS at once (status 1): the sale is booked
+        ' as a pending one is, the savings debited and the sale recorded.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim supplier As New Net.HttpListener
+        supplier.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        supplier.Start()
+        supplier.BeginGetContext(Sub(ar)
+                                     Dim ctx = supplier.EndGetContext(ar)
+                                     Dim body = Text.Encoding.UTF8.GetBytes("<?xml version=""1.0""?><mp><status>1</status><message>SUCCESS</message><sn>SN9001</sn><balance>900000</balance><tr_id>9001</tr_id></mp>")
+                                     ctx.Response.OutputStream.Write(body, 0, body.Length)
+                                     ctx.Response.Close()
+                                 End Sub, Nothing)
+        Dim shipped As String = SPTelegram.Public_Var.URL
+        SPTelegram.Public_Var.URL = "http://127.0.0.1:" & port & "/"
+        Try
+            Threading.Thread.Sleep(1000)    ' a new second: the draft's time is the ref_id
+            F.Send("callback" & vbTab & uid & vbTab & "BELI")
+            F.Send("callback" & vbTab & uid & vbTab & "TELKOMSEL")
+            F.Send("callback" & vbTab & uid & vbTab & "25000#26000.0000#25100.0000")
+            F.Send("callback" & vbTab & uid & vbTab & "01.0001#Saldo : 589,000")
+            F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "081298765432")
+            Assert.Equal("Transaksi Sukses", F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "1234")(0).Text)
+        Finally
+            SPTelegram.Public_Var.URL = shipped
+            supplier.Stop()
+        End Try
+        Assert.Equal("htelkomsel25000", F.Query("SELECT Code FROM MoPulPrepaid WHERE Tujuan=@a", "081298765432").Rows(0)(0))
+        Assert.Equal(563000D, CDec(F.Query("SELECT Saldo FROM TBS_Transaksi WHERE No_Rek=@a AND Debet=@b", "01.0001", 26000D).Rows(0)(0)))
+        Assert.Equal(900D, CDec(F.Query("SELECT Laba FROM MoPul_Transaksi WHERE Kode=@a", "htelkomsel25000").Rows(0)(0)))
     End Sub
 
     <Fact>
