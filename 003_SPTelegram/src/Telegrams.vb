@@ -334,7 +334,7 @@ Partial Module Telegrams
             .CommandText = "SELECT * FROM Telegram_Prepaid WHERE UID=@UID AND Status=0"
             .Parameters.AddWithValue("@UID", UID)
         End With
-        Dim baca As SqlDataReader = Steps.ExecuteReader
+        Using baca As SqlDataReader = Steps.ExecuteReader
         While baca.Read
             If baca.HasRows Then
                 If ValuetoRead = "Steps" Then
@@ -348,6 +348,7 @@ Partial Module Telegrams
             End If
         End While
         baca.Close()
+        End Using
     End Function
     ''' <summary>
     ''' Returns 32 lowercase hex characters, two per hash byte.
@@ -391,6 +392,8 @@ Partial Module Telegrams
                                   "<sign>" & signature & "</sign>" & vbNewLine &
                                  "</mp>"
         Try
+            doc = Nothing
+            Result = Nothing
             Dim reqPMethod As HttpWebRequest = DirectCast(WebRequest.Create(URL), HttpWebRequest)
             Dim stringPostData As String = Req
             ' ASCII encoding turns any non-ASCII character into '?'. ContentLength is taken from
@@ -406,14 +409,14 @@ Partial Module Telegrams
             Using dataStream As Stream = reqPMethod.GetRequestStream()
                 dataStream.Write(bytePostData, 0, bytePostData.Length)
             End Using
-            Dim responsePM As HttpWebResponse = DirectCast(reqPMethod.GetResponse(), HttpWebResponse)
+            Using responsePM As HttpWebResponse = DirectCast(reqPMethod.GetResponse(), HttpWebResponse)
             ' doc is replaced only after a response arrives. An exception before this point leaves
-            ' the previous call's document, or Nothing on the first call, which ends in KONEKSI
-            ' ERROR.
+            ' doc as Nothing, which ends in KONEKSI ERROR.
             doc = New XmlDocument()
             Dim reader As XmlTextReader = Nothing
             reader = New XmlTextReader(responsePM.GetResponseStream())
             doc.Load(reader)
+            End Using
             GET_Result("Topup", ref_id, PulsaOP, Number, Harga, HPP, Kode, TBSRek, Saldo)
         Catch ex As Exception
             ' If parsing or GET_Result fails after doc was replaced, Result becomes the text of
@@ -476,8 +479,9 @@ Partial Module Telegrams
                 .ExecuteNonQuery()
             End With
         Catch ex As Exception
-            ' Errors are shown in a message box and not rethrown.
-            MsgBox("ERROR INSERT_Transaksi " & ex.Message, MsgBoxStyle.Critical)
+            ' Errors are logged and not rethrown: the caller, the Async Sub GET_Result, cannot
+            ' catch them, and an error escaping it would end the bot.
+            Logging(Now.ToString & ": ERROR INSERT_Transaksi " & ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -533,7 +537,7 @@ Partial Module Telegrams
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
-                MessageBox.Show(ex.Message)
+                Logging(Now.ToString & ": ERROR INS_NUM " & ex.Message)
             End Try
         End With
     End Sub
@@ -558,11 +562,11 @@ Partial Module Telegrams
             .Parameters.AddWithValue("@User_ID", "Self")
             .CommandText = "UPDATE TBS_Transaksi SET No_Trx=@No_Trx,No_Rek=@No_Rek,Tgl_Trx=@Tgl_Trx,Kode_Trx=@Kode_trx,Debet=@Debet,Kredit=@Kredit,Saldo=@Saldo,Keterangan=@Keterangan,Jurnal_ID=@Jurnal_ID,User_ID=@User_ID WHERE No_Trx=@No_Trx"
         End With
-        ' Failures show a modal box and are not rethrown, so the caller is not told of them.
+        ' Failures are logged and not rethrown, as in INSERT_Transaksi.
         Try
             Cmd.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox("ERROR Update Transaksi " & ex.Message, MsgBoxStyle.Critical)
+            Logging(Now.ToString & ": ERROR Update Transaksi " & ex.Message)
         End Try
     End Sub
 
