@@ -33,8 +33,8 @@ Public Class Tray_Display
     ''' raises a message box each time.
     ''' </summary>
     Public Sub Count_SMS()
+        Dim CMD As New SqlCommand
         Try
-            Dim CMD As New SqlCommand
             With CMD
                 .Connection = SQL_Conn.Open
                 .CommandText = "SELECT COUNT (Phone) FROM SMS"
@@ -49,6 +49,10 @@ Public Class Tray_Display
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            If CMD.Connection IsNot Nothing Then CMD.Connection.Close()
+            CMD.Dispose()
         End Try
     End Sub
 
