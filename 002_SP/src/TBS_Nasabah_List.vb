@@ -338,9 +338,9 @@ Public Class TBS_Nasabah_List
         Dim cmdTBS_Nasabah As New SqlCommand
         With cmdTBS_Nasabah
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM TBS_Transaksi WHERE No_Trx=@No_Trx"
+            .CommandText = "DELETE FROM TBS_Transaksi WHERE No_Rek=@No_Rek"
             .Parameters.Clear()
-            .Parameters.AddWithValue("@No_Trx", DG.Item(0, DG.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Rek", DG.Item(0, DG.CurrentRow.Index).Value)
 
         End With
         Try
@@ -404,8 +404,10 @@ Public Class TBS_Nasabah_List
                 .CommandText = "Delete From Jurnal_Head Where No_Trx=@No_Trx"
                 .Parameters.AddWithValue("@No_Trx", DG.Item(9, DG.CurrentRow.Index).Value)
                 .ExecuteNonQuery()
+                CONN.Close()
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
+                CONN.Close()
             End Try
 
         End With

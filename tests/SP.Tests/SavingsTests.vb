@@ -247,6 +247,8 @@ Public Class SavingsTests
             pick("77000004")
             Press(list.DG, Keys.Delete)
             Assert.StartsWith("Anda Tidak Dapat Menghapus Nasabah Ini.", d.Last)
+            ' A month-end carry-over row ('00', its own No_Trx) goes with the account.
+            Fx.Exec("INSERT INTO TBS_Transaksi (No_Trx, No_Rek, Tgl_Trx, Kode_Trx, Debet, Kredit, Saldo, Keterangan, Jurnal_ID) VALUES ('77PS0003', '77000003', @p0, '1002', 0, 0, 0, 'Pemindahan Saldo', '00')", Date.Today)
             pick("77000003")
             Press(list.DG, Keys.Delete)
             Assert.Equal("Transaksi Terhapus.", d.Last)
