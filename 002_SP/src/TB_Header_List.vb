@@ -110,6 +110,7 @@ Public Class TB_Header_List
                 CONN.Close()
             Catch ex As Exception
                 CONN.Close()
+                Throw
             End Try
         End With
     End Sub
@@ -124,10 +125,11 @@ Public Class TB_Header_List
                 .ExecuteNonQuery()
                 .CommandText = "DELETE FROM Jurnal_Detail Where No_Trx=@No_Trx"
                 .ExecuteNonQuery()
-
+                CONN.Close()
             End With
         Catch ex As Exception
             CONN.Close()
+            Throw
         End Try
     End Sub
     Private Sub TB_Header_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -189,8 +191,13 @@ Public Class TB_Header_List
                     If Editing = True Then
                         Msg = MsgBox("Apakah anda akan menghapus transaksi Penarikan Tabungan Wajib No." & DG.Item(0, DG.CurrentRow.Index).Value & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                         If Msg = vbYes Then
-                            DELETE_TB_Header()
-                            DELETE_Jurnal_Head()
+                            Try
+                                DELETE_TB_Header()
+                                DELETE_Jurnal_Head()
+                            Catch ex As Exception
+                                MsgBox("Program Error" & ex.Message, MsgBoxStyle.Critical)
+                                Exit Sub
+                            End Try
                             ' The log reads the current grid row, which still holds the deleted
                             ' record until the refresh below, so logging must stay before
                             ' btnRefresh.PerformClick.
