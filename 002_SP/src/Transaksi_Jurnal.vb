@@ -89,7 +89,7 @@ Public Class Transaksi_Jurnal
 
         End With
 
-        ' Query errors are swallowed, leaving the fields and controls as they were.
+        ' A query error is shown, leaving the fields and controls as they were.
         Try
             Reader = cmdAkun.ExecuteReader
             If Reader.Read = True Then
@@ -102,6 +102,7 @@ Public Class Transaksi_Jurnal
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -165,7 +166,7 @@ Public Class Transaksi_Jurnal
 
             Else
                 'Update 
-                .CommandText = "UPDATE Jurnal_Detail_Temp SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan WHERE Idx=@Idx"
+                .CommandText = "UPDATE Jurnal_Detail_Temp SET No_Trx=@No_Trx,Tanggal=@Tanggal,Idx=@Idx,KodeAkun=@KodeAkun,NamaAkun=@NamaAkun,Debet=@Debet,Kredit=@Kredit,Keterangan=@Keterangan WHERE Idx=@Idx AND No_Trx=@No_Trx"
 
             End If
 
@@ -247,7 +248,7 @@ Public Class Transaksi_Jurnal
                 daTemp.Fill(dsTemp, "MDT_Jurnal_Temp")
                 dtTemp = dsTemp.Tables("MDT_Jurnal_Temp")
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
             CONN.Close()
         End With
@@ -371,7 +372,7 @@ Public Class Transaksi_Jurnal
         With cmdTemp
             .Connection = CONN.Open
 
-            .CommandText = "DELETE FROM Jurnal_Detail_Temp"
+            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE No_Trx=@No_Trx"
 
 
             .Parameters.Clear()
@@ -392,11 +393,12 @@ Public Class Transaksi_Jurnal
         With cmdTemp
             .Connection = CONN.Open
 
-            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx"
+            .CommandText = "DELETE FROM Jurnal_Detail_Temp WHERE Idx=@Idx AND No_Trx=@No_Trx"
 
 
             .Parameters.Clear()
             .Parameters.AddWithValue("@Idx", DGJurnal.Item(2, DGJurnal.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Trx", txtNo.Text)
 
             Try
                 .ExecuteNonQuery()
@@ -499,7 +501,7 @@ Public Class Transaksi_Jurnal
 
     ''' <summary>
     ''' Status_Trx becomes "OK" when at least one saved detail line exists. On a query error it
-    ''' keeps its previous value.
+    ''' is cleared.
     ''' </summary>
     Sub CEK_Detail()
         cmdDetail = New SqlClient.SqlCommand
@@ -520,6 +522,8 @@ Public Class Transaksi_Jurnal
             End If
 
         Catch ex As Exception
+            Status_Trx = ""
+            MessageBox.Show(ex.Message)
         End Try
         CONN.Close()
     End Sub
@@ -850,10 +854,10 @@ Public Class Transaksi_Jurnal
             INSERT_Detail()
             DEL_ALL_Temp()
             If Status = "New" Then
-                LOG("Edit", "Jurnal Umum", txtNo.Text, CDbl(txtSumDebet.Text), "")
+                LOG("Insert", "Jurnal Umum", txtNo.Text, CDbl(txtSumDebet.Text), "")
 
             Else
-                LOG("Insert", "Jurnal Umum", txtNo.Text, CDbl(txtSumDebet.Text), "")
+                LOG("Edit", "Jurnal Umum", txtNo.Text, CDbl(txtSumDebet.Text), "")
 
             End If
             DISABLE_Control()
@@ -877,7 +881,7 @@ Public Class Transaksi_Jurnal
     End Sub
 
     Private Sub DGJurnal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGJurnal.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DGJurnal.CurrentRow IsNot Nothing Then
             Msg = MsgBox("Yakin Akan Dihapus.?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
             If Msg = vbYes Then
 
