@@ -261,9 +261,9 @@ Public Class CALDATRO_Nasabah_List
         Dim cmd As New SqlClient.SqlCommand
         With cmd
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM CALDATRO_Transaksi WHERE No_Trx=@No_Trx"
+            .CommandText = "DELETE FROM CALDATRO_Transaksi WHERE No_Rek=@No_Rek"
             .Parameters.Clear()
-            .Parameters.AddWithValue("@No_Trx", DG.Item(0, DG.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Rek", DG.Item(0, DG.CurrentRow.Index).Value)
         End With
         Try
             cmd.ExecuteNonQuery()
