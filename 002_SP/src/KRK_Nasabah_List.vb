@@ -266,9 +266,9 @@ Public Class KRK_Nasabah_List
         Dim cmd As New SqlClient.SqlCommand
         With cmd
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM KRK_Transaksi WHERE No_Trx=@No_Trx"
+            .CommandText = "DELETE FROM KRK_Transaksi WHERE No_Rek=@No_Rek"
             .Parameters.Clear()
-            .Parameters.AddWithValue("@No_Trx", DG.Item(0, DG.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Rek", DG.Item(0, DG.CurrentRow.Index).Value)
         End With
         Try
             cmd.ExecuteNonQuery()
@@ -327,6 +327,7 @@ Public Class KRK_Nasabah_List
                 CONN.Close()
             Catch ex As Exception
                 MsgBox(Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -341,6 +342,7 @@ Public Class KRK_Nasabah_List
                 CONN.Close()
             Catch ex As Exception
                 MsgBox(Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
             End Try
         End With
     End Sub
