@@ -256,7 +256,7 @@ ErrHand:
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
@@ -271,7 +271,7 @@ ErrHand:
             Try
                 .ExecuteNonQuery()
                 CONN.Close()
-            Catch ex As DataException
+            Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
