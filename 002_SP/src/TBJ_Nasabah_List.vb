@@ -629,7 +629,13 @@ Public Class TBJ_Nasabah_List
             .Connection = CONN.Open
             .CommandText = "Delete From Jurnal_Head Where No_Trx=@No_Trx"
             .Parameters.AddWithValue("@No_Trx", DG.Item(9, DG.CurrentRow.Index).Value)
-            .ExecuteNonQuery()
+            Try
+                .ExecuteNonQuery()
+                CONN.Close()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                CONN.Close()
+            End Try
         End With
     End Sub
     Sub DELETE_DETAIL_JURNAL()
@@ -638,7 +644,13 @@ Public Class TBJ_Nasabah_List
             .Connection = CONN.Open
             .CommandText = "Delete From Jurnal_Detail Where No_Trx=@No_Trx"
             .Parameters.AddWithValue("@No_Trx", DG.Item(9, DG.CurrentRow.Index).Value)
-            .ExecuteNonQuery()
+            Try
+                .ExecuteNonQuery()
+                CONN.Close()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                CONN.Close()
+            End Try
         End With
     End Sub
     ''' <summary>
