@@ -18,6 +18,8 @@ Public Class Tutup_Buku
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -33,6 +35,8 @@ Public Class Tutup_Buku
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -51,8 +55,8 @@ Public Class Tutup_Buku
                 .ExecuteNonQuery()
                 CONN.Close()
             Catch ex As Exception
-                MessageBox.Show(ex.Message)
                 CONN.Close()
+                Throw
             End Try
         End With
     End Sub
@@ -65,6 +69,8 @@ Public Class Tutup_Buku
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -79,6 +85,8 @@ Public Class Tutup_Buku
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -93,6 +101,8 @@ Public Class Tutup_Buku
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -107,9 +117,11 @@ Public Class Tutup_Buku
             Try
                 Reader = .ExecuteReader
                 While Reader.Read
-                    SHU_Awal = Reader.GetValue(0)
+                    SHU_Awal = If(Reader.IsDBNull(0), 0, CDbl(Reader.GetValue(0)))
                 End While
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -166,7 +178,7 @@ Public Class Tutup_Buku
                 While Reader.Read
                     ' Example: RL_Awal total 5,000,000, retained earnings debits 1,000,000 and
                     ' credits 3,000,000 give SHU = 5,000,000 - 1,000,000 + 3,000,000 = 7,000,000.
-                    SHU = Reader.GetValue(0) - Debet + Kredit
+                    SHU = If(Reader.IsDBNull(0), 0, CDbl(Reader.GetValue(0))) - Debet + Kredit
                 End While
             Catch ex As Exception
             End Try
@@ -186,6 +198,8 @@ Public Class Tutup_Buku
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                CONN.Close()
+                Throw
             End Try
             CONN.Close()
         End With
@@ -206,8 +220,13 @@ Public Class Tutup_Buku
     Private Sub btnProses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProses.Click
         Msg = MsgBox("Setelah Proses Tutup Buku dilakukan, maka transaksi-transaksi pada periode tersebut tidak dapat dirubah lagi. Apakah anda yakin akan Tutup Buku.?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If Msg = vbYes Then
-            Tutup()
-            MsgBox("Proses Tutup Buku Selesai", MsgBoxStyle.Information)
+            Try
+                Tutup()
+                MsgBox("Proses Tutup Buku Selesai", MsgBoxStyle.Information)
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            End Try
         End If
     End Sub
 
