@@ -41,6 +41,11 @@ Public Class TBS_Transaksi
     ''' Empty when the customer row has no readable TelegramID.
     ''' </summary>
     Private TelegramID As String
+    ''' <summary>
+    ''' True when the last UPDATE_Transaksi wrote the sender's row (and, for a transfer,
+    ''' UPDATE_Transaksi_tf the receiving one).
+    ''' </summary>
+    Private Trx_Saved As Boolean
 
     Public Sub FIRST_LOAD()
         If Status = "New" Then
@@ -329,6 +334,7 @@ Public Class TBS_Transaksi
             Catch ex As Exception
 
             End Try
+            CONN.Close()
         End With
     End Sub
 
@@ -350,6 +356,7 @@ Public Class TBS_Transaksi
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & ex.Message, MsgBoxStyle.Critical)
         End Try
+        CONN.Close()
     End Sub
     ''' <summary>
     ''' The signature panel is shown only when the stored image decodes. Otherwise the picture is
@@ -379,6 +386,7 @@ Public Class TBS_Transaksi
         Catch ex As Exception
             PicGambar.Image = Nothing
         End Try
+        CONN.Close()
     End Sub
     ''' <summary>
     ''' If no row matches, Normal_Post keeps its previous value.
@@ -497,7 +505,9 @@ Public Class TBS_Transaksi
         Try
             CMD.ExecuteNonQuery()
             Posted = False
+            Trx_Saved = True
         Catch ex As Exception
+            Trx_Saved = False
             MsgBox("ERROR Update Transaksi " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -527,6 +537,7 @@ Public Class TBS_Transaksi
             CMD.ExecuteNonQuery()
             Posted = False
         Catch ex As Exception
+            Trx_Saved = False
             MsgBox("ERROR Update Transaksi Tujuan" & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -558,6 +569,7 @@ Public Class TBS_Transaksi
     ''' </summary>
     Public Sub SIMPAN()
         UPDATE_Transaksi()
+        If Trx_Saved = False Then Exit Sub
         If cboJenis.Text = "Transfer" Then
             UPDATE_Transaksi_tf()
         End If
@@ -921,6 +933,10 @@ Public Class TBS_Transaksi
                 Otorisasi()
             Else
                 SIMPAN()
+                If Trx_Saved = False Then
+                    Autorizhed = False
+                    Exit Sub
+                End If
                 LOG("Insert", "Transaksi Tabungan", txtNo_Trx.Text, txtNominal.Text, txtKeterangan.Text)
                 Msg = MsgBox("Print Transaksi?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2)
                 If Msg = vbYes Then
@@ -1022,6 +1038,7 @@ Public Class TBS_Transaksi
         If cboJenis.Text = "Penutupan" Then
             MsgBox("Nominal Transaksi Penutupan akan Dijurnal Sebagai Pendapatan Administrasi." & vbCrLf & "Jika Rekening masih aktif, Lakukan Penarikan Terlebih Dahulu", MsgBoxStyle.Exclamation)
         ElseIf cboJenis.Text = "Transfer" Then
+            If txtNo_Trx.Text <> "" Then GET_NUM_Tf()
             txtNo_Rek_Tf.Enabled = True
             btnCari_Tf.Enabled = True
             ' For a transfer, the amount stays locked until CEK_Rekening_Tf has loaded the target

@@ -161,6 +161,7 @@ Public Class SavingsTests
     <Fact>
     Public Sub S2_S3_account_opens_and_teller_deposit_and_withdrawal_keep_the_balance()
         OpenSavings("77000001", "77 Umum", 0)
+        OpenSavings("77000002", "77 Umum", 0)
         Dim acc = Fx.Query("SELECT Suku_Bunga, Aktif, Jurnal_ID, Kolektor, Jenis FROM TBS_Nasabah WHERE No_Rek='77000001'").Rows(0)
         Assert.Equal("77K", acc("Kolektor"))
         Assert.Equal(1002, CInt(Scalar("SELECT Kode_Trx FROM TBS_Transaksi WHERE No_Rek='77000001'")))
@@ -184,7 +185,18 @@ Public Class SavingsTests
             Assert.StartsWith("Nasabah tidak ditemukan.", d.Last)
             SP.My.MyProject.Forms.TBS_Transaksi.btnBatal.PerformClick()
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TBS_Transaksi WHERE No_Rek='77999999'")))
+            ' Two transfers in a row on the same screen: each receiving leg is stored under its own number.
+            Dim f = SP.My.MyProject.Forms.TBS_Transaksi
+            For Each amount In {100000, 50000}
+                Type(f.txtNo_Rek, "77000001")
+                f.cboJenis.Text = "Transfer"
+                Type(f.txtNo_Rek_Tf, "77000002")
+                Type(f.txtNominal, amount.ToString())
+                Press(f.txtKeterangan, Keys.Enter)
+                f.btnSimpan.PerformClick()
+            Next
         End Using
+        Assert.Equal({150000D, 150000D}, {CDec(Scalar("SELECT Saldo FROM TBS_Nasabah_Q WHERE No_Rek='77000001'")), CDec(Scalar("SELECT Saldo FROM TBS_Nasabah_Q WHERE No_Rek='77000002'"))})
     End Sub
 
     ' A day's teller transactions, with the shipped branch and computer codes, each take the next
