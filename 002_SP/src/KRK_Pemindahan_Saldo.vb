@@ -52,6 +52,8 @@ Public Class KRK_Pemindahan_Saldo
             End If
             lblStatus.Text = "Mohon Tunggu....."
             OK_Button.Visible = False
+            btnStart.Enabled = False
+            btnCancel.Enabled = False
 
             Dim jmlrecX As Integer = dtKRK_Nasabah_.Rows.Count
             PB.Maximum = jmlrecX
@@ -93,6 +95,9 @@ Public Class KRK_Pemindahan_Saldo
             ' Removes the transfers this run already inserted, so no half set is left.
             DELETE_Pemindahan()
             OK_Button.Visible = True
+        Finally
+            btnStart.Enabled = True
+            btnCancel.Enabled = True
         End Try
     End Sub
 
