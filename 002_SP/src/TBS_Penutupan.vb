@@ -634,7 +634,7 @@ Public Class TBS_Penutupan
         End If
     End Sub
 
-    Private Sub dtLast_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtLast.ValueChanged
+    Private Sub dtLast_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtLast.ValueChanged, cboFilter.SelectedIndexChanged, chkSetorTarik.CheckedChanged
         ' Changing a criterion disables btnSimpan and btnSimpan2 until Get Data or a refresh loads
         ' a matching list.
         btnSimpan.Enabled = False
@@ -642,16 +642,6 @@ Public Class TBS_Penutupan
     End Sub
 
     Private Sub txtMinSaldo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMinSaldo.TextChanged
-        btnSimpan.Enabled = False
-        btnSimpan2.Enabled = False
-    End Sub
-
-    Private Sub cboFilter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFilter.SelectedIndexChanged
-        btnSimpan.Enabled = False
-        btnSimpan2.Enabled = False
-    End Sub
-
-    Private Sub chkSetorTarik_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSetorTarik.CheckedChanged
         btnSimpan.Enabled = False
         btnSimpan2.Enabled = False
     End Sub
