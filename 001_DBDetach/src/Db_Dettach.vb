@@ -49,7 +49,7 @@ Public Class Db_Dettach
         End
     End Sub
 
-    Private Sub btnAttach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDettach.Click
+    Private Sub btnDettach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDettach.Click
         Dim kdb As New SqlConnection
         Dim cmd As New SqlCommand
         Dim sql As String

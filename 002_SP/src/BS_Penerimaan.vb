@@ -44,32 +44,32 @@ Public Class BS_Penerimaan
     End Sub
 
     Sub GET_NUM()
-        Dim iMonthly As Integer
-        Dim sMonthly As String
+        Dim iNumber As Integer
+        Dim sNumber As String
         Dim iLength As Integer
         Dim sCode As String
 
-        Dim cmdMon As SqlCommand
-        cmdMon = New SqlCommand("SELECT MAX([No_Trx]) AS MaxID FROM BS_Transaksi WHERE No_Trx LIKE @Prefix", CONN.Open)
+        Dim cmdMax As SqlCommand
+        cmdMax = New SqlCommand("SELECT MAX([No_Trx]) AS MaxID FROM BS_Transaksi WHERE No_Trx LIKE @Prefix", CONN.Open)
         ' The prefix is the branch code, the computer ID and today's system date as yyMMdd. Each
         ' computer numbers its own transactions and the counter restarts daily. dtTanggal plays no
         ' part.
-        cmdMon.Parameters.AddWithValue("@Prefix", My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Today, "yyMMdd") & "%")
-        Dim rowMon As Object = cmdMon.ExecuteScalar()
+        cmdMax.Parameters.AddWithValue("@Prefix", My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Today, "yyMMdd") & "%")
+        Dim MaxID As Object = cmdMax.ExecuteScalar()
 
-        If rowMon Is DBNull.Value Then
-            iMonthly = 1
-            sMonthly = 1
+        If MaxID Is DBNull.Value Then
+            iNumber = 1
+            sNumber = 1
         Else
             ' The counter is read as everything after the first 8 characters. This holds only
             ' while KodeCabang and IDKomputer together are 2 characters long.
-            iMonthly = rowMon.Remove(0, 8)
-            iMonthly = iMonthly + 1
-            sMonthly = iMonthly.ToString()
+            iNumber = MaxID.Remove(0, 8)
+            iNumber = iNumber + 1
+            sNumber = iNumber.ToString()
         End If
 
         ' Pads the counter to five digits: 7 becomes "00007" and 123 becomes "00123".
-        iLength = sMonthly.Length
+        iLength = sNumber.Length
         If iLength = 1 Then
             sCode = "0000"
         ElseIf iLength = 2 Then
@@ -81,8 +81,8 @@ Public Class BS_Penerimaan
         ElseIf iLength = 5 Then
             sCode = ""
         End If
-        sMonthly = My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Date.Today, "yyMMdd") & sCode & iMonthly.ToString
-        txtNo_Trx.Text = sMonthly
+        sNumber = My.Settings.KodeCabang & My.Settings.IDKomputer & Format(Date.Today, "yyMMdd") & sCode & iNumber.ToString
+        txtNo_Trx.Text = sNumber
         CONN.Close()
 
     End Sub
@@ -470,21 +470,21 @@ Public Class BS_Penerimaan
     ''' 1, 2 and 3 give 4.
     ''' </summary>
     Sub GET_IDx()
-        Dim iMonthly As Integer
-        Dim sMonthly As String
+        Dim iIdx As Integer
+        Dim sIdx As String
 
-        Dim cmdMon As SqlCommand
-        cmdMon = New SqlCommand("SELECT MAX([Idx]) AS MaxIDx FROM BS_Transaksi_Detail WHERE No_Trx=@No_Trx", CONN.Open)
-        cmdMon.Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
-        Dim rowMon As Object = cmdMon.ExecuteScalar()
+        Dim cmdMax As SqlCommand
+        cmdMax = New SqlCommand("SELECT MAX([Idx]) AS MaxIDx FROM BS_Transaksi_Detail WHERE No_Trx=@No_Trx", CONN.Open)
+        cmdMax.Parameters.AddWithValue("@No_Trx", txtNo_Trx.Text)
+        Dim MaxIDx As Object = cmdMax.ExecuteScalar()
 
-        If rowMon Is DBNull.Value Then
-            iMonthly = 1
+        If MaxIDx Is DBNull.Value Then
+            iIdx = 1
         Else
-            sMonthly = rowMon
-            iMonthly = rowMon + 1
+            sIdx = MaxIDx
+            iIdx = MaxIDx + 1
         End If
-        Idx = iMonthly.ToString()
+        Idx = iIdx.ToString()
         CONN.Close()
 
     End Sub

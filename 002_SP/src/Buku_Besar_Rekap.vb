@@ -83,12 +83,12 @@ Public Class Buku_Besar_Rekap
         Dim Debet As Double = xRow(3)
         Dim Kredit As Double = xRow(4)
         Dim Normal_Pos As String = xRow(5)
-        Dim PengaruhdgnhargaBeli As Double
+        Dim SaldoBerjalan As Double
 
         If Normal_Pos.ToString = "Debet" Then
-          PengaruhdgnhargaBeli = Awal + Debet - Kredit
+          SaldoBerjalan = Awal + Debet - Kredit
         ElseIf Normal_Pos.ToString = "Kredit" Then
-          PengaruhdgnhargaBeli = Awal + Kredit - Debet
+          SaldoBerjalan = Awal + Kredit - Debet
         End If
         With cmd
           .Connection = CONN.Open()
@@ -98,14 +98,14 @@ Public Class Buku_Besar_Rekap
           .Parameters.AddWithValue("@Keterangan", Keterangan)
           .Parameters.AddWithValue("@Debet", Debet)
           .Parameters.AddWithValue("@Kredit", Kredit)
-          .Parameters.AddWithValue("@Saldo", PengaruhdgnhargaBeli)
+          .Parameters.AddWithValue("@Saldo", SaldoBerjalan)
           .CommandText = "INSERT INTO BB_Rekap VALUES(@Tanggal,@Kode_jurnal,@Keterangan,@Debet,@Kredit,@Saldo)"
           .ExecuteNonQuery()
         End With
         ' Awal carries the running value between rows, so it holds the last row's Saldo
         ' afterwards. GET_Awal has to run again before Awal is read as the account's starting
         ' balance.
-        Awal = PengaruhdgnhargaBeli
+        Awal = SaldoBerjalan
       Next
     Else
       MsgBox("No Data", MsgBoxStyle.Exclamation)

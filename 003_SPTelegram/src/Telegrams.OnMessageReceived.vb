@@ -102,16 +102,16 @@ Partial Module Telegrams
                             Dim state As String = key(0)
                             Dim pxOP As String = key(1)
                             Dim pxNominal As String = key(2)
-                            Dim pxBiayaAdmin As String = key(3)
+                            Dim pxIDPEL As String = key(3)
                             Dim pxHarga As Double = key(4)
                             Dim pxRekening As String = key(5)
                             Dim pxTime As Date = key(6)
-                            Dim pxCashback As Double = key(7)
-                            Dim pxTotalHarga As Double
+                            Dim pxHPP As Double = key(7)
+                            Dim pxSaldo As Double
                             Try
-                                pxTotalHarga = key(8)
+                                pxSaldo = key(8)
                             Catch ex As Exception
-                                pxTotalHarga = 0
+                                pxSaldo = 0
                             End Try
 
                             Dim xTime As String = Format(pxTime, "yyMMddHHmmss").ToString()
@@ -158,7 +158,7 @@ Partial Module Telegrams
                                 cmd.Dispose()
 
                                 If found Then
-                                    If Topup(xTime, pxBiayaAdmin, pxKODE, pxOP, pxHarga, pxCashback, pxRekening, pxTotalHarga) = "KONEKSI ERROR" Then failed = True
+                                    If Topup(xTime, pxIDPEL, pxKODE, pxOP, pxHarga, pxHPP, pxRekening, pxSaldo) = "KONEKSI ERROR" Then failed = True
                                 Else
                                     Await sendMessage(uid, "PIN Salah", RKM_Default)
                                 End If

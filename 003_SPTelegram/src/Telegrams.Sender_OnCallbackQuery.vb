@@ -55,10 +55,10 @@ Partial Module Telegrams
           Await PilihNominal(uid, "Pilih Nominal :", msg)
         ElseIf Steps = "Request Nominal" Then
           Dim Data() As String = msg.Split("#")
-          Dim OP As String = Data(0)
+          Dim Nominal As String = Data(0)
           Harga = Data(1).Replace("Rp.", "")
           HPP = Data(2)
-          Save_Nominal(uid, OP, Harga, "Request TBS_Rek", HPP)
+          Save_Nominal(uid, Nominal, Harga, "Request TBS_Rek", HPP)
           Await PilihTBS(uid, "Pilih Rekening :")
         ElseIf Steps = "Request TBS_Rek" Then
           Dim Data() As String = msg.Split("#")

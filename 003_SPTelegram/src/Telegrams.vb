@@ -231,16 +231,16 @@ Partial Module Telegrams
     ''' </summary>
     Private Function GetInlineKeyboard(stringArray As String(), stringArray2 As String()) As Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton()()
         Dim jumlahbaris As Integer
-        Dim cluld As Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton() = New Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton(stringArray.Length - 1) {}
-        Dim listintala As Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton()() = New Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton(stringArray.Length - 1)() {}
+        Dim buttons As Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton() = New Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton(stringArray.Length - 1) {}
+        Dim rows As Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton()() = New Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton(stringArray.Length - 1)() {}
         For hh As Integer = 0 To stringArray.Length - 1
-            cluld(hh) = New Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton With {.Text = stringArray(hh), .CallbackData = stringArray2(hh)}
+            buttons(hh) = New Telegram.Bot.Types.ReplyMarkups.InlineKeyboardButton With {.Text = stringArray(hh), .CallbackData = stringArray2(hh)}
         Next hh
         For gg As Integer = 1 To stringArray.Length
-            listintala(gg - 1) = cluld.Take(1).ToArray
-            cluld = cluld.Skip(1).ToArray
+            rows(gg - 1) = buttons.Take(1).ToArray
+            buttons = buttons.Skip(1).ToArray
         Next gg
-        Return listintala
+        Return rows
     End Function
     ''' <summary>
     ''' Removes only unfinished drafts (Status=0). Completed rows stay.
