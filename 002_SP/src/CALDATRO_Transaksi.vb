@@ -225,7 +225,7 @@ Public Class CALDATRO_Transaksi
             If txtNo_Rek.Text = "" Then
                 btnCari.PerformClick()
             Else
-                If My.Settings.AutoNum = True Then txtNo_Rek.Text = txtNo_Rek.Text.ToString.PadLeft(8, "0")
+                If My.Settings.AutoNum = True Then txtNo_Rek.Text = txtNo_Rek.Text.PadLeft(8, "0")
                 CEK_Rekening()
                 CEK_Nasabah()
             End If

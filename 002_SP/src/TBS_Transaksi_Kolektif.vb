@@ -325,7 +325,7 @@ Public Class TBS_Transaksi_Kolektif
             If txtNo_Rek.Text = "" Then
                 btnCari.PerformClick()
             Else
-                If My.Settings.AutoNum = True Then txtNo_Rek.Text = txtNo_Rek.Text.ToString.PadLeft(8, "0")
+                If My.Settings.AutoNum = True Then txtNo_Rek.Text = txtNo_Rek.Text.PadLeft(8, "0")
                 Cek_Double_Trx()
                 CEK_Rekening()
                 CEK_Nasabah()
@@ -368,7 +368,7 @@ Public Class TBS_Transaksi_Kolektif
             If txtNo_Rek_Tf.Text = "" Then
                 btnCari_Tf.PerformClick()
             Else
-                If My.Settings.AutoNum = True Then txtNo_Rek_Tf.Text = txtNo_Rek_Tf.Text.ToString.PadLeft(8, "0")
+                If My.Settings.AutoNum = True Then txtNo_Rek_Tf.Text = txtNo_Rek_Tf.Text.PadLeft(8, "0")
                 CEK_Rekening_Tf()
             End If
         End If

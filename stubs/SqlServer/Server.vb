@@ -113,7 +113,7 @@ Public Module Server
         End SyncLock
     End Function
 
-    Function UserDbs() As List(Of String)
+    Function AllDbs() As List(Of String)
         SyncLock Dbs
             Return SystemDbs.Concat(Dbs.Keys).OrderBy(Function(n) n, StringComparer.OrdinalIgnoreCase).ToList()
         End SyncLock

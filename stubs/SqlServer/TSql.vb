@@ -424,9 +424,9 @@ Public Class TSqlSession
                         New TSqlColumn With {.Name = "DATABASE_NAME", .Kind = "nvarchar"},
                         New TSqlColumn With {.Name = "DATABASE_SIZE", .Kind = "int"},
                         New TSqlColumn With {.Name = "REMARKS", .Kind = "nvarchar"}}}
-                    For Each n In Server.UserDbs()
+                    For Each n In Server.AllDbs()
                         Dim f = Server.DbFile(n)
-                        r.Rows.Add({n, CLng(If(IO.File.Exists(f), New FileInfo(f).Length \ 1024, 0)), DBNull.Value})
+                        r.Rows.Add({n, If(IO.File.Exists(f), New FileInfo(f).Length \ 1024, 0), DBNull.Value})
                     Next
                     res.Add(r)
                 Case Else
@@ -879,9 +879,8 @@ Public Class TSqlSession
     ' A column definition: T-SQL type kept as declared type, text columns COLLATE NOCASE.
     Function ColumnDef(c As List(Of Tok), forAdd As Boolean, ByRef identity As Boolean) As String
         Dim name = "[" & c(0).Text & "]"
-        Dim j = 1
+        Dim j = 2
         Dim ty = If(c.Count > 1, c(1).Text, "")
-        j = 2
         If Txt(c, 2) = "(" Then
             Dim e = Match(c, 2)
             ty &= "(" & String.Join(",", c.Skip(3).Take(e - 3).Where(Function(x) x.Text <> ",").Select(Function(x) If(x.Up = "MAX", "-1", x.Text))) & ")"

@@ -164,7 +164,7 @@ Namespace Telegram.Bot
         ''' <summary>Hands one update line (see the top of this file) to every receiving client, on
         ''' the calling thread. Returns False when the line is not an update.</summary>
         Public Shared Function Deliver(line As String) As Boolean
-            Dim f As String() = line.TrimEnd(ChrW(13), ChrW(10)).Split(ControlChars.Tab)
+            Dim f As String() = line.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(ControlChars.Tab)
             If f.Length < 3 Then Return False
             Dim id As Integer
             If Not Integer.TryParse(f(1), id) Then Return False

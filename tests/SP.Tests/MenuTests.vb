@@ -103,7 +103,7 @@ Public Class MenuTests
     End Function
 
     Private Shared Function Path(i As ToolStripItem) As String
-        Dim owner = TryCast(i.OwnerItem, ToolStripItem)
+        Dim owner = i.OwnerItem
         Return If(owner Is Nothing, "", Path(owner) & ">") & i.Text
     End Function
 
