@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports SP.My.MyProject
 
-' Accounting (G1-G12) and fixed assets (F1-F2), run as a user runs them in Advance mode: through
+' Accounting and fixed assets, run as a user runs them in Advance mode: through
 ' the MDI_Parent menus, on accounts of their own (codes ...99xx) and journals dated in March 2019,
 ' a month no other test posts in, so the ledger and statement figures are hand-worked here.
 <Collection("SP")>
@@ -110,9 +110,9 @@ Public Class AccountingTests
         End Using
     End Sub
 
-    ' G1: cash in, cash out, transfer and non-cash journal, each saved only when balanced.
+    ' Cash in, cash out, transfer and non-cash journal, each saved only when balanced.
     <Fact>
-    Public Sub G1_vouchers_are_saved_when_balanced_and_refused_otherwise()
+    Public Sub Vouchers_are_saved_when_balanced_and_refused_otherwise()
         Post()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             Forms.MDI_Parent.mnuBKM.PerformClick()
@@ -147,9 +147,9 @@ Public Class AccountingTests
         Forms.List_Transaksi.Close()
     End Sub
 
-    ' G1: cancelling a voucher on one entry form keeps the lines another open form is staging.
+    ' Cancelling a voucher on one entry form keeps the lines another open form is staging.
     <Fact>
-    Public Sub G1_cancelling_a_voucher_keeps_the_lines_of_another_open_voucher()
+    Public Sub Cancelling_a_voucher_keeps_the_lines_of_another_open_voucher()
         Dim staged As Integer
         Using d As New Dialogs
             Forms.MDI_Parent.mnuBKK.PerformClick()
@@ -176,7 +176,7 @@ Public Class AccountingTests
 
     ' Every voucher's lines balance and each line is one-sided.
     <Fact>
-    Public Sub G1_each_voucher_has_debits_equal_to_credits()
+    Public Sub Each_voucher_has_debits_equal_to_credits()
         Post()
         Dim t = Fx.Query("SELECT No_Trx, SUM(Debet), SUM(Kredit), COUNT(*) FROM Jurnal_Detail WHERE Tanggal BETWEEN @p0 AND @p1 GROUP BY No_Trx", Dari, Sampai)
         Assert.Equal(4, t.Rows.Count)
@@ -187,10 +187,10 @@ Public Class AccountingTests
         Assert.Equal(0, Count("SELECT COUNT(*) FROM Jurnal_Detail WHERE Tanggal BETWEEN @p0 AND @p1 AND Debet<>0 AND Kredit<>0", Dari, Sampai))
     End Sub
 
-    ' G3: the chart of accounts as a tree; a header under a group, then an account under it, each
+    ' The chart of accounts as a tree; a header under a group, then an account under it, each
     ' numbered from its parent.
     <Fact>
-    Public Sub G3_chart_of_accounts_adds_a_header_and_an_account_under_it()
+    Public Sub Chart_of_accounts_adds_a_header_and_an_account_under_it()
         Dim hid As String
         Using d As New Dialogs
             Forms.MDI_Parent.mnuAccountList.PerformClick()
@@ -216,9 +216,9 @@ Public Class AccountingTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM Akun_Daftar WHERE KodeAkun=@p0 AND HID=@p1 AND GID=55 AND CID=5 AND Normal_Post='Debet' AND LR=1", hid & "1001", hid))
     End Sub
 
-    ' G4: opening balances are edited in the grid only while the data is "On Progress".
+    ' Opening balances are edited in the grid only while the data is "On Progress".
     <Fact>
-    Public Sub G4_opening_balances_are_saved_only_while_data_is_on_progress()
+    Public Sub Opening_balances_are_saved_only_while_data_is_on_progress()
         Const Piutang = "1111039901", Hutang = "2211049901"
         Fx.Exec("INSERT INTO Akun_Daftar (CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM) VALUES (1,11,111103,@p0,'Piutang ACC','Debet',0,0,0,1,0,0)", Piutang)
         Fx.Exec("INSERT INTO Akun_Daftar (CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM) VALUES (2,22,221104,@p0,'Hutang ACC','Kredit',0,0,0,1,0,0)", Hutang)
@@ -246,9 +246,9 @@ Public Class AccountingTests
         Assert.Equal(300000D, Sum("SELECT SUM(Kredit) FROM rpt_Neraca_Saldo WHERE KodeAkun IN (@p0,@p1)", Piutang, Hutang))
     End Sub
 
-    ' G8: the general journal of a period with its totals, and the search by text.
+    ' The general journal of a period with its totals, and the search by text.
     <Fact>
-    Public Sub G8_journal_inquiry_totals_the_period_and_search_finds_by_text()
+    Public Sub Journal_inquiry_totals_the_period_and_search_finds_by_text()
         Post()
         Using d As New Dialogs
             Forms.MDI_Parent.mnuLAJUM.PerformClick()
@@ -280,9 +280,9 @@ Public Class AccountingTests
         End Using
     End Sub
 
-    ' G9: the ledger of an account: opening balance, period debits and credits, closing balance.
+    ' The ledger of an account: opening balance, period debits and credits, closing balance.
     <Fact>
-    Public Sub G9_general_ledger_gives_opening_movement_and_closing_balance()
+    Public Sub General_ledger_gives_opening_movement_and_closing_balance()
         Post()
         Using d As New Dialogs
             Forms.MDI_Parent.mnuLABB.PerformClick()
@@ -331,9 +331,9 @@ Public Class AccountingTests
         Assert.Equal(-100000D, side(1))
     End Sub
 
-    ' G10: the statements open in their viewer with the internal or the official layout and the period.
+    ' The statements open in their viewer with the internal or the official layout and the period.
     <Fact>
-    Public Sub G10_financial_statements_print_internal_and_official_layouts()
+    Public Sub Financial_statements_print_internal_and_official_layouts()
         Using d As New Dialogs
             Forms.MDI_Parent.InternalToolStripMenuItem.PerformClick()
             Dim a = Forms.Report_Accounting
@@ -361,10 +361,10 @@ Public Class AccountingTests
         End Using
     End Sub
 
-    ' G11: the comparative tables: balance-sheet accounts at the month end, profit and loss over
+    ' The comparative tables: balance-sheet accounts at the month end, profit and loss over
     ' the month and the year to date.
     <Fact>
-    Public Sub G11_comparative_processing_fills_month_and_year_balances()
+    Public Sub Comparative_processing_fills_month_and_year_balances()
         Post()
         Using d As New Dialogs
             Forms.MDI_Parent.ProsesLaporanKomparatifToolStripMenuItem.PerformClick()
@@ -385,9 +385,9 @@ Public Class AccountingTests
         Assert.Equal(100000D, saldo("R_LRB", Pendapatan) - saldo("R_LRB", Biaya))
     End Sub
 
-    ' G6: closing a period marks its journals posted and copies them; cancelling undoes both.
+    ' Closing a period marks its journals posted and copies them; cancelling undoes both.
     <Fact>
-    Public Sub G6_close_the_books_and_cancel_the_close()
+    Public Sub Close_the_books_and_cancel_the_close()
         Post()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             Forms.MDI_Parent.mnuTutupBuku.PerformClick()
@@ -413,7 +413,7 @@ Public Class AccountingTests
         Assert.Equal(0, Count("SELECT COUNT(*) FROM Jurnal_Closed WHERE Tanggal BETWEEN @p0 AND @p1", Dari, Sampai))
     End Sub
 
-    ' F1 as a user enters it: an asset type with its accounts, then two assets of it bought on
+    ' Assets as a user enters them: an asset type with its accounts, then two assets of it bought on
     ' 3 April 2019 from Kas2 (12,000,000 over 36 months and 5,000,000 over 24).
     Private Sub Register()
         If Assets Then Return
@@ -448,21 +448,20 @@ Public Class AccountingTests
         End Using
     End Sub
 
-    ' F1: the register lists the assets with their monthly depreciation, price / months rounded.
+    ' The register lists the assets with their monthly depreciation, price / months rounded.
     <Fact>
-    Public Sub F1_asset_register_takes_a_type_and_its_assets()
+    Public Sub Asset_register_takes_a_type_and_its_assets()
         Register()
         Assert.Equal(1, Count("SELECT COUNT(*) FROM Aktiva_Jenis WHERE Jenis='ACC Jenis' AND AkunHargaPerolehan=@p0 AND AkunPenyusutan=@p1 AND AkunBiaya=@p2", Harta, Akumulasi, Susut))
         Dim t = Fx.Query("SELECT Kode, HargaPerolehan, Penyusutan, Kas_ID, TanggalPerolehan FROM Aktiva_Daftar WHERE Kode LIKE 'ACC-%' ORDER BY Kode")
         Assert.Equal({"ACC-01 12000000 333333 " & Kas2 & " 2019-04-03", "ACC-02 5000000 208333 " & Kas2 & " 2019-04-03"},
                      t.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0") & " " & CDec(r(2)).ToString("0") & " " & r(3) & " " & CDate(r(4)).ToString("yyyy-MM-dd")).ToArray())
-        Dim rows = Forms.Aktiva_List.DG.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("Kode").Value).StartsWith("ACC-")).Count()
-        Assert.Equal(2, rows)
+        Assert.Equal(2, Forms.Aktiva_List.DG.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("Kode").Value).StartsWith("ACC-")).Count())
     End Sub
 
-    ' F2: the month's depreciation, one posting per asset; a second run asks before redoing it.
+    ' The month's depreciation, one posting per asset; a second run asks before redoing it.
     <Fact>
-    Public Sub F2_monthly_depreciation_posts_each_asset_once_a_month()
+    Public Sub Monthly_depreciation_posts_each_asset_once_a_month()
         Register()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             Forms.MDI_Parent.DaftarAktivaTetapToolStripMenuItem.PerformClick()
@@ -492,10 +491,10 @@ Public Class AccountingTests
         Assert.Equal(541666D, Sum("SELECT SUM(Kredit) FROM Jurnal_Detail WHERE No_Trx=@p0 AND KodeAkun=@p1", jid, Akumulasi))
     End Sub
 
-    ' G2: the day's automatic journal from the subledgers (savings in and out, asset purchases),
+    ' The day's automatic journal from the subledgers (savings in and out, asset purchases),
     ' balanced, rebuilt on a second run and removed by Batal.
     <Fact>
-    Public Sub G2_daily_journal_posts_the_days_subledger_rows_and_can_be_cancelled()
+    Public Sub Daily_journal_posts_the_days_subledger_rows_and_can_be_cancelled()
         Register()
         Dim day = #4/3/2019#
         If Count("SELECT COUNT(*) FROM TBS_Transaksi WHERE No_Trx='ACC-T1'") = 0 Then
@@ -532,9 +531,9 @@ Public Class AccountingTests
         Assert.Equal(0, Count("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=@p0", jid))
     End Sub
 
-    ' G2: cancelling one day of a processed range (6-7 May 2019) leaves the other day's journal.
+    ' Cancelling one day of a processed range (6-7 May 2019) leaves the other day's journal.
     <Fact>
-    Public Sub G2_cancelling_one_days_journal_leaves_the_other_days()
+    Public Sub Cancelling_one_days_journal_leaves_the_other_days()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             Forms.MDI_Parent.ProsesJurnalHarianToolStripMenuItem.PerformClick()
             Dim p = Forms.Proses_Jurnal
@@ -550,11 +549,11 @@ Public Class AccountingTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=1905071000"))
     End Sub
 
-    ' G8/G9 in Basic mode (the Laporan Akuntansi tile): each recap opens in front, not inside the
+    ' In Basic mode (the Laporan Akuntansi tile): each recap opens in front, not inside the
     ' hidden MDI_Parent, and the ledger recap runs on from the balance at its start: Kas from 12
     ' March, 1,150,000 - 40,000 - 60,000 = 1,050,000, the ledger's closing balance.
     <Fact>
-    Public Sub G8_G9_basic_mode_recaps_open_in_front_and_end_at_the_ledger_balance()
+    Public Sub Basic_mode_recaps_open_in_front_and_end_at_the_ledger_balance()
         Post()
         Dim old = SP._Module.Mode
         SP._Module.Mode = "Basic"
@@ -600,10 +599,10 @@ Public Class AccountingTests
         Press(g, Keys.Enter)
     End Sub
 
-    ' G5: the account a posting goes to, picked in the finder, saved to Settings and read back by
+    ' The account a posting goes to, picked in the finder, saved to Settings and read back by
     ' the main window at once.
     <Fact>
-    Public Sub G5_auto_journal_mapping_saves_the_picked_account()
+    Public Sub Auto_journal_mapping_saves_the_picked_account()
         Dim old = Fx.Query("SELECT Laba_Ditahan FROM Settings").Rows(0)(0).ToString
         Using d As New Dialogs
             For Each code In {Modal, old}
@@ -624,9 +623,9 @@ Public Class AccountingTests
         Assert.Equal("2211011001", Fx.Query("SELECT Simpanan_Sukarela FROM Settings").Rows(0)(0).ToString)
     End Sub
 
-    ' G12: the official balance-sheet, profit-and-loss and activity-report codes of an account.
+    ' The official balance-sheet, profit-and-loss and activity-report codes of an account.
     <Fact>
-    Public Sub G12_official_report_codes_are_set_per_account()
+    Public Sub Official_report_codes_are_set_per_account()
         ' The balance-sheet codes are those the first start loads (131 Tabungan BPD ... 134).
         If Count("SELECT COUNT(*) FROM Sandi WHERE Sandi='ACC-R1'") = 0 Then
             Fx.Exec("INSERT INTO Sandi (Sandi, Keterangan) VALUES ('ACC-R1', 'Pendapatan ACC')")
@@ -663,10 +662,10 @@ Public Class AccountingTests
         cbo.SelectedValue = code
     End Sub
 
-    ' G7: each subledger's movement of the period against the ledger's movement on its account;
+    ' Each subledger's movement of the period against the ledger's movement on its account;
     ' a savings row whose journal is missing shows as a difference until it is journalled again.
     <Fact>
-    Public Sub G7_cross_check_compares_subledgers_with_the_ledger_and_rejournals()
+    Public Sub Cross_check_compares_subledgers_with_the_ledger_and_rejournals()
         Register()
         Dim oldKas = SP.My.MySettings.Default.DefaultKas
         Dim day = #4/3/2019#

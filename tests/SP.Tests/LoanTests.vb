@@ -51,7 +51,7 @@ Public Class LoanTests
         End If
     End Sub
 
-    ' P3: a loan opened through PB_Nasabah as Master Data > Kredit > Kredit Bulanan > New opens it.
+    ' A loan opened through PB_Nasabah as Master Data > Kredit > Kredit Bulanan > New opens it.
     ' Amounts above PB_Otorisasi are saved only after Authorize accepts a supervisor's password.
     Private Sub OpenLoan(noRek As String, member As String, jenis As String, rate As String, months As String, amount As String, realisasi As Date, d As Dialogs)
         Forms.MDI_Parent.mnuKreditBulanan.PerformClick()
@@ -74,9 +74,9 @@ Public Class LoanTests
         f.btnSimpan.PerformClick()
     End Sub
 
-    ' P1: allocation, sector and group tables, each from its Master Data menu.
+    ' Allocation, sector and group tables, each from its Master Data menu.
     <Fact>
-    Public Sub P1_allocation_sector_and_group_tables_take_new_rows()
+    Public Sub Allocation_sector_and_group_tables_take_new_rows()
         Using d As New Dialogs
             Forms.MDI_Parent.mnuAlokasi.PerformClick()
             Forms.PB_Alokasi.txtAlokasi.Text = "PB Alokasi 1"
@@ -101,7 +101,7 @@ Public Class LoanTests
     End Sub
 
     <Fact>
-    Public Sub P3_a_loan_above_the_limit_is_saved_after_authorization_with_its_fees_and_schedule()
+    Public Sub A_loan_above_the_limit_is_saved_after_authorization_with_its_fees_and_schedule()
         Member("947001", "Budi Kredit")
         ' The limit as Settings saves it, read as the start reads it (the table gets its shipped value back).
         Fx.Exec("UPDATE My_Setting SET PB_Otorisasi=5000000")
@@ -157,10 +157,10 @@ Public Class LoanTests
         Fx.Exec("UPDATE PIUTANG_B_Nasabah SET TBS_Rek=@p0 WHERE No_Rek=@p1", tbs, noRek)
     End Sub
 
-    ' P5 and its rules: instalment = principal/term; interest on the balance; a late instalment
+    ' Instalments and their rules: instalment = principal/term; interest on the balance; a late instalment
     ' pays PB_Denda % of the instalment; auto-debit takes the payment from the linked savings.
     <Fact>
-    Public Sub P5_P6_instalments_in_cash_with_penalty_and_by_auto_debit_then_the_loan_card()
+    Public Sub Instalments_in_cash_with_penalty_and_by_auto_debit_then_the_loan_card()
         LoanWithSavings("94700002", "947002", "Menurun")
         SP.My.MySettings.Default.PB_Denda = 2
         SP.My.MySettings.Default.Toleransi = 0
@@ -201,7 +201,7 @@ Public Class LoanTests
         Dim debit = Fx.Query("SELECT Kode_Trx,Debet,Saldo FROM TBS_Transaksi WHERE No_Rek='94709002'").Rows(0)
         Assert.Equal({"2003", "1180000", "820000"}, {CStr(debit("Kode_Trx")), CDec(debit("Debet")).ToString("0"), CDec(debit("Saldo")).ToString("0")})
         Assert.Equal(820000D, Money("SELECT Saldo FROM TBS_Nasabah_Q WHERE No_Rek='94709002'"))
-        ' P6: the loan card (Laporan > Kredit > Penerimaan Angsuran > Per Nasabah) runs the balance down.
+        ' The loan card (Laporan > Kredit > Penerimaan Angsuran > Per Nasabah) runs the balance down.
         Using d As New Dialogs
             Forms.MDI_Parent.PerNasabahToolStripMenuItem.PerformClick()
             Dim f = Forms.PB_Angsuran_Per_Nasabah
@@ -213,7 +213,7 @@ Public Class LoanTests
         End Using
     End Sub
 
-    ' K1: a credit line opened as Master Data > Kredit > Kredit Rekening Koran > New opens it,
+    ' A credit line opened as Master Data > Kredit > Kredit Rekening Koran > New opens it,
     ' on the first of this month, with no balance carried in.
     Private Sub OpenCreditLine(noRek As String, memberId As String, d As Dialogs)
         Member(memberId, "Dewi Rekening")
@@ -242,7 +242,7 @@ Public Class LoanTests
         Forms.KRK_Nasabah_List.Close()
     End Sub
 
-    ' K2: one teller transaction (Transaksi Rekening Koran > New), dated the given day of this month.
+    ' One teller transaction (Transaksi Rekening Koran > New), dated the given day of this month.
     Private Sub CreditLineTrx(noRek As String, kode As String, day As Integer, amount As String)
         CreditLineTrx(noRek, kode, New Date(Today.Year, Today.Month, day), amount)
     End Sub
@@ -263,7 +263,7 @@ Public Class LoanTests
     End Sub
 
     <Fact>
-    Public Sub K1_K2_K3_credit_line_drawdown_deposit_limit_and_month_end_interest()
+    Public Sub Credit_line_drawdown_deposit_limit_and_month_end_interest()
         SP.My.MySettings.Default.KRK_Otorisasi = 0
         SP.My.MySettings.Default.KRK_Adm = 5000
         Using d As New Dialogs
@@ -287,7 +287,7 @@ Public Class LoanTests
         Assert.Equal({0D, 4000000D, 6000000D}, {CDec(trx.Rows(1)("Debet")), CDec(trx.Rows(1)("Kredit")), CDec(trx.Rows(1)("Saldo"))})
         Assert.Equal({14000000D, 20000000D}, {CDec(trx.Rows(2)("Debet")), CDec(trx.Rows(2)("Saldo"))})
         Assert.Equal(20000000D, Money("SELECT Saldo FROM KRK_Nasabah_Q WHERE No_Rek='94780001'"))
-        ' K3: 1.5% a month, by day: 10,000,000 for the 10 days 10th-20th, 6,000,000 for the day
+        ' Interest: 1.5% a month, by day: 10,000,000 for the 10 days 10th-20th, 6,000,000 for the day
         ' 20th-21st, 20,000,000 from the 21st to the month's last day (L days in the month).
         Using d As New Dialogs
             d.Answer = DialogResult.Yes
@@ -306,9 +306,9 @@ Public Class LoanTests
         Assert.Equal({20005000D + expected, 5000D}, adm.Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0))).ToArray())
     End Sub
 
-    ' P2: the credit-application register (Master Data > Administrasi Kredit) and its print-outs.
+    ' The credit-application register (Master Data > Administrasi Kredit) and its print-outs.
     <Fact>
-    Public Sub P2_an_application_is_registered_and_printed_as_a_request()
+    Public Sub An_application_is_registered_and_printed_as_a_request()
         Member("947004", "Agus Pemohon")
         Using d As New Dialogs
             Forms.MDI_Parent.AdministrasiKreditToolStripMenuItem.PerformClick()
@@ -336,9 +336,9 @@ Public Class LoanTests
         End Using
     End Sub
 
-    ' P4: the loan agreement from PB_Nasabah's print menu, for the loan on screen.
+    ' The loan agreement from PB_Nasabah's print menu, for the loan on screen.
     <Fact>
-    Public Sub P4_the_loan_agreement_prints_for_the_loan_on_screen()
+    Public Sub The_loan_agreement_prints_for_the_loan_on_screen()
         Member("947005", "Wayan Perjanjian")
         SP.My.MySettings.Default.PB_Otorisasi = 0
         Using d As New Dialogs
@@ -353,10 +353,10 @@ Public Class LoanTests
         End Using
     End Sub
 
-    ' P7: mandatory loan savings (2% of the loan, kept at disbursement) are withdrawn, never beyond
+    ' Mandatory loan savings (2% of the loan, kept at disbursement) are withdrawn, never beyond
     ' what is left.
     <Fact>
-    Public Sub P7_mandatory_savings_are_withdrawn_up_to_what_is_left()
+    Public Sub Mandatory_savings_are_withdrawn_up_to_what_is_left()
         Member("947007", "Made Wajib")
         SP.My.MySettings.Default.PB_Otorisasi = 0
         Using d As New Dialogs
@@ -382,9 +382,9 @@ Public Class LoanTests
         Assert.Equal(25000D, Money("SELECT SUM(Penarikan) FROM TB_Header WHERE No_Rek='94700007'"))
     End Sub
 
-    ' P8: legacy loans are adjusted from Transaksi > Kredit > Penyesuaian (list, then its entry form).
+    ' Legacy loans are adjusted from Transaksi > Kredit > Penyesuaian (list, then its entry form).
     <Fact>
-    Public Sub P8_the_legacy_adjustment_list_opens_its_entry_form()
+    Public Sub The_legacy_adjustment_list_opens_its_entry_form()
         Using d As New Dialogs
             Forms.MDI_Parent.mnuPB_Penyesuaian.PerformClick()
             Assert.True(Forms.PB_Penyesuaian_List.Visible)
@@ -396,11 +396,11 @@ Public Class LoanTests
         End Using
     End Sub
 
-    ' P10 then P9 on a flat loan three instalments behind: arrears are the unpaid months'
+    ' Arrears letter then extension on a flat loan three instalments behind: arrears are the unpaid months'
     ' principal (P/term) and interest (rate x P); extending it adds the arrears' interest and the
     ' fee, less cash paid, to the balance.
     <Fact>
-    Public Sub P10_P9_arrears_letter_then_extension_capitalises_the_unpaid_interest()
+    Public Sub Arrears_letter_then_extension_capitalises_the_unpaid_interest()
         Member("947010", "Ketut Tunggak")
         SP.My.MySettings.Default.PB_Otorisasi = 0
         Dim start = Today.AddMonths(-3)
@@ -437,9 +437,9 @@ Public Class LoanTests
         Assert.Equal(New Date(start.Year, start.Month, 1).AddMonths(16), CDate(q("JT")))
     End Sub
 
-    ' P11: credit-quality classes (Tools > Setup Klasifikasi Kredit).
+    ' Credit-quality classes (Tools > Setup Klasifikasi Kredit).
     <Fact>
-    Public Sub P11_a_classification_class_is_saved_and_updated()
+    Public Sub A_classification_class_is_saved_and_updated()
         Using d As New Dialogs
             Forms.MDI_Parent.mnuSetupKlasifikasi.PerformClick()
             Dim f = Forms.Klasifikasi
@@ -462,9 +462,9 @@ Public Class LoanTests
         Assert.Equal({91, 180, 30}, k.Rows(0).ItemArray.Select(Function(v) CInt(v)).ToArray())
     End Sub
 
-    ' K4: last month's closing balance is carried into this month as a "Pemindahan Saldo" row.
+    ' Last month's closing balance is carried into this month as a "Pemindahan Saldo" row.
     <Fact>
-    Public Sub K4_last_months_balance_is_carried_forward()
+    Public Sub Last_months_balance_is_carried_forward()
         SP.My.MySettings.Default.KRK_Otorisasi = 0
         Dim last = Today.AddMonths(-1)
         Using d As New Dialogs
@@ -484,10 +484,10 @@ Public Class LoanTests
         Assert.Equal(7500000D, Money("SELECT Saldo FROM KRK_Nasabah_Q WHERE No_Rek='94780004'"))
     End Sub
 
-    ' K5 and K6: extending a credit line by 6 months and 5,000,000 charges its fee to the account;
+    ' Extending a credit line by 6 months and 5,000,000 charges its fee to the account;
     ' the statement's "recalculate" rebuilds each running balance from the movements.
     <Fact>
-    Public Sub K5_K6_extension_raises_limit_and_term_and_the_statement_recalculates_balances()
+    Public Sub Extension_raises_limit_and_term_and_the_statement_recalculates_balances()
         SP.My.MySettings.Default.KRK_Otorisasi = 0
         Using d As New Dialogs
             OpenCreditLine("94780005", "947015", d)

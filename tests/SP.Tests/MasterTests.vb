@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-' Master data, the monthly share snapshot, and the tools/session jobs, driven through the forms
+' Master data, the monthly share snapshot, and the tools and session screens, driven through the forms
 ' as the Basic tiles and the MDI_Parent menu open them. Own rows use keys starting with "MST".
 <Collection("SP")>
 Public Class MasterTests
@@ -78,9 +78,9 @@ Public Class MasterTests
         Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
     End Function
 
-    ' ---- M1 customers ----
+    ' ---- Customers ----
     <Fact>
-    Public Sub M1_customer_is_added_refused_without_name_and_edited_from_the_list()
+    Public Sub Customer_is_added_refused_without_name_and_edited_from_the_list()
         Basic()
         Using d As New Dialogs
             F.Menu_Utama.btnMasterData.PerformClick()
@@ -110,9 +110,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- M2 users, M4 access rights and their effect on the menus after login ----
+    ' ---- Users, access rights and their effect on the menus after login ----
     <Fact>
-    Public Sub M2_M4_a_new_level_and_user_log_in_with_only_the_rights_ticked()
+    Public Sub A_new_level_and_user_log_in_with_only_the_rights_ticked()
         LogIn()
         Using d As New Dialogs
             Dim m = Mdi()
@@ -162,9 +162,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- M3 web users ----
+    ' ---- Web users ----
     <Fact>
-    Public Sub M3_web_user_is_saved_with_its_flags_and_read_back()
+    Public Sub Web_user_is_saved_with_its_flags_and_read_back()
         Using d As New Dialogs
             Mdi().mnuWebUser.PerformClick()
             Dim w = F.Users_Web
@@ -190,9 +190,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- M5 company profile: blocked while on trial ----
+    ' ---- Company profile: blocked while on trial ----
     <Fact>
-    Public Sub M5_company_profile_is_refused_while_on_trial()
+    Public Sub Company_profile_is_refused_while_on_trial()
         Basic()
         Using d As New Dialogs
             Assert.Equal("Uji Coba", SP._Module.Status_Aktivasi)
@@ -208,9 +208,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- M6 board / officers ----
+    ' ---- Board / officers ----
     <Fact>
-    Public Sub M6_officers_are_saved_and_read_into_the_report_names()
+    Public Sub Officers_are_saved_and_read_into_the_report_names()
         Using d As New Dialogs
             Mdi().mnuPengurus.PerformClick()
             Dim p = F.Pengurus
@@ -225,9 +225,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- M7 regions ----
+    ' ---- Regions ----
     <Fact>
-    Public Sub M7_regions_are_added_edited_and_deleted()
+    Public Sub Regions_are_added_edited_and_deleted()
         Using d As New Dialogs
             Mdi().mnuWilayah.PerformClick()
             Dim w = F.Wilayah
@@ -260,9 +260,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- M8 savings collectors ----
+    ' ---- Savings collectors ----
     <Fact>
-    Public Sub M8_collectors_are_added_and_one_in_use_is_not_deleted()
+    Public Sub Collectors_are_added_and_one_in_use_is_not_deleted()
         Basic()
         Using d As New Dialogs
             F.Menu_Utama.btnMasterData.PerformClick()
@@ -291,9 +291,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- N1 monthly share snapshot ----
+    ' ---- Monthly share snapshot ----
     <Fact>
-    Public Sub N1_share_snapshot_copies_each_members_savings_once_per_month()
+    Public Sub Share_snapshot_copies_each_members_savings_once_per_month()
         Basic()
         Fx.Exec("INSERT INTO TBLNasabah (No_ID, Nama_Nasabah, NoAnggota) VALUES ('99000001', 'MST Anggota 1', 99001), ('99000002', 'MST Anggota 2', 99002)")
         Fx.Exec("INSERT INTO Anggota_Simpanan (NoAnggota, TglTrx, SP, SW, SS) VALUES (99001, @p0, 100000, 25000, 0), (99001, @p0, 0, 25000, 5000), (99002, @p0, 50000, 10000, 0)", Date.Today)
@@ -319,9 +319,9 @@ Public Class MasterTests
         Assert.Equal({24000D, 500D, 24500D}, jasa.Rows(0).ItemArray.Select(Function(v) CDec(v)).ToArray())
     End Sub
 
-    ' ---- T1 start-up checks ----
+    ' ---- Start-up checks ----
     <Fact>
-    Public Sub T1_startup_reads_company_officers_and_version_and_offers_the_upgrade_of_an_older_database()
+    Public Sub Startup_reads_company_officers_and_version_and_offers_the_upgrade_of_an_older_database()
         Using d As New Dialogs
             Dim m = Mdi()
             Assert.Equal(CStr(Scalar("SELECT NamaPerusahaan FROM System")), m.FooterLicence.Text)
@@ -345,9 +345,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T3 change own password, switch mode, log out ----
+    ' ---- Change own password, switch mode, log out ----
     <Fact>
-    Public Sub T3_password_is_changed_only_with_the_old_one_then_log_out_and_switch_mode()
+    Public Sub Password_is_changed_only_with_the_old_one_then_log_out_and_switch_mode()
         Fx.Exec("INSERT INTO Users (User_ID, UserName, Password, [Level]) VALUES ('MST3', 'mst3', 'lama', 'Administrator')")
         LogIn("mst3", "lama")
         Using d As New Dialogs
@@ -385,10 +385,10 @@ Public Class MasterTests
         LogIn()
     End Sub
 
-    ' ---- T2 exit with backup: the question comes first, Cancel stays in the program ----
+    ' ---- Exit with backup: the question comes first, Cancel stays in the program ----
     ' (Yes and No end the process with End, which a test run cannot survive.)
     <Fact>
-    Public Sub T2_exit_asks_for_the_backup_and_cancel_keeps_the_program_open()
+    Public Sub Exit_asks_for_the_backup_and_cancel_keeps_the_program_open()
         Basic()
         Using d As New Dialogs
             d.Answer = DialogResult.Cancel
@@ -401,9 +401,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T4 settings ----
+    ' ---- Settings ----
     <Fact>
-    Public Sub T4_settings_are_saved_to_the_table_and_the_settings_file_and_read_back()
+    Public Sub Settings_are_saved_to_the_table_and_the_settings_file_and_read_back()
         Basic()
         Dim img = Path.Combine(Fx.Output, "mst-back.bmp")
         Using b As New Drawing.Bitmap(4, 4)
@@ -461,9 +461,9 @@ Public Class MasterTests
         s.Save()
     End Sub
 
-    ' ---- T5 server connection and attach ----
+    ' ---- Server connection and attach ----
     <Fact>
-    Public Sub T5_server_test_refuses_a_wrong_password_and_saves_a_working_connection_then_attaches_a_file()
+    Public Sub Server_test_refuses_a_wrong_password_and_saves_a_working_connection_then_attaches_a_file()
         Basic()
         Using d As New Dialogs
             F.Menu_Utama.btnTools.PerformClick()
@@ -502,9 +502,9 @@ Public Class MasterTests
         LogIn()
     End Sub
 
-    ' ---- T6 backup and restore ----
+    ' ---- Backup and restore ----
     <Fact>
-    Public Sub T6_a_restored_backup_brings_back_the_rows_it_held()
+    Public Sub A_restored_backup_brings_back_the_rows_it_held()
         Basic()
         Dim bak = Path.Combine(Fx.Output, "MST-backup.Bak")
         Fx.Exec("INSERT INTO Wilayah (Kode, Wilayah, Banjar, Kelihan) VALUES ('MS6', 'Sebelum', '', '')")
@@ -524,9 +524,9 @@ Public Class MasterTests
         Assert.Equal(0, Fx.Query("SELECT * FROM Wilayah WHERE Kode='MS7'").Rows.Count)
     End Sub
 
-    ' ---- T7 query runner ----
+    ' ---- Query runner ----
     <Fact>
-    Public Sub T7_query_runner_executes_shows_rows_and_reports_errors()
+    Public Sub Query_runner_executes_shows_rows_and_reports_errors()
         Basic()
         Using d As New Dialogs
             F.Menu_Utama.btnTools.PerformClick()
@@ -550,12 +550,12 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T8 database upgrade ----
+    ' ---- Database upgrade ----
     ' Run Database Update from the Basic menu, on a copy of the new database: it starts from the
-    ' version the Basic start read and runs to its end; the tables and views the jobs read keep
+    ' version the Basic start read and runs to its end; the tables and views the program reads keep
     ' their rows, and a save afterwards (the company profile, WA left empty) is in the activity log.
     <Fact>
-    Public Sub T8_database_upgrade_from_basic_keeps_tables_views_and_the_activity_log()
+    Public Sub Database_upgrade_from_basic_keeps_tables_views_and_the_activity_log()
         Mdi()
         F.Menu_Utama.Close()
         SP._Module.DBVer = Nothing
@@ -580,7 +580,7 @@ Public Class MasterTests
                 u.OKButton.PerformClick()
                 F.DB_Maintenance.Close()
                 F.Menu_Tools.btnBack.PerformClick()
-                ' An activated copy opens this from Master Data > Perusahaan (the trial blocks it, M5).
+                ' An activated copy opens this from Master Data > Perusahaan (the trial blocks it).
                 F.Vendors.Show()
                 F.Vendors.txtWA.Text = ""
                 F.Vendors.btnSimpan.PerformClick()
@@ -594,9 +594,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T9 import data and reset journals ----
+    ' ---- Import data and reset journals ----
     <Fact>
-    Public Sub T9_import_adds_the_files_rows_and_reset_removes_only_unposted_journals_of_the_period()
+    Public Sub Import_adds_the_files_rows_and_reset_removes_only_unposted_journals_of_the_period()
         Dim csv = Path.Combine(Fx.Output, "mst-import.csv")
         Using d As New Dialogs, c As New CommonDialogs(csv)
             Mdi().mnuMaintenance.PerformClick()
@@ -635,9 +635,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T10 activation and update check ----
+    ' ---- Activation and update check ----
     <Fact>
-    Public Sub T10_activation_stays_on_trial_and_the_update_check_reports_no_connection()
+    Public Sub Activation_stays_on_trial_and_the_update_check_reports_no_connection()
         Basic()
         Using d As New Dialogs
             F.Menu_Utama.btnTools.PerformClick()
@@ -652,9 +652,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T11 activity log ----
+    ' ---- Activity log ----
     <Fact>
-    Public Sub T11_activity_log_lists_what_the_other_screens_wrote()
+    Public Sub Activity_log_lists_what_the_other_screens_wrote()
         Using d As New Dialogs
             Dim m = Mdi()
             m.mnuPengurus.PerformClick()
@@ -671,9 +671,9 @@ Public Class MasterTests
         End Using
     End Sub
 
-    ' ---- T12 help, on-screen keyboard, Telegram installer: none of them is on this machine ----
+    ' ---- Help, on-screen keyboard, Telegram installer: none of them is on this machine ----
     <Fact>
-    Public Sub T12_help_keyboard_and_installer_report_or_swallow_the_missing_programs()
+    Public Sub Help_keyboard_and_installer_report_or_swallow_the_missing_programs()
         LogIn()
         Using d As New Dialogs
             Dim m = Mdi()

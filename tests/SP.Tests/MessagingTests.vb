@@ -1,7 +1,7 @@
 Imports System.IO
 Imports SP.My.MyProject
 
-' Messaging, PPOB and internet banking (X1-X5), through the MDI menus: the SMS queue, the SMS
+' Messaging, PPOB and internet banking, through the MDI menus: the SMS queue, the SMS
 ' templates, the chat authorization (agsXMPP stand-in, answers dropped in xmpp-inbox), the PPOB
 ' supplier (stubs/PPOB on 203.0.113.10, when this machine has that address) and the enrolment.
 <Collection("SP")>
@@ -40,7 +40,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub X2_X1_blast_template_is_edited_and_every_active_saver_is_queued_once()
+    Public Sub Blast_template_is_edited_and_every_active_saver_is_queued_once()
         Customer("MSG-1", "Blast Satu", "081200000001")
         Customer("MSG-2", "Blast Dua", "081200000002")
         Fx.Exec("INSERT INTO TBS_Nasabah (No_Rek, No_ID, Suku_Bunga, Saldo_Awal, Aktif) VALUES ('MSG-R1', 'MSG-1', 0, 150000, 1)")
@@ -83,7 +83,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub X5_enrolment_stores_password_and_pin_as_the_bot_reads_them_and_checks_the_pin()
+    Public Sub Enrolment_stores_password_and_pin_as_the_bot_reads_them_and_checks_the_pin()
         Customer("MSG-IB", "Banking Satu", "081300000009")
         Using dl As New Dialogs
             Forms.MDI_Parent.DaftarInternetBankingToolStripMenuItem.PerformClick()
@@ -108,7 +108,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub X3_supervisor_answers_over_chat_refuse_then_authorize_a_password_reset()
+    Public Sub Supervisor_answers_over_chat_refuse_then_authorize_a_password_reset()
         Customer("MSG-AU", "Otorisasi Satu", "081300000008")
         Fx.Exec("UPDATE TBLNasabah SET Password='1', PIN='2', Blocked=1 WHERE No_ID='MSG-AU'")
         With SP.My.MySettings.Default
@@ -143,7 +143,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub X4_prepaid_top_up_paid_in_cash_and_from_savings_is_sold_by_the_supplier_and_recorded()
+    Public Sub Prepaid_top_up_paid_in_cash_and_from_savings_is_sold_by_the_supplier_and_recorded()
         Assert.True(Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().SelectMany(Function(n) n.GetIPProperties().UnicastAddresses).Any(Function(a) a.Address.ToString() = "203.0.113.10"),
                     "the supplier's address 203.0.113.10 is not set on this machine (README: ip addr add 203.0.113.10/32 dev lo)")
         Dim psi As New ProcessStartInfo("dotnet", """" & Path.Combine(StandIn.RepoRoot, "stubs", "PPOB", "bin", "Debug", "net10.0", "PPOB.dll") & """ --bind 203.0.113.10") With {.UseShellExecute = False, .RedirectStandardOutput = True}

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports SP.My.MyProject
 
-' Reports (R1-R11) and the waste bank (W1-W4): each report opened as its menu opens it, read back
+' Reports and the waste bank: each report opened as its menu opens it, read back
 ' from what the Crystal stand-in renders (the .rpt loaded, the selection formula, the parameters).
 <Collection("SP")>
 Public Class ReportTests
@@ -53,7 +53,7 @@ Public Class ReportTests
     End Function
 
     <Fact>
-    Public Sub R1_loan_list_and_paid_off_loans_by_date_range()
+    Public Sub Loan_list_and_paid_off_loans_by_date_range()
         Using dl As New Dialogs
             Forms.Menu_Laporan.DaftarNasabahToolStripMenuItem.PerformClick()
             Dim t = Viewer()
@@ -75,7 +75,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R2_arrears_and_classification_print_their_reports()
+    Public Sub Arrears_and_classification_print_their_reports()
         Using dl As New Dialogs
             Forms.Menu_Laporan.TunggakanToolStripMenuItem.PerformClick()
             Assert.Contains("rptPB_Tunggakan.rpt", Viewer())
@@ -85,7 +85,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R3_instalments_per_user_name_the_user_looked_up()
+    Public Sub Instalments_per_user_name_the_user_looked_up()
         Using dl As New Dialogs
             Forms.Menu_Laporan.PerUserToolStripMenuItem.PerformClick()
             With Forms.PB_Angsuran_Per_User
@@ -130,7 +130,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R4_periodic_loan_list_cuts_at_the_chosen_date()
+    Public Sub Periodic_loan_list_cuts_at_the_chosen_date()
         Using dl As New Dialogs
             Forms.MDI_Parent.DaftarNasabahPeriodicToolStripMenuItem.PerformClick()
             With Forms.Periodic_Daftar_Nasabah
@@ -149,7 +149,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R5_credit_line_transactions_per_user_carry_that_user()
+    Public Sub Credit_line_transactions_per_user_carry_that_user()
         Using dl As New Dialogs
             Forms.MDI_Parent.ToolStripMenuItem29.PerformClick()
             With Forms.KRK_Transaksi_Per_User
@@ -167,7 +167,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R6_savings_list_and_transactions_per_user()
+    Public Sub Savings_list_and_transactions_per_user()
         Using dl As New Dialogs
             Forms.Menu_Laporan.DaftarNasabahToolStripMenuItem1.PerformClick()
             Assert.Contains("rptTBS_Nasabah_List", Viewer())
@@ -185,7 +185,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R7_term_savings_transactions_per_user()
+    Public Sub Term_savings_transactions_per_user()
         Using dl As New Dialogs
             Forms.MDI_Parent.ToolStripMenuItem20.PerformClick()
             With Forms.CALDATRO_Transaksi_Per_User
@@ -201,7 +201,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R8_deposits_due_up_to_the_chosen_date()
+    Public Sub Deposits_due_up_to_the_chosen_date()
         Using dl As New Dialogs
             Forms.Menu_Laporan.JatuhTempoToolStripMenuItem1.PerformClick()
             Forms.Reports_WithDate.dtSampai.Value = #5/31/2026#
@@ -212,7 +212,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R10_member_list_and_member_savings_print_their_reports()
+    Public Sub Member_list_and_member_savings_print_their_reports()
         Using dl As New Dialogs
             Forms.Menu_Laporan.DaftarAnggotaToolStripMenuItem.PerformClick()
             Dim m = Viewer()
@@ -227,7 +227,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R11_birthday_list_shows_the_customers_born_in_the_month()
+    Public Sub Birthday_list_shows_the_customers_born_in_the_month()
         Fx.Exec("INSERT INTO TBLNasabah (No_ID, Nama_Nasabah, TanggalLahir) VALUES (@p0, @p1, @p2)", "RPT-U1", "Ultah Satu", #7/14/1980#)
         Fx.Exec("INSERT INTO TBLNasabah (No_ID, Nama_Nasabah, TanggalLahir) VALUES (@p0, @p1, @p2)", "RPT-U2", "Ultah Dua", #8/2/1990#)
         Using dl As New Dialogs
@@ -245,7 +245,7 @@ Public Class ReportTests
 
     ' Laporan Kegiatan (Laporan Keuangan > Internal) selects the chosen day's rows of L_K.
     <Fact>
-    Public Sub R12_activity_report_selects_the_days_rows_of_L_K()
+    Public Sub Activity_report_selects_the_days_rows_of_L_K()
         Using dl As New Dialogs
             Forms.MDI_Parent.InternalToolStripMenuItem.PerformClick()
             With Forms.Report_Accounting
@@ -274,7 +274,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub W1_waste_items_are_saved_and_repriced_and_an_empty_code_is_ignored()
+    Public Sub Waste_items_are_saved_and_repriced_and_an_empty_code_is_ignored()
         Using dl As New Dialogs
             Forms.MDI_Parent.MasterDataSampahToolStripMenuItem.PerformClick()
             With Forms.BS_Sampah
@@ -293,7 +293,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub W2_W3_W4_waste_account_deposit_withdrawal_and_passbook()
+    Public Sub Waste_account_deposit_withdrawal_and_passbook()
         Customer("RPW-N1", "Sampah Satu")
         Using dl As New Dialogs
             Forms.MDI_Parent.MasterDataTabunganSampahToolStripMenuItem.PerformClick()
@@ -381,7 +381,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub R9_waste_bank_customer_list_is_limited_to_active_accounts_unless_checked()
+    Public Sub Waste_bank_customer_list_is_limited_to_active_accounts_unless_checked()
         Using dl As New Dialogs
             Forms.MDI_Parent.MasterDataTabunganSampahToolStripMenuItem.PerformClick()
             With Forms.BS_Nasabah_List

@@ -126,7 +126,7 @@ Public Class SavingsTests
     End Function
 
     <Fact>
-    Public Sub S1_savings_product_is_saved_and_pushed_to_its_accounts()
+    Public Sub Savings_product_is_saved_and_pushed_to_its_accounts()
         OpenSavings("77000011", "77 Produk", 0)
         Advance()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -159,7 +159,7 @@ Public Class SavingsTests
     End Sub
 
     <Fact>
-    Public Sub S2_S3_account_opens_and_teller_deposit_and_withdrawal_keep_the_balance()
+    Public Sub Account_opens_and_teller_deposit_and_withdrawal_keep_the_balance()
         OpenSavings("77000001", "77 Umum", 0)
         OpenSavings("77000002", "77 Umum", 0)
         Dim acc = Fx.Query("SELECT Suku_Bunga, Aktif, Jurnal_ID, Kolektor, Jenis FROM TBS_Nasabah WHERE No_Rek='77000001'").Rows(0)
@@ -202,7 +202,7 @@ Public Class SavingsTests
     ' A day's teller transactions, with the shipped branch and computer codes, each take the next
     ' number of the day and are all stored.
     <Fact>
-    Public Sub S3_five_deposits_in_a_day_are_stored_under_five_numbers()
+    Public Sub Five_deposits_in_a_day_are_stored_under_five_numbers()
         OpenSavings("77000012", "77 Umum", 0)
         Using d As New Dialogs
             For i = 1 To 5
@@ -218,7 +218,7 @@ Public Class SavingsTests
     ' one under it is saved at once. In Basic mode the Authorize window opens in front, not in
     ' the hidden MDI_Parent.
     <Fact>
-    Public Sub S3_a_withdrawal_over_the_limit_in_settings_asks_for_authorisation()
+    Public Sub A_withdrawal_over_the_limit_in_settings_asks_for_authorisation()
         OpenSavings("77000013", "77 Umum", 20000000)
         Using d As New Dialogs
             Teller("77000013", "Penarikan", 15000000, d)
@@ -233,7 +233,7 @@ Public Class SavingsTests
     ' Edit changes the account; Delete removes an account with only its opening row, and refuses one
     ' with transactions.
     <Fact>
-    Public Sub S2_account_edit_and_delete_rules()
+    Public Sub Account_edit_and_delete_rules()
         OpenSavings("77000003", "77 Umum", 0)
         OpenSavings("77000004", "77 Umum", 0)
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -273,7 +273,7 @@ Public Class SavingsTests
     ' Interest = balance x rate / 12, tax 20% of interest above TBS_Pajak_Min (1,000), then the
     ' monthly admin fee: 1,200,000 at 6% gives 6,000 interest, 1,200 tax, 1,000 admin, 1,203,800 left.
     <Fact>
-    Public Sub S5_monthly_interest_tax_and_admin_are_posted_per_account()
+    Public Sub Monthly_interest_tax_and_admin_are_posted_per_account()
         OpenSavings("77000005", "77 Bunga", 1200000)
         SP.My.MySettings.Default.Pusat = True
         SP.My.MySettings.Default.TBS_Administrasi = 1000
@@ -297,7 +297,7 @@ Public Class SavingsTests
 
     ' The month's carried-forward row holds the balance and moves no money.
     <Fact>
-    Public Sub S6_carry_forward_writes_the_balance_of_active_accounts()
+    Public Sub Carry_forward_writes_the_balance_of_active_accounts()
         OpenSavings("77000006", "77 Umum", 250000)
         Advance()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -316,7 +316,7 @@ Public Class SavingsTests
 
     ' An old account under the minimum balance with no activity is closed and its balance withdrawn.
     <Fact>
-    Public Sub S7_closing_by_criteria_withdraws_the_balance_and_deactivates()
+    Public Sub Closing_by_criteria_withdraws_the_balance_and_deactivates()
         OpenSavings("77000007", "77 Umum", 5000)
         SP.My.MySettings.Default.Pusat = True
         Advance()
@@ -349,7 +349,7 @@ Public Class SavingsTests
 
     ' History and passbook: the account's lines from a chosen one go to TBS_Print and the printer.
     <Fact>
-    Public Sub S8_account_history_and_passbook_print()
+    Public Sub Account_history_and_passbook_print()
         OpenSavings("77000008", "77 Umum", 0)
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             Teller("77000008", "Setoran", 100000, d)
@@ -379,7 +379,7 @@ Public Class SavingsTests
 
     ' A pledged amount stays locked: a withdrawal is cut back to what is above it.
     <Fact>
-    Public Sub S9_pledged_savings_limit_withdrawals()
+    Public Sub Pledged_savings_limit_withdrawals()
         OpenSavings("77000009", "77 Umum", 0)
         Fx.Exec("INSERT INTO PIUTANG_B_Nasabah (No_Rek, No_ID, Pinjaman, JW, Bunga) VALUES ('77L9', '77M1', 300000, 10, 1)")
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -449,7 +449,7 @@ Public Class SavingsTests
 
     ' A withdrawal before maturity (confirmed) with a penalty; one over the remaining amount is cut back to it.
     <Fact>
-    Public Sub D1_D2_deposit_opens_and_withdrawals_reduce_what_remains()
+    Public Sub Deposit_opens_and_withdrawals_reduce_what_remains()
         OpenSavings("77000020", "77 Umum", 0)
         OpenDeposit("77D00001", 5000000, 1, "77000020")
         Dim dep = Fx.Query("SELECT JW, JT, Tgl_Simpan, Simpanan, TBS_Rek FROM TBJ_Nasabah WHERE No_Rek='77D00001'").Rows(0)
@@ -471,7 +471,7 @@ Public Class SavingsTests
     ' Edit changes the term and so the maturity; Delete removes a deposit without withdrawals and
     ' refuses one with a withdrawal.
     <Fact>
-    Public Sub D1_deposit_edit_and_delete_rules()
+    Public Sub Deposit_edit_and_delete_rules()
         OpenSavings("77000010", "77 Umum", 0)
         OpenDeposit("77D00010", 1000000, 1, "77000010")
         OpenDeposit("77D00011", 1000000, 1, "77000010")
@@ -516,7 +516,7 @@ Public Class SavingsTests
     ' 10,000,000 at 1% pays 100,000 untaxed; 30,000,000 at 1% pays 300,000 - 60,000 = 240,000.
     ' Both are credited to the linked savings account (3001), and the list of automatic interest shows them.
     <Fact>
-    Public Sub D3_D4_deposit_interest_is_taxed_and_credited_to_savings()
+    Public Sub Deposit_interest_is_taxed_and_credited_to_savings()
         OpenSavings("77000030", "77 Umum", 0)
         OpenDeposit("77D00003", 10000000, 1, "77000030")
         OpenDeposit("77D00004", 30000000, 1, "77000030")
@@ -558,7 +558,7 @@ Public Class SavingsTests
 
     ' Extending adds months to the maturity date.
     <Fact>
-    Public Sub D5_extending_a_deposit_moves_its_maturity()
+    Public Sub Extending_a_deposit_moves_its_maturity()
         OpenSavings("77000050", "77 Umum", 0)
         OpenDeposit("77D00005", 1000000, 1, "77000050")
         Advance()
@@ -578,7 +578,7 @@ Public Class SavingsTests
     ' The interest batch (Transaksi > Bunga Deposito) extends a matured "2 - Perpanjang Otomatis"
     ' deposit by its own term: 3 months on.
     <Fact>
-    Public Sub D7_a_matured_auto_renewing_deposit_is_extended_by_its_term()
+    Public Sub A_matured_auto_renewing_deposit_is_extended_by_its_term()
         Fx.Exec("INSERT INTO TBJ_Nasabah (No_Rek, No_ID, Tgl_Simpan, JW, JT, Suku_Bunga, Simpanan, Data_Lama, Auto_Perpanjang, Tahunan) VALUES ('77D00007', '77M1', @p0, 3, @p1, 1, 1000000, 1, 2, 0)", Date.Today.AddMonths(-3), Date.Today)
         SP.My.MySettings.Default.Pusat = True
         Basic()
@@ -591,7 +591,7 @@ Public Class SavingsTests
     End Sub
 
     <Fact>
-    Public Sub D6_changing_a_deposit_rate()
+    Public Sub Changing_a_deposit_rate()
         OpenSavings("77000060", "77 Umum", 0)
         OpenDeposit("77D00006", 1000000, 1, "77000060")
         Advance()
@@ -609,7 +609,7 @@ Public Class SavingsTests
 
     ' A pledged deposit cannot be withdrawn.
     <Fact>
-    Public Sub D7_pledged_deposit_blocks_withdrawal()
+    Public Sub Pledged_deposit_blocks_withdrawal()
         OpenSavings("77000070", "77 Umum", 0)
         OpenDeposit("77D00007", 2000000, 1, "77000070")
         Fx.Exec("INSERT INTO PIUTANG_B_Nasabah (No_Rek, No_ID, Pinjaman, JW, Bunga) VALUES ('77L7', '77M1', 1500000, 10, 1)")
@@ -638,7 +638,7 @@ Public Class SavingsTests
     End Sub
 
     <Fact>
-    Public Sub C1_term_savings_type_is_added_once()
+    Public Sub Term_savings_type_is_added_once()
         Advance()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             SP.My.MyProject.Forms.MDI_Parent.mnuJenisCALDATRO.PerformClick()
@@ -657,7 +657,7 @@ Public Class SavingsTests
     ' Year-1 payout of 100,000 a month at 0.5% a month, interest compounded monthly from month 2 and
     ' rounded down to 100 (My_Setting: Bulanan, rounding on, 100): 1,200,000 + 38,800 = 1,238,800.
     <Fact>
-    Public Sub C2_premium_table_row_and_its_payout()
+    Public Sub Premium_table_row_and_its_payout()
         Advance()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             SP.My.MyProject.Forms.MDI_Parent.mnuCALDATROTabel.PerformClick()
@@ -719,7 +719,7 @@ Public Class SavingsTests
     ' The premium and rate come from the table (50,000 -> 6); deposits add to the balance; closing
     ' before maturity takes the account's penalty: 150,000 paid out as 140,000 + 10,000 penalty.
     <Fact>
-    Public Sub C3_C4_term_account_opens_takes_premiums_and_closes_with_penalty()
+    Public Sub Term_account_opens_takes_premiums_and_closes_with_penalty()
         OpenTerm("77C00001", 50000)
         Assert.Equal(6D, CDec(Scalar("SELECT Suku_Bunga FROM CALDATRO_Nasabah WHERE No_Rek='77C00001'")))
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -742,7 +742,7 @@ Public Class SavingsTests
 
     ' Delete removes a term account without transactions and refuses one with a deposit.
     <Fact>
-    Public Sub C3_term_account_delete_rules()
+    Public Sub Term_account_delete_rules()
         OpenTerm("77C00003", 50000)
         OpenTerm("77C00013", 50000)
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -771,7 +771,7 @@ Public Class SavingsTests
     ' 1,234,567 x 6% / 12 = 6,172.8 -> 6,100. An account maturing on the month's last day is not
     ' paid, nor counted in the total shown and printed.
     <Fact>
-    Public Sub C5_monthly_term_interest()
+    Public Sub Monthly_term_interest()
         OpenTerm("77C00005", 50000, 1234567, Date.Today.AddMonths(-2))
         OpenTerm("77C00015", 50000, 600000, Date.Today.AddMonths(-2))
         Fx.Exec("UPDATE CALDATRO_Nasabah SET JT=@p0 WHERE No_Rek='77C00015'", SP.Fungsi.GetLastDayOfMonth(Date.Today))
@@ -794,7 +794,7 @@ Public Class SavingsTests
     End Sub
 
     <Fact>
-    Public Sub C6_extending_a_term_account()
+    Public Sub Extending_a_term_account()
         OpenTerm("77C00006", 50000)
         Dim jt = CDate(Scalar("SELECT JT FROM CALDATRO_Nasabah WHERE No_Rek='77C00006'"))
         Advance()
@@ -815,7 +815,7 @@ Public Class SavingsTests
     ' The due premiums move from savings into term savings (2003 / 1001); one without enough
     ' savings balance is marked as failed and moves nothing.
     <Fact>
-    Public Sub C7_auto_debit_moves_premiums_from_savings()
+    Public Sub Auto_debit_moves_premiums_from_savings()
         OpenSavings("77000080", "77 Umum", 0)
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             Teller("77000080", "Setoran", 120000, d)
@@ -841,7 +841,7 @@ Public Class SavingsTests
     End Sub
 
     <Fact>
-    Public Sub C8_term_history_and_passbook_print()
+    Public Sub Term_history_and_passbook_print()
         OpenTerm("77C00008", 50000)
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
             TermTrx("77C00008", "Setoran", 50000, d)

@@ -1,7 +1,7 @@
 Imports Telegram.Bot
 Imports BF = SPTelegram.Tests.BotFixture
 
-' The jobs of 003_SPTelegram, each through the program's own code: the start, the settings
+' The functions of 003_SPTelegram, each through the program's own code: the start, the settings
 ' window, the pending-SMS pop-up, and the bot answering members through the Telegram stand-in.
 <Collection("bot")>
 Public Class BotTests
