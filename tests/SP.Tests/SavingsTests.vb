@@ -579,7 +579,7 @@ Public Class SavingsTests
     ' deposit by its own term: 3 months on.
     <Fact>
     Public Sub A_matured_auto_renewing_deposit_is_extended_by_its_term()
-        Fx.Exec("INSERT INTO TBJ_Nasabah (No_Rek, No_ID, Tgl_Simpan, JW, JT, Suku_Bunga, Simpanan, Data_Lama, Auto_Perpanjang, Tahunan) VALUES ('77D00007', '77M1', @p0, 3, @p1, 1, 1000000, 1, 2, 0)", Date.Today.AddMonths(-3), Date.Today)
+        Fx.Exec("INSERT INTO TBJ_Nasabah (No_Rek, No_ID, Tgl_Simpan, JW, JT, Suku_Bunga, Simpanan, Data_Lama, Auto_Perpanjang, Tahunan) VALUES ('77D00017', '77M1', @p0, 3, @p1, 1, 1000000, 1, 2, 0)", Date.Today.AddMonths(-3), Date.Today)
         SP.My.MySettings.Default.Pusat = True
         Basic()
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
@@ -587,7 +587,7 @@ Public Class SavingsTests
             SP.My.MyProject.Forms.Menu_Transaksi.mnuBungaDeposito.PerformClick()
             SP.My.MyProject.Forms.TBJ_Bunga_Progress.Close()
         End Using
-        Assert.Equal(3, CInt(Scalar("SELECT JW_Plus FROM TBJ_Perpanjang WHERE No_Rek='77D00007'")))
+        Assert.Equal(3, CInt(Scalar("SELECT JW_Plus FROM TBJ_Perpanjang WHERE No_Rek='77D00017'")))
     End Sub
 
     <Fact>
