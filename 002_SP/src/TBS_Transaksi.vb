@@ -10,6 +10,10 @@ Imports System.IO
 Public Class TBS_Transaksi
 
     Public Autorizhed As Boolean
+    ''' <summary>
+    ''' This form's own list of types, so another open form's list cannot replace it.
+    ''' </summary>
+    Private dsJenis As New DataSet
     Public Status As String
     ''' <summary>
     ''' Saldo_Lalu, Nominal and Saldo hold the last figures worked out by HITUNG_Saldo. The receipt

@@ -377,6 +377,21 @@ Public Class SavingsTests
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TBS_Print WHERE No_Rek='77000008' AND No_Trx IS NOT NULL")))
     End Sub
 
+    ' The premium table opened beside the teller screen leaves the teller's transaction types alone.
+    <Fact>
+    Public Sub Teller_keeps_its_transaction_types_when_the_premium_table_opens()
+        OpenSavings("77000014", "77 Umum", 0)
+        Using d As New Dialogs With {.Answer = DialogResult.Yes}
+            Teller("77000014", "Setoran", 10000, d)
+            Advance()
+            SP.My.MyProject.Forms.MDI_Parent.mnuCALDATROTabel.PerformClick()
+            Assert.True(WaitUntil(Function() SP.My.MyProject.Forms.CALDATRO_Tabel.Visible))
+            Dim noTrx = Teller("77000014", "Setoran", 20000, d)
+            SP.My.MyProject.Forms.CALDATRO_Tabel.Close()
+            Assert.Equal("1001", Scalar("SELECT Kode_Trx FROM TBS_Transaksi WHERE No_Trx=@p0", noTrx) & "")
+        End Using
+    End Sub
+
     ' A pledged amount stays locked: a withdrawal is cut back to what is above it.
     <Fact>
     Public Sub Pledged_savings_limit_withdrawals()
