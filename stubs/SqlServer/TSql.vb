@@ -865,7 +865,7 @@ Public Class TSqlSession
         Return t
     End Function
 
-    ' Splits tokens at commas of the given depth (relative to start).
+    ' Splits tokens at the commas that stand outside parentheses.
     Shared Function SplitCommas(t As List(Of Tok)) As List(Of List(Of Tok))
         Dim r As New List(Of List(Of Tok)) From {New List(Of Tok)}, d = 0
         For Each k In t
