@@ -1,9 +1,6 @@
 Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Public Class BS_Penerimaan
-    ''' <summary>
-    ''' This form's own list of types, so another open form's list cannot replace it.
-    ''' </summary>
     Private dsJenis As New DataSet
     Public Status As String
     ''' <summary>

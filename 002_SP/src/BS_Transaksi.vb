@@ -6,9 +6,6 @@ Imports System.Math
 ''' other status opens the record editable only when Editing is True.
 ''' </summary>
 Public Class BS_Transaksi
-    ''' <summary>
-    ''' This form's own list of types, so another open form's list cannot replace it.
-    ''' </summary>
     Private dsJenis As New DataSet
     Public Status As String
     Dim Saldo_Lalu As Double

@@ -1,9 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Runtime.InteropServices
 Public Class CALDATRO_Tabel
-    ''' <summary>
-    ''' This form's own list of types, so another open form's list cannot replace it.
-    ''' </summary>
     Private dsJenis As New DataSet
 
     Sub SELECT_Jenis()

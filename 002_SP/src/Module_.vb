@@ -15,7 +15,6 @@ Module Module_
 
     Public cmdJenis As SqlClient.SqlCommand
     Public daJenis As SqlClient.SqlDataAdapter
-    Public dsJenis As New DataSet
     Public dtJenis As DataTable
 
     Public cmdTBS_Bunga As SqlClient.SqlCommand

@@ -3,6 +3,7 @@
 ''' form loads, picks both the rows shown and what choosing a row does.
 ''' </summary>
 Public Class PB_Nasabah_List
+    Private dsJenis As New DataSet
     ''' <summary>
     ''' "Penyesuaian" and "From Transaksi TB" get their own queries. Any other value, including
     ''' Nothing, gets the general list, and picking a row opens PB_Nasabah for editing.

@@ -10,9 +10,6 @@ Imports System.IO
 Public Class TBS_Transaksi
 
     Public Autorizhed As Boolean
-    ''' <summary>
-    ''' This form's own list of types, so another open form's list cannot replace it.
-    ''' </summary>
     Private dsJenis As New DataSet
     Public Status As String
     ''' <summary>
