@@ -261,7 +261,7 @@ Public Class Proses_Jurnal
                 .Parameters("@Jumlah").Value = Denda
                 .CommandText = "INSERT INTO Jurnal_Detail VALUES(@No_Trx,@Tanggal,@Idx,@KodeAkun,'Denda Piutang Bulanan',0,@Jumlah,'Denda Piutang Bulanan',0)"
                 .ExecuteNonQuery()
-                Idx = 3
+                Idx = Idx + 3
             End With
         Catch ex As Exception
             MsgBox("ERROR Proses Kredit " & ex.Message, MsgBoxStyle.Critical)
@@ -300,7 +300,7 @@ Public Class Proses_Jurnal
                 .Parameters.AddWithValue("@Jumlah", Jumlah)
                 .CommandText = "INSERT INTO Jurnal_Detail VALUES(@No_Trx,@Tanggal,@Idx,@KodeAkun,'Tabungan',@Jumlah,0,'Auto Debet Kredit',0)"
                 .ExecuteNonQuery()
-                Idx = 4
+                Idx = Idx + 1
             End With
         Catch ex As Exception
             MsgBox("ERROR Proses Kredit " & ex.Message, MsgBoxStyle.Critical)
@@ -598,7 +598,7 @@ Public Class Proses_Jurnal
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@No_Trx", JID)
                     .Parameters.AddWithValue("@Tanggal", CurrD)
-                    .Parameters.AddWithValue("@Idx", Idx + 2)
+                    .Parameters.AddWithValue("@Idx", Idx + IDX2 + 1)
                     .Parameters.AddWithValue("@KodeAkun", If(MDI_Parent.KRK, ""))
                     .Parameters.AddWithValue("@Jumlah", Kredit)
                     .CommandText = "INSERT INTO Jurnal_Detail VALUES(@No_Trx,@Tanggal,@Idx,@KodeAkun,'Kredit Rekening Koran',0,@Jumlah,'Angsuran Kredit Rekening Koran',0)"
@@ -1576,7 +1576,7 @@ Public Class Proses_Jurnal
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@No_Trx", JID)
                     .Parameters.AddWithValue("@Tanggal", CurrD)
-                    .Parameters.AddWithValue("@Idx", Idx + 2)
+                    .Parameters.AddWithValue("@Idx", Idx + IDX2 + 1)
                     .Parameters.AddWithValue("@KodeAkun", If(MDI_Parent.CALDATRO, ""))
                     .Parameters.AddWithValue("@Jumlah", Kredit)
                     .CommandText = "INSERT INTO Jurnal_Detail VALUES(@No_Trx,@Tanggal,@Idx,@KodeAkun,'Tabungan Berjangka',0,@Jumlah,'Tabungan Berjangka',0)"
