@@ -216,6 +216,30 @@ Public Class AccountingTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM Akun_Daftar WHERE KodeAkun=@p0 AND HID=@p1 AND GID=55 AND CID=5 AND Normal_Post='Debet' AND LR=1", hid & "1001", hid))
     End Sub
 
+    ' A category number another workstation took while the form stood open: the insert fails,
+    ' its error is shown, and the form stays open with nothing said to be saved.
+    <Fact>
+    Public Sub Category_insert_that_fails_keeps_the_form_open()
+        Using d As New Dialogs
+            Forms.MDI_Parent.mnuAccountList.PerformClick()
+            Forms.Account.btnKategori.PerformClick()
+            Dim f = Forms.Account_Category
+            Dim id = CInt(f.txtID.Text)
+            Fx.Exec("INSERT INTO Akun_Category (ID, CategoryName) VALUES (@p0, 'Kategori ACC')", id)
+            Try
+                f.txtCategoryName.Text = "Kategori ACC2"
+                f.btnSave.PerformClick()
+                Assert.Contains(d.Texts, Function(t) t.Contains("PRIMARY KEY"))
+                Assert.DoesNotContain("Data Tersimpan.", d.Texts)
+                Assert.True(f.Visible)
+                f.btnCancel.PerformClick()
+            Finally
+                Fx.Exec("DELETE FROM Akun_Category WHERE ID=@p0", id)
+                Forms.Account.Close()
+            End Try
+        End Using
+    End Sub
+
     ' Opening balances are edited in the grid only while the data is "On Progress".
     <Fact>
     Public Sub Opening_balances_are_saved_only_while_data_is_on_progress()
