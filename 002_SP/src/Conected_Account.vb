@@ -78,25 +78,32 @@ Public Class Conected_Account
     End Sub
 
     ''' <summary>
+    ''' The delete and the insert in INS_Setting share this transaction.
+    ''' </summary>
+    Dim TRX As SqlTransaction
+
+    ''' <summary>
     ''' Clears the whole table so the insert that follows leaves exactly one row. There is no Try
-    ''' here, so a failure stops btnSave before the insert runs. If the delete succeeds and the
-    ''' insert then fails, the table is left with no rows.
+    ''' here, so a failure stops btnSave before the insert runs. The delete is left open in TRX:
+    ''' INS_Setting commits it with the new row, or rolls it back when the insert fails, so the
+    ''' old row stays.
     ''' </summary>
     Sub Delete_Setting()
         Dim CMD As New SqlCommand
         With CMD
             .CommandText = "Delete From Settings"
             .Connection = CONN.Open
+            TRX = .Connection.BeginTransaction()
+            .Transaction = TRX
             .ExecuteNonQuery()
         End With
-        CONN.Close()
     End Sub
 
 
     ''' <summary>
     ''' Writes one row from the current box values. Empty boxes are stored as empty strings, not
     ''' NULL, so Read_Setting can convert them on the next load. Errors are caught and shown here,
-    ''' so the caller carries on either way.
+    ''' after the delete is rolled back, so the caller carries on either way.
     ''' </summary>
     Sub INS_Setting()
         Dim CMD As New SqlCommand
@@ -140,12 +147,16 @@ Public Class Conected_Account
             ' The VALUES list must keep the same order as the column list. Each parameter lands in
             ' the column at the same position.
             .CommandText = "Insert Into Settings (Kas,Piutang_Bulanan,Piutang_Musiman,Pendapatan_YMH_Diterima,Pendapatan_Bunga,Pendapatan_Denda,Pendapatan_Adm,Tab_Wajib,Simpanan_Sukarela,By_Bunga_SS,Deposito,By_Bunga_Deposito,By_Stok,Laba_Ditahan,SP,SW,SS,CALDATRO,Bunga_CALDATRO,PRK,Bunga_PRK,Denda_PRK,Bunga_Giro,Materai,Notaris,Asuransi,BS,BS_Debet,Pajak_Bunga,TBS_Splited,TBJ_Splited,PPOB,PPPOB,BPDBali)VALUES(@Kas,@Piutang_Bulanan,@Piutang_Musiman,@Pendapatan_YMH_Diterima,@Pendapatan_Bunga,@Pendapatan_Denda,@Pendapatan_Adm,@Tab_Wajib,@Simpanan_Sukarela,@By_Bunga_SS,@Deposito,@By_Bunga_Deposito,@ByStok,@LabaDitahan,@SP,@SW,@SS,@CALDATRO,@Bunga_CALDATRO,@PRK,@Bunga_PRK,@Denda_PRK,@Bunga_Giro,@Materai,@Notaris,@Asuransi,@BS,@BS_Debet,@Pajak_Bunga,@TBS_Splited,@TBJ_Splited,@PPOB,@PPPOB,@BPDBali)"
-            .Connection = CONN.Open
+            ' Runs on the connection and in the transaction that Delete_Setting left open.
+            .Connection = TRX.Connection
+            .Transaction = TRX
             Try
                 .ExecuteNonQuery()
+                TRX.Commit()
                 MsgBox("Pengaturan Tersimpan", MsgBoxStyle.Information)
                 CONN.Close()
             Catch ex As Exception
+                If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
                 MessageBox.Show(ex.Message)
                 CONN.Close()
             End Try
