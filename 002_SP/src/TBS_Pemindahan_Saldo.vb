@@ -11,11 +11,18 @@ Public Class TBS_Pemindahan_Saldo
     Dim Tanggal As Date = Fungsi.GetFirstDayOfMonth(Date.Today.Date)
     Dim Saldo As Double
     Dim DeleteOk As Boolean
+    ''' <summary>
+    ''' The delete and the insert pass share this transaction, so a pass that fails part-way is
+    ''' rolled back together with the delete and the month's earlier carry-over stays.
+    ''' </summary>
+    Dim TRX As SqlTransaction
 
     Sub DELETE_Pemindahan()
         Dim cmd As New SqlCommand
         With cmd
             .Connection = CONN.Open
+            TRX = .Connection.BeginTransaction()
+            .Transaction = TRX
             ' This removes every 1002 row dated in the current month. Running it before each
             ' insert pass means a redo replaces the month's carry-over instead of duplicating it.
             .CommandText = "DELETE FROM TBS_Transaksi WHERE Kode_Trx='" + "1002" + "' AND Tgl_Trx Between @Tgl_Awal AND @Tgl_Akhir"
@@ -35,13 +42,13 @@ Public Class TBS_Pemindahan_Saldo
         Try
             'Cari & Insert Transaksi Ke Nasabah Pindahan Ke Tabungan Ber-Saldo
             cmdTBS_Nasabah_ = New SqlCommand
-            cmdTBS_Nasabah_.Connection = CONN.Open
+            cmdTBS_Nasabah_.Connection = TRX.Connection
+            cmdTBS_Nasabah_.Transaction = TRX
             cmdTBS_Nasabah_.CommandType = CommandType.Text
             cmdTBS_Nasabah_.CommandText = "Select * From TBS_Nasabah_Q Where Aktif=1"
             daTBS_Nasabah_ = New SqlDataAdapter(cmdTBS_Nasabah_)
             dsTBS_Nasabah_.Clear()
             daTBS_Nasabah_.Fill(dsTBS_Nasabah_, "MDT_TBS_Nasabah_")
-            CONN.Close()
             dtTBS_Nasabah_ = dsTBS_Nasabah_.Tables("MDT_TBS_Nasabah_")
 
             If dtTBS_Nasabah_.Rows.Count > 0 Then
@@ -62,7 +69,8 @@ Public Class TBS_Pemindahan_Saldo
                     Saldo = row.Item(7)
                     Dim cmd As New SqlCommand
                     With cmd
-                        .Connection = CONN.Open
+                        .Connection = TRX.Connection
+                        .Transaction = TRX
                         ' Debet and Kredit are zero, so the row only carries the balance forward.
                         .CommandText = "INSERT INTO TBS_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID,Kas_ID) " & _
                                         "VALUES(@No_Trx,@No_Rek,@Tgl_Trx,'" & 1002 & "',0,0,@Saldo," & _
@@ -78,15 +86,20 @@ Public Class TBS_Pemindahan_Saldo
                     PB.Value += 1
                     No_Trx += 1
                 Next
+                TRX.Commit()
                 lblStatus.Text = "Sukses"
                 OK_Button.Visible = True
                 ' Hiding Start stops a second pass, which would continue numbering from where this
                 ' one stopped.
                 btnStart.Visible = False
             Else
+                TRX.Commit()
                 MsgBox("No Data", MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
+            If TRX IsNot Nothing AndAlso TRX.Connection IsNot Nothing Then TRX.Rollback()
+            ' The rollback undid the delete too, and this keeps the pass from being logged.
+            DeleteOk = False
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
             OK_Button.Visible = True
         Finally
@@ -108,7 +121,7 @@ Public Class TBS_Pemindahan_Saldo
             DELETE_Pemindahan()
             If Not DeleteOk Then Exit Sub
             PROCESS_Pemindahan()
-            LOG("Insert", "Pemindahan Saldo Tabungan", "Multi", 0, "")
+            If DeleteOk Then LOG("Insert", "Pemindahan Saldo Tabungan", "Multi", 0, "")
         End If
     End Sub
 
@@ -117,6 +130,7 @@ Public Class TBS_Pemindahan_Saldo
         If Msg = DialogResult.Yes Then
             DELETE_Pemindahan()
             If Not DeleteOk Then Exit Sub
+            TRX.Commit()
             LOG("Delete", "Pemindahan Saldo Tabungan", "Multi", 0, "")
             MsgBox("Sukses", MsgBoxStyle.Information)
         End If
