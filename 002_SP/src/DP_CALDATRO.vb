@@ -117,15 +117,19 @@ Public Class DP_CALDATRO
             If Not Len(Kredit) > 15 Then
                 Kredit = Space(15 - Len(Kredit)) & Kredit
             End If
-            If Not Len(Saldo) > 27 Then
-                Saldo = Space(27 - Len(Saldo)) & Saldo
+            ' The debit takes the 15 columns between the credit and the balance.
+            If Not Len(Debet) > 15 Then
+                Debet = Space(15 - Len(Debet)) & Debet
+            End If
+            If Not Len(Saldo) > 12 Then
+                Saldo = Space(12 - Len(Saldo)) & Saldo
             End If
 
             'print it
             If My.Settings.ESC_Command = "IBM" Then
-                Print(LS & eDblStrk & e15cpi & "              " & Tanggal & "      " & Kredit & Saldo & "     " & USER)
+                Print(LS & eDblStrk & e15cpi & "              " & Tanggal & "      " & Kredit & Debet & Saldo & "     " & USER)
             Else
-                Print(LS & eDblStrk & e15cpi & "               " & Tanggal & "      " & Kredit & Saldo & "     " & USER)
+                Print(LS & eDblStrk & e15cpi & "               " & Tanggal & "      " & Kredit & Debet & Saldo & "     " & USER)
             End If
         Next
     End Sub

@@ -878,5 +878,25 @@ Public Class SavingsTests
         End Using
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM CALDATRO_Print WHERE No_Rek='77C00008' AND No_Trx IS NOT NULL")))
         Assert.Contains("100,000", File.ReadAllText(Path.Combine(Fx.Output, "77Passbook.prn")))
+
+        ' Closing pays out 90,000 and takes the 10,000 penalty: the next passbook lines (3 and 4)
+        ' print each debit between the empty credit column and the balance.
+        Dim printedBefore = File.ReadAllText(Path.Combine(Fx.Output, "77Passbook.prn")).Length
+        Using d As New Dialogs With {.Answer = DialogResult.Yes}
+            TermTrx("77C00008", "Penutupan", 0, d)
+            SP.My.MyProject.Forms.MDI_Parent.ToolStripMenuItem18.PerformClick()
+            Dim f = SP.My.MyProject.Forms.CALDATRO_Transaksi_Per_Nasabah
+            Type(f.txtNo_Rek, "77C00008")
+            f.btnRecalulate.PerformClick()
+            Assert.Equal(4, f.DG.RowCount)
+            f.DG.CurrentCell = f.DG.Item(0, 2)
+            f.txtNo_Trx.Text = CStr(f.DG.Item(0, 2).Value)
+            f.txtBarisMulai.Text = "3"
+            f.txtJumlahBaris.Text = "4"
+            f.btnPrintPassbook.PerformClick()
+        End Using
+        Dim closing = File.ReadAllText(Path.Combine(Fx.Output, "77Passbook.prn")).Substring(printedBefore)
+        Assert.Contains(Space(24) & "90,000" & Space(6) & "10,000", closing)
+        Assert.Contains(Space(24) & "10,000" & Space(12), closing)
     End Sub
 End Class
