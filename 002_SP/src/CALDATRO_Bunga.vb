@@ -137,9 +137,10 @@ Public Class CALDATRO_Bunga
             PB.Value = 0
             lblRemaining.Text = Rec & " Record Remaining"
             Cursor = Cursors.WaitCursor
-            ' Closing is blocked while rows are posted, because DoEvents below lets the form
-            ' process clicks during the loop.
+            ' Closing and refreshing are blocked while rows are posted, because DoEvents below lets
+            ' the form process clicks during the loop, and a refresh refills the table it walks.
             btnTutup.Enabled = False
+            btnRefresh.Enabled = False
             For Each rows As DataRow In dtCALDATRO_Bunga.Rows
                 Application.DoEvents()
                 strNoRek = rows.Item("No_Rek")
@@ -172,6 +173,8 @@ Public Class CALDATRO_Bunga
         Catch ex As Exception
             MsgBox("Program Error" & vbNewLine & Err.Description)
             CONN.Close()
+        Finally
+            btnRefresh.Enabled = True
         End Try
     End Sub
 

@@ -798,6 +798,8 @@ Public Class SavingsTests
             Dim f = SP.My.MyProject.Forms.CALDATRO_Bunga
             Assert.True(WaitUntil(Function() f.Visible))
             shown = CDec(f.txtBebanBunga.Text)
+            ' Refresh, clicked while the rows are being posted, does not stop the posting.
+            f.BeginInvoke(New MethodInvoker(AddressOf f.btnRefresh.PerformClick))
             f.btnSimpan.PerformClick()
             Assert.Contains("Penambahan Bunga Bulan", String.Join("|", d.Texts))
         End Using
