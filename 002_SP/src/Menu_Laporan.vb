@@ -57,7 +57,7 @@ Public Class Menu_Laporan
         ' loads.
         ReportType = "PB Daftar Nasabah"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -66,7 +66,7 @@ Public Class Menu_Laporan
     Private Sub RealisasiKreditToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RealisasiKreditToolStripMenuItem.Click
         With PB_Realisasi
             .Status_Form = "Realisasi"
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -75,7 +75,7 @@ Public Class Menu_Laporan
     Private Sub DaftarNominatifToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaftarNominatifToolStripMenuItem.Click
         ReportType = "PB Daftar Nominatif"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -87,7 +87,7 @@ Public Class Menu_Laporan
         Msg = MsgBox("Laporan Penerimaan Angsuran Dapat Dicetak Pada Daftar Transaksi Penerimaan Angsuran. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If Msg = vbYes Then
             With PB_Angsuran_List
-                If Mode <> "Basic" Then .MdiParent = Me
+                If Mode <> "Basic" Then .MdiParent = MDI_Parent
                 .Show()
                 .btnRefresh.PerformClick()
                 .btnPrint.PerformClick()
@@ -97,7 +97,7 @@ Public Class Menu_Laporan
 
     Private Sub PerNasabahToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerNasabahToolStripMenuItem.Click
         With PB_Angsuran_Per_Nasabah
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -106,7 +106,7 @@ Public Class Menu_Laporan
     Private Sub JatuhTempoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JatuhTempoToolStripMenuItem.Click
         ReportType = "PB Jatuh Tempo"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -115,7 +115,7 @@ Public Class Menu_Laporan
     Private Sub TunggakanToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TunggakanToolStripMenuItem.Click
         ReportType = "PB Tunggakan"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -125,7 +125,7 @@ Public Class Menu_Laporan
         Msg = MsgBox("Laporan Pembayaran Tabungan Wajib Dapat Dicetak Pada Daftar Transaksi Tabungan Wajib. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If Msg = vbYes Then
             With TB_Header_List
-                If Mode <> "Basic" Then .MdiParent = Me
+                If Mode <> "Basic" Then .MdiParent = MDI_Parent
                 .Show()
                 .btnRefresh.PerformClick()
                 .btnPrint.PerformClick()
@@ -140,7 +140,7 @@ Public Class Menu_Laporan
                 ' Set before Show, so the list opens filtered to interest transactions before it
                 ' is refreshed and printed.
                 .Status_Transaksi = "Bunga"
-                If Mode <> "Basic" Then .MdiParent = Me
+                If Mode <> "Basic" Then .MdiParent = MDI_Parent
                 .Show()
                 .Focus()
                 .btnRefresh.PerformClick()
@@ -152,7 +152,7 @@ Public Class Menu_Laporan
     Private Sub DaftarNasabahToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles DaftarNasabahToolStripMenuItem1.Click
         ReportType = "TBS Daftar Nasabah"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -162,7 +162,7 @@ Public Class Menu_Laporan
         Msg = MsgBox("Laporan Transaksi Tabungan Dapat Dicetak Pada Transaksi Tabungan. Apakah Anda akan membukanya sekarang?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If Msg = vbYes Then
             With TBS_Transaksi_List
-                If Mode <> "Basic" Then .MdiParent = Me
+                If Mode <> "Basic" Then .MdiParent = MDI_Parent
                 .Show()
                 .btnPrint.PerformClick()
             End With
@@ -171,7 +171,7 @@ Public Class Menu_Laporan
 
     Private Sub PerNasabahToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PerNasabahToolStripMenuItem1.Click
         With TBS_Transaksi_Per_Nasabah
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -180,7 +180,7 @@ Public Class Menu_Laporan
     Private Sub DaftarNasabahToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles DaftarNasabahToolStripMenuItem2.Click
         ReportType = "TBJ Daftar Nasabah"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -188,7 +188,7 @@ Public Class Menu_Laporan
 
     Private Sub BebanBungaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BebanBungaToolStripMenuItem.Click
         With TBJ_Auto_Bunga_List
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             ' Print is pressed right after showing, so the user lands on the printout without a
@@ -200,7 +200,7 @@ Public Class Menu_Laporan
     Private Sub JatuhTempoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles JatuhTempoToolStripMenuItem1.Click
         ReportType = "TBJ JT"
         With Reports_WithDate
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -217,7 +217,7 @@ Public Class Menu_Laporan
     Private Sub KlasifikasiKreditSumariesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KlasifikasiKreditSumariesToolStripMenuItem.Click
         ReportType = "PB Kaslifikasi Sumaries"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -226,7 +226,7 @@ Public Class Menu_Laporan
     Private Sub KlasifikasiKreditDetailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KlasifikasiKreditDetailToolStripMenuItem.Click
         ReportType = "PB Kaslifikasi Detail"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -234,7 +234,7 @@ Public Class Menu_Laporan
 
     Private Sub PerUserToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerUserToolStripMenuItem.Click
         With PB_Angsuran_Per_User
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -242,7 +242,7 @@ Public Class Menu_Laporan
 
     Private Sub PerUserToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PerUserToolStripMenuItem1.Click
         With TBS_Transaksi_Per_User
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -251,7 +251,7 @@ Public Class Menu_Laporan
     Private Sub DaftarAnggotaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaftarAnggotaToolStripMenuItem.Click
         ReportType = "Daftar Anggota"
         With Reports_General
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -260,7 +260,7 @@ Public Class Menu_Laporan
     Private Sub SimpananAnggotaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SimpananAnggotaToolStripMenuItem.Click
         ReportType = "Simpanan Anggota"
         With Reports_WithDate
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             ' Defaults the range to the 1st of the current month through today. The dates are set
             ' before Show and Preview, so the first preview already uses them.
             .dtDari.Value = GetFirstDayOfMonth(Date.Today.Date)
@@ -277,7 +277,7 @@ Public Class Menu_Laporan
 
     Private Sub PerKolektorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerKolektorToolStripMenuItem.Click
         With TBS_Transaksi_Per_Kolektor
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -289,7 +289,7 @@ Public Class Menu_Laporan
         With Find_Kolektor
             ' Tells the selection screen which report to open once a collector is picked.
             .Status = "Daftar Nasabah"
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With

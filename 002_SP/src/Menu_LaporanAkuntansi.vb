@@ -44,9 +44,9 @@ Public Class Menu_LaporanAkuntansi
         Jurnal_Type = "Jurnal Umum"
         With Jurnal_Umum
             ' In "Basic" mode the child opens as its own window; in any other mode it is hosted
-            ' inside this menu. The same rule is repeated in every handler below.
+            ' inside MDI_Parent. The next two handlers repeat the same rule.
             If Mode <> "Basic" Then
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
             .Show()
             .Focus()
@@ -59,7 +59,7 @@ Public Class Menu_LaporanAkuntansi
     Private Sub btnTabungan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBukuBesar.Click
         With Buku_Besar
             If Mode <> "Basic" Then
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
             .Show()
             .Focus()
@@ -69,7 +69,7 @@ Public Class Menu_LaporanAkuntansi
     Private Sub btnDeposito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLaporanKeuangan.Click
         With Report_Accounting
             If Mode <> "Basic" Then
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
             .Show()
             .Focus()

@@ -93,9 +93,9 @@ Public Class Menu_MasterData
 
     Private Sub KolektorTabunganToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KolektorTabunganToolStripMenuItem.Click
         With Kolektors
-            ' Outside "Basic" mode the collector list opens as a child inside this form.
+            ' Outside "Basic" mode the collector list opens as a child inside MDI_Parent.
             If Mode <> "Basic" Then
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
             .Show()
             .Focus()

@@ -39,10 +39,10 @@ Public Class Menu_Tools
         Jurnal_Type = "Pencarian Transaksi"
         With Jurnal_Umum
             ' In "Basic" mode the form opens in its own window; any other mode makes it a child of
-            ' this menu.
+            ' MDI_Parent.
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -54,7 +54,7 @@ Public Class Menu_Tools
         With Account
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -65,7 +65,7 @@ Public Class Menu_Tools
         With Saldo_Awal
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -76,7 +76,7 @@ Public Class Menu_Tools
         With Conected_Account
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -87,7 +87,7 @@ Public Class Menu_Tools
         With Tutup_Buku
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -98,7 +98,7 @@ Public Class Menu_Tools
         With Tutup_Buku_Batal
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -109,7 +109,7 @@ Public Class Menu_Tools
         With My.Forms.Settings
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -122,7 +122,7 @@ Public Class Menu_Tools
             .Status = "Setting"
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()
@@ -133,7 +133,7 @@ Public Class Menu_Tools
         With DB_Maintenance
             If Mode = "Basic" Then
             Else
-                .MdiParent = Me
+                .MdiParent = MDI_Parent
             End If
 
             .Show()

@@ -47,9 +47,9 @@ Public Class Menu_Transaksi
 
     Private Sub MnuTabungan_Click(sender As Object, e As EventArgs) Handles mnuTransaksiTabungan.Click
         With TBS_Transaksi_List
-            ' In Basic mode the list opens as its own window. Otherwise it becomes a child of this
-            ' form.
-            If Not Mode = "Basic" Then .MdiParent = Me
+            ' In Basic mode the list opens as its own window. Otherwise it becomes a child of
+            ' MDI_Parent.
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             ' The same form instance is reused, so its data is reloaded every time it is opened.
@@ -76,14 +76,14 @@ Public Class Menu_Transaksi
                     With TBS_Transaksi_List
                         ' This is set before Show so the list opens on interest rows.
                         .Status_Transaksi = "Bunga"
-                        If Not Mode = "Basic" Then .MdiParent = Me
+                        If Not Mode = "Basic" Then .MdiParent = MDI_Parent
                         .Show()
                         .Focus()
                         .btnRefresh.PerformClick()
                     End With
                 Else
                     With TBS_Bunga_Auto
-                        If Not Mode = "Basic" Then .MdiParent = Me
+                        If Not Mode = "Basic" Then .MdiParent = MDI_Parent
                         ' A new interest run can be saved but not cancelled.
                         .btnSimpan.Enabled = True
                         .btnCancel.Enabled = False
@@ -131,7 +131,7 @@ Public Class Menu_Transaksi
 
     Private Sub PenyesuaianDataNasabahLamaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuPenyesuaianDataLama.Click
         With PB_Penyesuaian_List
-            If Not Mode = "Basic" Then .MdiParent = Me
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -139,7 +139,7 @@ Public Class Menu_Transaksi
 
     Private Sub mnuPenarikanDeposito_Click(sender As Object, e As EventArgs) Handles mnuPenarikanDeposito.Click
         With TBJ_Transaksi_List
-            If Not Mode = "Basic" Then .MdiParent = Me
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .btnRefresh.PerformClick()
@@ -149,7 +149,7 @@ Public Class Menu_Transaksi
     Private Sub mnuBungaDeposito_Click(sender As Object, e As EventArgs) Handles mnuBungaDeposito.Click
         With TBJ_Nasabah_List
             .Status_Transaksi = "From Menu"
-            If Not Mode = "Basic" Then .MdiParent = Me
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .btnTarikBunga.PerformClick()
@@ -158,7 +158,7 @@ Public Class Menu_Transaksi
 
     Private Sub mnuDaftarBungaDeposito_Click(sender As Object, e As EventArgs) Handles mnuDaftarBungaDeposito.Click
         With TBJ_Auto_Bunga_List
-            If Not Mode = "Basic" Then .MdiParent = Me
+            If Not Mode = "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With

@@ -36,8 +36,8 @@ Public Class Menu_TransaksiAkuntansi
         ' refresh below, or the list reloads the previous type.
         List_Type = "BKM"
         With List_Transaksi
-            ' The list becomes a child of this form only outside "Basic" mode.
-            If Mode <> "Basic" Then .MdiParent = Me
+            ' The list becomes a child of MDI_Parent only outside "Basic" mode.
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .Text = "Transaksi " & List_Type & ""
@@ -57,7 +57,7 @@ Public Class Menu_TransaksiAkuntansi
     Private Sub btnSimpanan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBKK.Click
         List_Type = "BKK"
         With List_Transaksi
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .Text = "Transaksi " & List_Type & ""
@@ -117,7 +117,7 @@ Public Class Menu_TransaksiAkuntansi
     Private Sub btnLaporan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMUT.Click
         List_Type = "MUT"
         With List_Transaksi
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .Text = "Transaksi " & List_Type & ""
@@ -135,7 +135,7 @@ Public Class Menu_TransaksiAkuntansi
     Private Sub btnTools_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnJUM.Click
         List_Type = "JUM"
         With List_Transaksi
-            If Mode <> "Basic" Then .MdiParent = Me
+            If Mode <> "Basic" Then .MdiParent = MDI_Parent
             .Show()
             .Focus()
             .Text = "Transaksi " & List_Type & ""

@@ -172,6 +172,17 @@ Public Class MenuTests
                     End If
                     Open("A:" & Path(i), Sub() i.PerformClick(), d)
                 Next
+                ' A Basic sub-menu still open once the mode is Advance opens its screens inside MDI_Parent.
+                Dim akun = SP.My.MyProject.Forms.Menu_LaporanAkuntansi
+                akun.Show()
+                For Each b In {akun.btnJUM, akun.btnBukuBesar, akun.btnLaporanKeuangan}
+                    Open("A:" & akun.Name & ">" & b.Text, Sub()
+                                                             b.PerformClick()
+                                                             Dim n = Shown().Except(Before).ToList()
+                                                             Assert.True(n.Count > 0 AndAlso n.All(Function(f) f.MdiParent Is mdi))
+                                                         End Sub, d)
+                Next
+                akun.Hide()
                 Open("A:Exit", Sub() mdi.ExitToolStripMenuItem.PerformClick(), d, DialogResult.Cancel)
                 Assert.True(mdi.Visible)
                 ' Leave as a user does, back at Login.
