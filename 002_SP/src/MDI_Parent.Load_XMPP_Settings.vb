@@ -457,7 +457,7 @@ Partial Public Class MDI_Parent
     End Sub
 
     Private Sub DaftarNasabahToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLTBJ_Nasabah.Click
-        ReportType = "TBJ Daftar Nasabah"
+        ReportType = "TBJ Daftar Nasabah Wilayah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()

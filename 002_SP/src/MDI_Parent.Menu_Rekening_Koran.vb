@@ -393,7 +393,7 @@ Partial Public Class MDI_Parent
     End Sub
 
     Private Sub ToolStripMenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem38.Click
-        ReportType = "TBJ Daftar Nasabah Wilayah"
+        ReportType = "TBJ Daftar Nasabah"
         With Reports_General
             If Mode <> "Basic" Then .MdiParent = Me
             .Show()

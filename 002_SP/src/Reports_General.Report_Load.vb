@@ -838,7 +838,7 @@ Partial Public Class Reports_General
                 CR.ReportSource = cryRpt
             Case "TBJ Daftar Nasabah"
                 cryRpt.Close()
-                cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Nasabah_List_Wilayah.rpt")
+                cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Nasabah_List.rpt")
                 With TBJ_Nasabah_List
                     If .chkLunas.CheckState = CheckState.Unchecked Then
                         ' Unchecked chkLunas keeps only rows with Sisa above zero; checked leaves
@@ -851,7 +851,7 @@ Partial Public Class Reports_General
                 CR.ReportSource = cryRpt
             Case "TBJ Daftar Nasabah Wilayah"
                 cryRpt.Close()
-                cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Nasabah_List.rpt")
+                cryRpt.Load(Application.StartupPath & "\Report\rptTBJ_Nasabah_List_Wilayah.rpt")
                 cryRpt.RecordSelectionFormula = "{TBJ_Nasabah_Q.Sisa} > 0"
                 GET_PARAMETER()
                 CrDBLogin()

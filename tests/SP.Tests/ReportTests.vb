@@ -212,6 +212,21 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Deposit_list_and_deposit_list_by_region_load_their_own_layouts()
+        Using dl As New Dialogs
+            ' The plain list: from the Basic menu and from the main window's "Daftar Nasabah".
+            Forms.Menu_Laporan.DaftarNasabahToolStripMenuItem2.PerformClick()
+            Assert.Contains("Report\rptTBJ_Nasabah_List.rpt", Viewer())
+            Forms.MDI_Parent.ToolStripMenuItem38.PerformClick()
+            Assert.Contains("Report\rptTBJ_Nasabah_List.rpt", Viewer())
+            ' The main window's "Daftar Nasabah Per Wilayah".
+            Forms.MDI_Parent.mnuLTBJ_Nasabah.PerformClick()
+            Assert.Contains("Report\rptTBJ_Nasabah_List_Wilayah.rpt", Viewer())
+            Assert.Empty(dl.Texts)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Member_list_and_member_savings_print_their_reports()
         Using dl As New Dialogs
             Forms.Menu_Laporan.DaftarAnggotaToolStripMenuItem.PerformClick()
