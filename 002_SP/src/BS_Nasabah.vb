@@ -158,6 +158,7 @@ Public Class BS_Nasabah
                     Me.txtBunga.Text = Reader.Item("Suku_Bunga")
                     Me.txtSaldo_Awal.Text = Reader.Item("Saldo_Awal")
                     Me.chkAktif.Checked = Reader.Item("Aktif")
+                    Reader.Close()
                     CEK_Nasabah()
 
                     Status = "Edit"
@@ -174,6 +175,7 @@ Public Class BS_Nasabah
                         End If
                     End If
                 Else
+                    Reader.Close()
                     Status = "New"
                     Msg = MsgBox("Kosongkan Data Isian?", vbYesNo)
                     If Msg = vbYes Then
@@ -186,7 +188,9 @@ Public Class BS_Nasabah
                 End If
             Catch ex As Exception
                 MsgBox(System.Reflection.MethodInfo.GetCurrentMethod().Name & " " & ex.Message, MsgBoxStyle.Critical)
-                Status = "New"
+                ' The number may still be a stored account, so it is not taken as new: Cancel
+                ' deletes nothing.
+                Status = "Edit"
                 CLEAR_Text()
                 Me.txtNo_ID.Select()
                 Me.btnSimpan.Text = "Simpan"
@@ -195,6 +199,7 @@ Public Class BS_Nasabah
             ' FIRST_Load.
             Me.txtNo_Rek.Enabled = False
             Me.btnBatal.Enabled = True
+            CONN.Close()
         End With
     End Sub
 
@@ -216,9 +221,11 @@ Public Class BS_Nasabah
                 Else
                     MsgBox("Nasabah tidak ditemukan. Masukkan kembali ID Nasabah, atau tekan F5 untuk mencari.", vbExclamation)
                 End If
+                Reader.Close()
             Catch
 
             End Try
+            CONN.Close()
         End With
 
     End Sub
@@ -450,11 +457,11 @@ Public Class BS_Nasabah
     End Sub
 
     ''' <summary>
-    ''' Every time this field gains focus its value is reset to 0, including a rate just loaded by
-    ''' CEK_Rekening.
+    ''' An empty rate becomes 0 when this field gains focus. A rate loaded by CEK_Rekening or typed
+    ''' in is kept.
     ''' </summary>
     Private Sub txtBunga_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBunga.GotFocus
-        Me.txtBunga.Text = 0
+        If Me.txtBunga.Text = "" Then Me.txtBunga.Text = 0
         Me.txtBunga.Select()
     End Sub
 

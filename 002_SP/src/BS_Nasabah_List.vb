@@ -190,9 +190,9 @@ ErrHand:
         Dim cmd As New SqlClient.SqlCommand
         With cmd
             .Connection = CONN.Open
-            .CommandText = "DELETE FROM BS_Transaksi WHERE No_Trx=@No_Trx"
+            .CommandText = "DELETE FROM BS_Transaksi WHERE No_Rek=@No_Rek"
             .Parameters.Clear()
-            .Parameters.AddWithValue("@No_Trx", DG.Item(0, DG.CurrentRow.Index).Value)
+            .Parameters.AddWithValue("@No_Rek", DG.Item(0, DG.CurrentRow.Index).Value)
         End With
         Try
             cmd.ExecuteNonQuery()
@@ -326,6 +326,9 @@ ErrHand:
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         With BS_Nasabah
             .Status = "New"
+            ' An account already shown there is put away, so that its Cancel does not take it for
+            ' a new one and delete it.
+            .FIRST_Load()
             .MdiParent = Me.MdiParent
             .Show()
             .Focus()

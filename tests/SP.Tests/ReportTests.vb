@@ -395,6 +395,57 @@ Public Class ReportTests
         End Using
     End Sub
 
+    ' A stored account looked up on the account form keeps its rate when the rate field gets the
+    ' focus, and the lookup leaves the shared connection closed. Cancel keeps a stored account,
+    ' after New in the list and after a lookup that fails. Delete in the list takes the account's
+    ' opening-balance row along.
+    <Fact>
+    Public Sub Waste_account_lookup_cancel_and_delete()
+        Customer("RPW-N2", "Sampah Dua")
+        For Each rek In {"88000001", "88000002", "88000003"}
+            Fx.Exec("INSERT INTO BS_Nasabah (No_Rek, No_ID, Suku_Bunga, Saldo_Awal, Aktif) VALUES (@p0, 'RPW-N2', 2.5, 0, 1)", rek)
+        Next
+        ' 88000002 has no opening balance stored: its lookup fails.
+        Fx.Exec("UPDATE BS_Nasabah SET Saldo_Awal=NULL WHERE No_Rek='88000002'")
+        Fx.Exec("INSERT INTO BS_Transaksi (No_Trx, No_Rek, Tgl_Trx, Kode_Trx, Debet, Kredit, Saldo, Keterangan, Jurnal_ID) VALUES ('88SA0003', '88000003', @p0, '1002', 0, 0, 0, 'Saldo Awal', '00')", Date.Today)
+        Dim stored = Function(rek As String) Fx.Query("SELECT No_Rek FROM BS_Nasabah WHERE No_Rek=@p0", rek).Rows.Count
+        Using dl As New Dialogs
+            Forms.MDI_Parent.MasterDataTabunganSampahToolStripMenuItem.PerformClick()
+            Dim list = Forms.BS_Nasabah_List
+            list.btnNew.PerformClick()
+            With Forms.BS_Nasabah
+                .txtNo_Rek.Text = "88000001"
+                Key(Forms.BS_Nasabah, "txtNo_Rek_KeyDown", Keys.Enter)
+                Assert.Equal("Sampah Dua", .txtNama.Text)
+                Assert.Equal(ConnectionState.Closed, SP._Module.CONN.Koneksi.State)
+                .btnBatal.Focus()
+                .txtBunga.Focus()
+                Application.DoEvents()
+                Assert.True(.txtBunga.Focused)
+                Assert.Equal(2.5D, CDec(.txtBunga.Text))
+                list.btnNew.PerformClick()
+                .btnBatal.PerformClick()
+                Assert.Equal(1, stored("88000001"))
+                .txtNo_Rek.Text = "88000002"
+                Key(Forms.BS_Nasabah, "txtNo_Rek_KeyDown", Keys.Enter)
+                Assert.StartsWith("CEK_Rekening", dl.Last)
+                .btnBatal.PerformClick()
+                Assert.Equal(1, stored("88000002"))
+                .Close()
+            End With
+            dl.Answer = DialogResult.Yes
+            list.btnRefresh.PerformClick()
+            For i = 0 To list.DG.RowCount - 1
+                If CStr(list.DG.Item(0, i).Value) = "88000003" Then list.DG.CurrentCell = list.DG.Item(0, i)
+            Next
+            Key(list, "DG_KeyDown", Keys.Delete)
+            Assert.Equal("Transaksi Terhapus.", dl.Last)
+            Assert.Equal(0, stored("88000003"))
+            Assert.Equal(0, Fx.Query("SELECT No_Trx FROM BS_Transaksi WHERE No_Rek='88000003'").Rows.Count)
+            list.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Waste_bank_customer_list_is_limited_to_active_accounts_unless_checked()
         Using dl As New Dialogs
