@@ -27,52 +27,60 @@ Partial Module Telegrams
 #End Region
   Private Async Sub OnCallbackQuery(sender As Object, e As CallbackQueryEventArgs)
     Dim Steps As String = ""
-    uid = e.CallbackQuery.From.Id.ToString
-    msg = e.CallbackQuery.Data.ToString
-    msgid = e.CallbackQuery.Message.MessageId
-    ' The accounts offered for a purchase show their balances as they stand now.
-    Load_TBLNasabah()
-    Load_TBS_Nasabah()
-    Dim InlineID As Integer = e.CallbackQuery.InlineMessageId
+    Await UpdateGate.WaitAsync()
+    Try
+      uid = e.CallbackQuery.From.Id.ToString
+      msg = e.CallbackQuery.Data.ToString
+      msgid = e.CallbackQuery.Message.MessageId
+      ' The accounts offered for a purchase show their balances as they stand now.
+      Load_TBLNasabah()
+      Load_TBS_Nasabah()
+      Dim InlineID As Integer = e.CallbackQuery.InlineMessageId
 
-    If uid <> Nothing And msg <> Nothing Then
-      Try
-        Await (BOT.AnswerCallbackQueryAsync(e.CallbackQuery.Id, text:="Meminta Data....", showAlert:=False))
-        Await BOT.DeleteMessageAsync(chatId:=uid, messageId:=msgid)
-      Catch ex As Exception
+      If uid <> Nothing And msg <> Nothing Then
+        Try
+          Await (BOT.AnswerCallbackQueryAsync(e.CallbackQuery.Id, text:="Meminta Data....", showAlert:=False))
+          Await BOT.DeleteMessageAsync(chatId:=uid, messageId:=msgid)
+        Catch ex As Exception
 
-      End Try
+        End Try
 
-      If msg = "BELI" Then
-        DELETE_UsucessTrx(uid)
-        Await PREPAID(uid, "Silahkan Pilih Operator")
-      ElseIf msg = "BAYAR" Then
-      ElseIf msg = "KEMBALI" Then
-      Else
-        Steps = CEK_Steps(uid, "Steps")
-        If Steps = "" Then
-          Save_PulsaOP(uid, msg, "Request Nominal")
-          Await PilihNominal(uid, "Pilih Nominal :", msg)
-        ElseIf Steps = "Request Nominal" Then
-          Dim Data() As String = msg.Split("#")
-          Dim Nominal As String = Data(0)
-          Harga = Data(1).Replace("Rp.", "")
-          HPP = Data(2)
-          Save_Nominal(uid, Nominal, Harga, "Request TBS_Rek", HPP)
-          Await PilihTBS(uid, "Pilih Rekening :")
-        ElseIf Steps = "Request TBS_Rek" Then
-          Dim Data() As String = msg.Split("#")
-          Dim TBS As String = Data(0)
-          Dim Saldo As Double = Data(1).Replace("Saldo : ", "")
-          If Saldo > Harga Then
-            Save_TBSRek(uid, TBS, "Request IDPEL", Saldo - Harga)
-            Await sendMessage(uid, "Masukan No. HP/ID Pelanggan :", RKM_Default)
-          Else
-            Await sendMessage(uid, "Saldo Tidak Cukup", RKM_Default)
+        If msg = "BELI" Then
+          DELETE_UsucessTrx(uid)
+          Await PREPAID(uid, "Silahkan Pilih Operator")
+        ElseIf msg = "BAYAR" Then
+        ElseIf msg = "KEMBALI" Then
+        Else
+          Steps = CEK_Steps(uid, "Steps")
+          If Steps = "" Then
+            Save_PulsaOP(uid, msg, "Request Nominal")
+            Await PilihNominal(uid, "Pilih Nominal :", msg)
+          ElseIf Steps = "Request Nominal" Then
+            Dim Data() As String = msg.Split("#")
+            Dim Nominal As String = Data(0)
+            Harga = Data(1).Replace("Rp.", "")
+            HPP = Data(2)
+            Save_Nominal(uid, Nominal, Harga, "Request TBS_Rek", HPP)
+            Await PilihTBS(uid, "Pilih Rekening :")
+          ElseIf Steps = "Request TBS_Rek" Then
+            Dim Data() As String = msg.Split("#")
+            Dim TBS As String = Data(0)
+            Dim Saldo As Double = Data(1).Replace("Saldo : ", "")
+            ' The price is read back from this user's draft: Harga holds the nominal last picked
+            ' in any chat, and nothing after a restart.
+            Harga = CEK_Steps(uid, "All").Split("#")(4)
+            If Saldo > Harga Then
+              Save_TBSRek(uid, TBS, "Request IDPEL", Saldo - Harga)
+              Await sendMessage(uid, "Masukan No. HP/ID Pelanggan :", RKM_Default)
+            Else
+              Await sendMessage(uid, "Saldo Tidak Cukup", RKM_Default)
+            End If
           End If
         End If
       End If
-    End If
+    Finally
+      UpdateGate.Release()
+    End Try
   End Sub
 
 #Region "TEMPLATE"

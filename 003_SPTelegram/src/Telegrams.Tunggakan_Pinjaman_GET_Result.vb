@@ -118,7 +118,7 @@ Partial Module Telegrams
     ''' else means failure. A "Topup" source records the transaction with "SAVE", and any other
     ''' source uses "UPDATE".
     ''' </summary>
-    Private Async Sub GET_Result(ByVal Source As String, ByVal ReffID As String, ByVal PulsaOP As String, ByVal Number As String, ByVal Harga As Double, ByVal HPP As Double, ByVal Kode As String, ByVal TBSRek As String, ByVal Saldo As Double)
+    Private Async Function GET_Result(ByVal Source As String, ByVal ReffID As String, ByVal PulsaOP As String, ByVal Number As String, ByVal Harga As Double, ByVal HPP As Double, ByVal Kode As String, ByVal TBSRek As String, ByVal Saldo As Double) As Task
         status = doc.DocumentElement.GetElementsByTagName("status")(0).InnerText.ToString & vbNewLine
         If status = 1 Then
             message = doc.DocumentElement.GetElementsByTagName("message")(0).InnerText.ToString & vbNewLine
@@ -198,6 +198,6 @@ Partial Module Telegrams
         End If
         ' Runs for every status.
         Save_Status(uid)
-    End Sub
+    End Function
 
 End Module

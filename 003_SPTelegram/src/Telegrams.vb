@@ -47,6 +47,11 @@ Partial Module Telegrams
     Private TBSTrx As String
     Private Harga As Double
     Private HPP As Double
+    ''' <summary>
+    ''' Lets one update be handled at a time. The handlers keep the sender, the text and the price in
+    ''' the fields above, and the client raises the next update while a handler awaits a send.
+    ''' </summary>
+    Private UpdateGate As New SemaphoreSlim(1, 1)
     Public RKM_Default As New Telegram.Bot.Types.ReplyMarkups.ReplyKeyboardMarkup
     Public RKM_Simpanan As New Telegram.Bot.Types.ReplyMarkups.ReplyKeyboardMarkup
     Public RKM_Pinjaman As New Telegram.Bot.Types.ReplyMarkups.ReplyKeyboardMarkup
@@ -376,7 +381,7 @@ Partial Module Telegrams
     ''' the lowercase hex MD5 of username + pass + ref_id, so the ref_id hashed must be the same
     ''' value placed in the ref_id element.
     ''' </summary>
-    Private Function Topup(ByVal ref_id As String, Number As String, Kode As String, PulsaOP As String, Harga As Double, HPP As Double, TBSRek As String, Saldo As Double)
+    Private Async Function Topup(ByVal ref_id As String, Number As String, Kode As String, PulsaOP As String, Harga As Double, HPP As Double, TBSRek As String, Saldo As Double) As Task(Of String)
         Using md5Hash As MD5 = MD5.Create()
             signature = GetMd5Hash(md5Hash, (username + pass + ref_id))
         End Using
@@ -417,7 +422,7 @@ Partial Module Telegrams
             reader = New XmlTextReader(responsePM.GetResponseStream())
             doc.Load(reader)
             End Using
-            GET_Result("Topup", ref_id, PulsaOP, Number, Harga, HPP, Kode, TBSRek, Saldo)
+            Await GET_Result("Topup", ref_id, PulsaOP, Number, Harga, HPP, Kode, TBSRek, Saldo)
         Catch ex As Exception
             ' If parsing or GET_Result fails after doc was replaced, Result becomes the text of
             ' whatever doc holds, possibly empty.
@@ -479,8 +484,8 @@ Partial Module Telegrams
                 .ExecuteNonQuery()
             End With
         Catch ex As Exception
-            ' Errors are logged and not rethrown: the caller, the Async Sub GET_Result, cannot
-            ' catch them, and an error escaping it would end the bot.
+            ' Errors are logged and not rethrown, so that the caller, GET_Result, still answers the
+            ' user and closes the draft.
             Logging(Now.ToString & ": ERROR INSERT_Transaksi " & ex.Message)
         End Try
     End Sub

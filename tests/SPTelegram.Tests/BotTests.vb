@@ -59,6 +59,35 @@ Public Class BotTests
         Assert.Equal("[E-COMMERCE] / [SIMPANAN] / [PINJAMAN] / [INFO SAYA] / [RESTART]", sent(0).Keyboard)
     End Sub
 
+    ' Two chats write at the same time: the client raises an update while an earlier one is still
+    ' being handled (here each chat's updates come on a thread of their own). Each chat gets its
+    ' own answers.
+    <Fact>
+    Public Sub Start_TwoChatsAtOnceEachGetTheirOwnAnswer()
+        Dim before As Integer = TelegramBotClient.Sent.Count
+        Dim n As Integer = 20
+        Dim chats As New List(Of Threading.Thread)
+        For Each id In {BF.Member1, BF.Stranger}
+            chats.Add(New Threading.Thread(Sub()
+                                               For i = 1 To n
+                                                   TelegramBotClient.Deliver("message" & vbTab & id & vbTab & "Tamu" & vbTab & "/start")
+                                               Next
+                                           End Sub))
+        Next
+        chats.ForEach(Sub(t) t.Start())
+        chats.ForEach(Sub(t) t.Join())
+        Dim until As Date = Now.AddSeconds(30)
+        Do While TelegramBotClient.Sent.Count - before < 2 * n AndAlso Now < until
+            Threading.Thread.Sleep(50)
+        Loop
+        ' The last handler lets the next update in just after its answer.
+        Threading.Thread.Sleep(300)
+        Dim sent = TelegramBotClient.Sent.Skip(before).ToList()
+        Assert.Equal(n, sent.Where(Function(i) i.ChatId = CStr(BF.Member1) AndAlso i.Text.Contains("Bapak Made Wirawan")).Count())
+        Assert.Equal(n, sent.Where(Function(i) i.ChatId = CStr(BF.Stranger) AndAlso i.Text.Contains("Anda belum Terdaftar")).Count())
+        Assert.Equal(2 * n, sent.Count)
+    End Sub
+
     <Fact>
     Public Sub Kembali_ShowsMainMenu()
         Dim sent = F.Send("message" & vbTab & BF.Member1 & vbTab & "Made" & vbTab & "KEMBALI")
@@ -103,6 +132,12 @@ Public Class BotTests
         Assert.Equal("[10000#Rp.11,000 => 10000#11000.0000#10200.0000] / [25000#Rp.26,000 => 25000#26000.0000#25100.0000]", sent.Last().InlineKeyboard)
         sent = F.Send("callback" & vbTab & uid & vbTab & "10000#11000.0000#10200.0000")
         Assert.Equal("[01.0001#Saldo : 500,000 => 01.0001#Saldo : 500,000]", sent.Last().InlineKeyboard)
+        ' Another chat picks a dearer nominal before this member picks the account: the price
+        ' checked and booked below stays this member's own.
+        Dim other As String = CStr(BF.Stranger)
+        F.Send("callback" & vbTab & other & vbTab & "BELI")
+        F.Send("callback" & vbTab & other & vbTab & "TELKOMSEL")
+        F.Send("callback" & vbTab & other & vbTab & "25000#26000.0000#25100.0000")
         sent = F.Send("callback" & vbTab & uid & vbTab & "01.0001#Saldo : 500,000")
         Assert.Equal("Masukan No. HP/ID Pelanggan :", sent.Last().Text)
         sent = F.Send("message" & vbTab & uid & vbTab & "Made" & vbTab & "081234567890")
