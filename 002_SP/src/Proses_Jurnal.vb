@@ -2078,7 +2078,7 @@ Public Class Proses_Jurnal
         Dim Jumlah As Double
         Try
             Dim dt As New DataTable
-            DTCreate("SELECT Kas_ID,ISNULL(SUM(HargaPerolehan),0) FROM Aktiva_Daftar_Q WHERE Kas_ID IS NOT NULL AND AkunHargaPerolehan IS NOT NULL AND TanggalPerolehan='" & CurrD & "' Group By Kas_ID", dt)
+            DTCreate("SELECT Kas_ID,ISNULL(SUM(HargaPerolehan),0) FROM Aktiva_Daftar_Q WHERE Kas_ID IS NOT NULL AND AkunHargaPerolehan IS NOT NULL AND TanggalPerolehan='" & CurrD.ToString("s") & "' Group By Kas_ID", dt)
             If dt.Rows.Count > 0 Then
                 For Each dtrow As DataRow In dt.Rows
                     Application.DoEvents() : Kas_ID = dtrow.Item(0) : Jumlah = dtrow.Item(1)
@@ -2116,7 +2116,7 @@ Public Class Proses_Jurnal
         Dim Jumlah As Double
         Try
             Dim dt As New DataTable
-            DTCreate("SELECT AkunHargaPerolehan,ISNULL(SUM(HargaPerolehan),0) FROM Aktiva_Daftar_Q WHERE Kas_ID IS NOT NULL AND AkunHargaPerolehan IS NOT NULL AND TanggalPerolehan='" & CurrD & "' Group By AkunHargaPerolehan", dt)
+            DTCreate("SELECT AkunHargaPerolehan,ISNULL(SUM(HargaPerolehan),0) FROM Aktiva_Daftar_Q WHERE Kas_ID IS NOT NULL AND AkunHargaPerolehan IS NOT NULL AND TanggalPerolehan='" & CurrD.ToString("s") & "' Group By AkunHargaPerolehan", dt)
 
             If dt.Rows.Count > 0 Then
                 For Each dtrow As DataRow In dt.Rows
@@ -2148,7 +2148,7 @@ Public Class Proses_Jurnal
         Dim Jumlah As Double
         Try
             Dim dt As New DataTable
-            DTCreate("SELECT AkunBiaya,ISNULL(SUM(Penyusutan),0) FROM Aktiva_Penyusutan_Q WHERE AkunPenyusutan IS NOT NULL AND AkunBiaya IS NOT NULL AND Tanggal='" & CurrD & "' Group By AkunBiaya", dt)
+            DTCreate("SELECT AkunBiaya,ISNULL(SUM(Penyusutan),0) FROM Aktiva_Penyusutan_Q WHERE AkunPenyusutan IS NOT NULL AND AkunBiaya IS NOT NULL AND Tanggal='" & CurrD.ToString("s") & "' Group By AkunBiaya", dt)
 
             If dt.Rows.Count > 0 Then
                 For Each dtrow As DataRow In dt.Rows
@@ -2180,7 +2180,7 @@ Public Class Proses_Jurnal
         Dim Jumlah As Double
         Try
             Dim dt As New DataTable
-            DTCreate("SELECT AkunPenyusutan,ISNULL(SUM(Penyusutan),0) FROM Aktiva_Penyusutan_Q WHERE AkunPenyusutan IS NOT NULL AND AkunBiaya IS NOT NULL AND Tanggal='" & CurrD & "' Group By AkunPenyusutan", dt)
+            DTCreate("SELECT AkunPenyusutan,ISNULL(SUM(Penyusutan),0) FROM Aktiva_Penyusutan_Q WHERE AkunPenyusutan IS NOT NULL AND AkunBiaya IS NOT NULL AND Tanggal='" & CurrD.ToString("s") & "' Group By AkunPenyusutan", dt)
 
             If dt.Rows.Count > 0 Then
                 For Each dtrow As DataRow In dt.Rows

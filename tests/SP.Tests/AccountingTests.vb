@@ -516,7 +516,8 @@ Public Class AccountingTests
     End Sub
 
     ' The day's automatic journal from the subledgers (savings in and out, asset purchases),
-    ' balanced, rebuilt on a second run and removed by Batal.
+    ' balanced, rebuilt on a second run and removed by Batal, on a client whose short dates are
+    ' day-first (3 April is 03/04/2019).
     <Fact>
     Public Sub Daily_journal_posts_the_days_subledger_rows_and_can_be_cancelled()
         Register()
@@ -531,8 +532,14 @@ Public Class AccountingTests
             Dim p = Forms.Proses_Jurnal
             p.dtDari.Value = day
             p.dtSampai.Value = day
-            p.btnProses.PerformClick()
-            p.btnProses.PerformClick()
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            Try
+                p.btnProses.PerformClick()
+                p.btnProses.PerformClick()
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
             Assert.Empty(d.Texts)
             Dim lines = Fx.Query("SELECT KodeAkun, SUM(Debet), SUM(Kredit) FROM Jurnal_Detail WHERE No_Trx=@p0 GROUP BY KodeAkun ORDER BY KodeAkun", jid)
             ' Kas2: in 200,000 - out 50,000 and the assets' 17,000,000; savings the reverse.
