@@ -435,7 +435,7 @@ Partial Public Class Cross_Cek
 
     ''' <summary>
     ''' Tab Rekening Koran: credit-line movements, their interest (codes 4001/4004) and the
-    ''' current-account interest (codes 5001/4004), on the sides Proses_Jurnal posts them.
+    ''' current-account interest (code 5001), on the sides Proses_Jurnal posts them.
     ''' </summary>
     Sub RC()
         Dim Trx As String = " FROM KRK_Transaksi WHERE Tgl_Trx BETWEEN @Dari AND @Sampai"
@@ -444,7 +444,7 @@ Partial Public Class Cross_Cek
         Materai += SUM_Periode("SELECT SUM(Materai)" & Buka)
         CEK_Akun(RR, MDI_Parent.KRK, SUM_Periode("SELECT SUM(Debet)-SUM(Kredit)" & Trx), RR1, RR2, RR3, True)
         CEK_Akun(RB, MDI_Parent.Bunga_KRK, SUM_Periode("SELECT SUM(Debet)-SUM(Kredit)" & Trx & " AND (Kode_Trx=4001 OR Kode_Trx=4004)"), RB1, RB2, RB3, False)
-        CEK_Akun(RG, MDI_Parent.Bunga_Giro, SUM_Periode("SELECT SUM(Kredit)-SUM(Debet)" & Trx & " AND (Kode_Trx=5001 OR Kode_Trx=4004)"), RG1, RG2, RG3, True)
+        CEK_Akun(RG, MDI_Parent.Bunga_Giro, SUM_Periode("SELECT SUM(Kredit)-SUM(Debet)" & Trx & " AND Kode_Trx=5001"), RG1, RG2, RG3, True)
     End Sub
 
     ''' <summary>

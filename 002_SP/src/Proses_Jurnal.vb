@@ -841,7 +841,7 @@ Public Class Proses_Jurnal
     End Sub
 
     ''' <summary>
-    ''' Codes 5001 and 4004 are posted to Bunga_Giro with the sides swapped.
+    ''' Code 5001 is posted to Bunga_Giro with the sides swapped.
     ''' </summary>
     Sub Proses_KRK_Giro()
         Dim Kas_ID As String
@@ -856,7 +856,7 @@ Public Class Proses_Jurnal
 
             cmd.Connection = CONN.Open
             cmd.CommandType = CommandType.Text
-            cmd.CommandText = "SELECT Kas_ID,SUM(Debet),SUM(Kredit) FROM KRK_Transaksi WHERE Kas_ID IS NOT NULL AND Jurnal_ID='Auto' AND (Kode_Trx=5001 OR Kode_Trx=4004) AND Tgl_Trx=@Tgl Group By Kas_ID"
+            cmd.CommandText = "SELECT Kas_ID,SUM(Debet),SUM(Kredit) FROM KRK_Transaksi WHERE Kas_ID IS NOT NULL AND Jurnal_ID='Auto' AND Kode_Trx=5001 AND Tgl_Trx=@Tgl Group By Kas_ID"
             cmd.Parameters.AddWithValue("@Tgl", CurrD)
 
             Dim sda As New SqlClient.SqlDataAdapter(cmd)

@@ -563,12 +563,14 @@ Public Class AccountingTests
     End Sub
 
     ' Cancelling one day of a processed range (6-7 May 2019) leaves the other day's journal.
-    ' Each day's lines keep distinct line numbers: on 6 May a KRK repayment (credit only), on
-    ' 7 May an installment paid from savings and a time-savings deposit (credit only).
+    ' Each day's lines keep distinct line numbers and balance: on 6 May a KRK repayment (credit
+    ' only) and a KRK charge of code 4004, on 7 May an installment paid from savings and a
+    ' time-savings deposit (credit only).
     <Fact>
     Public Sub Cancelling_one_days_journal_leaves_the_other_days()
         If Count("SELECT COUNT(*) FROM KRK_Transaksi WHERE No_Trx='ACC-K1'") = 0 Then
             Fx.Exec("INSERT INTO KRK_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_Trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID,Kas_ID) VALUES ('ACC-K1','ACC-KR1',@p0,'2001',0,300000,0,'Angsuran','Auto','admin',@p1)", #5/6/2019#, Kas2)
+            Fx.Exec("INSERT INTO KRK_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_Trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID,Kas_ID) VALUES ('ACC-K2','ACC-KR1',@p0,'4004',10000,0,10000,'Bunga','Auto','admin',@p1)", #5/6/2019#, Kas2)
             Fx.Exec("INSERT INTO PIUTANG_B_Header (No_Trx,No_Rek,Tgl_Bayar,Pokok,Bunga,Denda,Jumlah,Jurnal_ID,TBS_ID) VALUES ('ACC-P2','ACC-L2',@p0,500000,50000,10000,560000,'Auto','ACC-T5')", #5/7/2019#)
             Fx.Exec("INSERT INTO CALDATRO_Transaksi (No_Trx,No_Rek,Tgl_Trx,Kode_Trx,Debet,Kredit,Saldo,Keterangan,Jurnal_ID,User_ID,Kas_ID) VALUES ('ACC-C1','ACC-CR1',@p0,'1001',0,100000,100000,'Setoran','Auto','admin',@p1)", #5/7/2019#, Kas2)
         End If
@@ -580,10 +582,19 @@ Public Class AccountingTests
             p.btnProses.PerformClick()
             For Each jid In {1905061000L, 1905071000L}
                 Assert.Equal(Count("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx=@p0", jid), Count("SELECT COUNT(DISTINCT Idx) FROM Jurnal_Detail WHERE No_Trx=@p0", jid))
+                Assert.Equal(Sum("SELECT SUM(Debet) FROM Jurnal_Detail WHERE No_Trx=@p0", jid), Sum("SELECT SUM(Kredit) FROM Jurnal_Detail WHERE No_Trx=@p0", jid))
             Next
-            ' 6 May: KRK credit and its Kas debit; 7 May: the installment's three credits, the
-            ' savings debit, the time-savings credit and its Kas debit.
-            Assert.Equal(8, Count("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx IN (1905061000,1905071000)"))
+            ' 6 May: KRK credit and its Kas debit, the charge's KRK debit and its KRK interest
+            ' credit; 7 May: the installment's three credits, the savings debit, the time-savings
+            ' credit and its Kas debit.
+            Assert.Equal(10, Count("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx IN (1905061000,1905071000)"))
+            ' The cross-check finds the charge in the KRK interest account alone.
+            Forms.MDI_Parent.mnuCrossCek.PerformClick()
+            Forms.Cross_Cek.dtDari.Value = #5/6/2019#
+            Forms.Cross_Cek.dtSampai.Value = #5/6/2019#
+            Forms.Cross_Cek.btnCheck.PerformClick()
+            Assert.Equal({0D, 0D}, {CDec(Forms.Cross_Cek.RB3.Text), CDec(Forms.Cross_Cek.RG3.Text)})
+            Forms.Cross_Cek.Close()
             p.dtSampai.Value = #5/6/2019#
             p.btnBatal.PerformClick()
             Assert.Equal("Sukses.", d.Last)
