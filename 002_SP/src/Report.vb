@@ -42,7 +42,7 @@ Public Class Report
         Try
             Select Case ReportType
                 Case "Jurnal Umum"
-                    LOAD_Report("ACC_Jurnal_Umum.rpt", "{Jurnal_Detail.Tanggal} IN #" & Jurnal_Umum.dtDari.Value.Date & "# TO #" & Jurnal_Umum.dtSampai.Value.Date & "#", _
+                    LOAD_Report("ACC_Jurnal_Umum.rpt", "{Jurnal_Detail.Tanggal} IN " & CrDateTime(Jurnal_Umum.dtDari.Value.Date) & " TO " & CrDateTime(Jurnal_Umum.dtSampai.Value.Date), _
                                 Jurnal_Umum.dtDari.Value.Date, Jurnal_Umum.dtSampai.Value.Date)
                 Case "Rekap Jurnal"
                     LOAD_Report("ACC_Rekap_Jurnal.rpt", "", Jurnal_Umum_Rekap.dtDari.Value.Date, Jurnal_Umum_Rekap.dtSampai.Value.Date)
@@ -50,8 +50,8 @@ Public Class Report
                     ' "Buku Besar Added" is the second print button of Buku_Besar: the same ledger in
                     ' its own layout.
                     LOAD_Report(IIf(ReportType = "Buku Besar", "ACC_Buku_Besar.rpt", "ACC_Buku_Besar_Added.rpt"), _
-                                "{Jurnal_Detail.KodeAkun}='" & Replace(Buku_Besar.txtNokun.Text, "'", "''") & "' AND {Jurnal_Detail.Tanggal} IN #" & _
-                                Buku_Besar.dtDari.Value.Date & "# TO #" & Buku_Besar.dtSampai.Value.Date & "#", _
+                                "{Jurnal_Detail.KodeAkun}='" & Replace(Buku_Besar.txtNokun.Text, "'", "''") & "' AND {Jurnal_Detail.Tanggal} IN " & _
+                                CrDateTime(Buku_Besar.dtDari.Value.Date) & " TO " & CrDateTime(Buku_Besar.dtSampai.Value.Date), _
                                 Buku_Besar.dtDari.Value.Date, Buku_Besar.dtSampai.Value.Date)
                     SET_PARAMETER("KodeAkun", Buku_Besar.txtNokun.Text)
                     SET_PARAMETER("NamaAkun", Buku_Besar.txtNakun.Text)

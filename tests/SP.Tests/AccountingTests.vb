@@ -284,6 +284,7 @@ Public Class AccountingTests
             Assert.Equal(260000D, CDec(j.txtSumDebet.Text))
             Assert.Equal(260000D, CDec(j.txtSumKredit.Text))
             j.btnPrint.PerformClick()
+            Assert.Contains("{Jurnal_Detail.Tanggal} IN " & SP.CrDateTime(Dari) & " TO " & SP.CrDateTime(Sampai), Forms.Report.CR.ReportSource.RenderText())
             Forms.Report.Close()
             ' The recap of the same period: its totals, and the period's lines copied for printing.
             j.btnRekap.PerformClick()
