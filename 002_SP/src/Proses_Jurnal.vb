@@ -57,9 +57,9 @@ Public Class Proses_Jurnal
     Private Sub btnProses_Click(sender As Object, e As System.EventArgs) Handles btnProses.Click
 
         ' The steps call Application.DoEvents, which lets clicks through while the run is in
-        ' progress. Disabling the buttons and pickers stops a second run, a cancel, or a change of
-        ' range, in the middle of a run.
-        btnProses.Enabled = False : btnBatal.Enabled = False
+        ' progress. Disabling the buttons and pickers stops a second run, a cancel, a close (which
+        ' would let the menu open a second window), or a change of range, in the middle of a run.
+        btnProses.Enabled = False : btnBatal.Enabled = False : btnClose.Enabled = False
         dtDari.Enabled = False
         ' endP gets 23:59:59 appended so that the "CurrD <= endP" test still admits the last
         ' chosen day, because CurrD always sits at midnight. The date text and the time are joined
@@ -194,7 +194,7 @@ Public Class Proses_Jurnal
         End While
 
         ' The controls are enabled again only after the last day in the range is done.
-        btnProses.Enabled = True : btnBatal.Enabled = True
+        btnProses.Enabled = True : btnBatal.Enabled = True : btnClose.Enabled = True
         dtSampai.Enabled = True : dtDari.Enabled = True
     End Sub
 

@@ -566,8 +566,8 @@ Public Class AccountingTests
     ' Cancelling one day of a processed range (6-7 May 2019) leaves the other day's journal.
     ' Each day's lines keep distinct line numbers and balance: on 6 May a KRK repayment (credit
     ' only) and a KRK charge of code 4004, on 7 May an installment paid from savings and a
-    ' time-savings deposit (credit only). Batal, clicked while the days are processed, does
-    ' nothing.
+    ' time-savings deposit (credit only). Batal and Close, clicked while the days are processed,
+    ' do nothing.
     <Fact>
     Public Sub Cancelling_one_days_journal_leaves_the_other_days()
         If Count("SELECT COUNT(*) FROM KRK_Transaksi WHERE No_Trx='ACC-K1'") = 0 Then
@@ -582,7 +582,9 @@ Public Class AccountingTests
             p.dtDari.Value = #5/6/2019#
             p.dtSampai.Value = #5/7/2019#
             p.BeginInvoke(New MethodInvoker(AddressOf p.btnBatal.PerformClick))
+            p.BeginInvoke(New MethodInvoker(AddressOf p.btnClose.PerformClick))
             p.btnProses.PerformClick()
+            Assert.False(p.IsDisposed)
             For Each jid In {1905061000L, 1905071000L}
                 Assert.Equal(Count("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx=@p0", jid), Count("SELECT COUNT(DISTINCT Idx) FROM Jurnal_Detail WHERE No_Trx=@p0", jid))
                 Assert.Equal(Sum("SELECT SUM(Debet) FROM Jurnal_Detail WHERE No_Trx=@p0", jid), Sum("SELECT SUM(Kredit) FROM Jurnal_Detail WHERE No_Trx=@p0", jid))
